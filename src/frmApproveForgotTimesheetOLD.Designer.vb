@@ -1,0 +1,317 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmApproveForgotTimesheet
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container
+        Dim DataGridViewCellStyle1 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
+        Dim DataGridViewCellStyle2 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
+        Dim DataGridViewCellStyle3 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
+        Dim Appearance1 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance
+        Dim Appearance2 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance
+        Me.tsAppFrgtTimesheet = New System.Windows.Forms.ToolStrip
+        Me.btnNew = New System.Windows.Forms.ToolStripButton
+        Me.tssNew = New System.Windows.Forms.ToolStripSeparator
+        Me.btnSave = New System.Windows.Forms.ToolStripButton
+        Me.tssSave = New System.Windows.Forms.ToolStripSeparator
+        Me.btnDelete = New System.Windows.Forms.ToolStripButton
+        Me.tssDelete = New System.Windows.Forms.ToolStripSeparator
+        Me.btnClose = New System.Windows.Forms.ToolStripButton
+        Me.grdAppFrgtTms = New System.Windows.Forms.DataGridView
+        Me.chkAppAll = New System.Windows.Forms.CheckBox
+        Me.Button1 = New System.Windows.Forms.Button
+        Me.epFrgtTms = New System.Windows.Forms.ErrorProvider(Me.components)
+        Me.btnPrev = New System.Windows.Forms.Button
+        Me.lblAppTms = New System.Windows.Forms.Label
+        Me.btnNext = New System.Windows.Forms.Button
+        Me.lbltsk = New System.Windows.Forms.Label
+        Me.ugbDetails = New Infragistics.Win.Misc.UltraGroupBox
+        Me.lblMyRep = New System.Windows.Forms.Label
+        Me.tsAppFrgtTimesheet.SuspendLayout()
+        CType(Me.grdAppFrgtTms, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.epFrgtTms, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ugbDetails, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.ugbDetails.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'tsAppFrgtTimesheet
+        '
+        Me.tsAppFrgtTimesheet.BackColor = System.Drawing.Color.White
+        Me.tsAppFrgtTimesheet.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.btnNew, Me.tssNew, Me.btnSave, Me.tssSave, Me.btnDelete, Me.tssDelete, Me.btnClose})
+        Me.tsAppFrgtTimesheet.Location = New System.Drawing.Point(0, 0)
+        Me.tsAppFrgtTimesheet.Name = "tsAppFrgtTimesheet"
+        Me.tsAppFrgtTimesheet.RenderMode = System.Windows.Forms.ToolStripRenderMode.System
+        Me.tsAppFrgtTimesheet.Size = New System.Drawing.Size(1022, 36)
+        Me.tsAppFrgtTimesheet.TabIndex = 16
+        Me.tsAppFrgtTimesheet.Text = "ToolStrip"
+        '
+        'btnNew
+        '
+        Me.btnNew.Image = Global.TimeTracker.My.Resources.Resources.add
+        Me.btnNew.ImageTransparentColor = System.Drawing.Color.Black
+        Me.btnNew.Name = "btnNew"
+        Me.btnNew.Size = New System.Drawing.Size(32, 33)
+        Me.btnNew.Text = "New"
+        Me.btnNew.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
+        '
+        'tssNew
+        '
+        Me.tssNew.Name = "tssNew"
+        Me.tssNew.Size = New System.Drawing.Size(6, 36)
+        '
+        'btnSave
+        '
+        Me.btnSave.Image = Global.TimeTracker.My.Resources.Resources.Save
+        Me.btnSave.ImageTransparentColor = System.Drawing.Color.Black
+        Me.btnSave.Name = "btnSave"
+        Me.btnSave.Size = New System.Drawing.Size(35, 33)
+        Me.btnSave.Text = "Save"
+        Me.btnSave.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
+        '
+        'tssSave
+        '
+        Me.tssSave.Name = "tssSave"
+        Me.tssSave.Size = New System.Drawing.Size(6, 36)
+        Me.tssSave.Visible = False
+        '
+        'btnDelete
+        '
+        Me.btnDelete.Image = Global.TimeTracker.My.Resources.Resources.Delete
+        Me.btnDelete.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.btnDelete.Name = "btnDelete"
+        Me.btnDelete.Size = New System.Drawing.Size(42, 33)
+        Me.btnDelete.Text = "Delete"
+        Me.btnDelete.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
+        Me.btnDelete.Visible = False
+        '
+        'tssDelete
+        '
+        Me.tssDelete.Name = "tssDelete"
+        Me.tssDelete.Size = New System.Drawing.Size(6, 36)
+        Me.tssDelete.Visible = False
+        '
+        'btnClose
+        '
+        Me.btnClose.Alignment = System.Windows.Forms.ToolStripItemAlignment.Right
+        Me.btnClose.Image = Global.TimeTracker.My.Resources.Resources.Close
+        Me.btnClose.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.btnClose.Name = "btnClose"
+        Me.btnClose.Size = New System.Drawing.Size(37, 33)
+        Me.btnClose.Text = "Close"
+        Me.btnClose.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
+        '
+        'grdAppFrgtTms
+        '
+        Me.grdAppFrgtTms.AllowUserToAddRows = False
+        Me.grdAppFrgtTms.AllowUserToDeleteRows = False
+        Me.grdAppFrgtTms.AllowUserToOrderColumns = True
+        Me.grdAppFrgtTms.AllowUserToResizeRows = False
+        DataGridViewCellStyle1.SelectionBackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(246, Byte), Integer), CType(CType(237, Byte), Integer))
+        DataGridViewCellStyle1.SelectionForeColor = System.Drawing.Color.Black
+        Me.grdAppFrgtTms.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle1
+        Me.grdAppFrgtTms.BackgroundColor = System.Drawing.Color.White
+        Me.grdAppFrgtTms.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        DataGridViewCellStyle2.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        DataGridViewCellStyle2.BackColor = System.Drawing.Color.FromArgb(CType(CType(103, Byte), Integer), CType(CType(103, Byte), Integer), CType(CType(103, Byte), Integer))
+        DataGridViewCellStyle2.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        DataGridViewCellStyle2.ForeColor = System.Drawing.Color.White
+        DataGridViewCellStyle2.SelectionBackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(246, Byte), Integer), CType(CType(237, Byte), Integer))
+        DataGridViewCellStyle2.SelectionForeColor = System.Drawing.Color.Black
+        DataGridViewCellStyle2.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.grdAppFrgtTms.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle2
+        Me.grdAppFrgtTms.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.grdAppFrgtTms.EnableHeadersVisualStyles = False
+        Me.grdAppFrgtTms.GridColor = System.Drawing.Color.Gray
+        Me.grdAppFrgtTms.Location = New System.Drawing.Point(45, 122)
+        Me.grdAppFrgtTms.MultiSelect = False
+        Me.grdAppFrgtTms.Name = "grdAppFrgtTms"
+        Me.grdAppFrgtTms.RowHeadersVisible = False
+        DataGridViewCellStyle3.BackColor = System.Drawing.Color.White
+        DataGridViewCellStyle3.ForeColor = System.Drawing.Color.Black
+        DataGridViewCellStyle3.SelectionBackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(246, Byte), Integer), CType(CType(237, Byte), Integer))
+        DataGridViewCellStyle3.SelectionForeColor = System.Drawing.Color.Black
+        Me.grdAppFrgtTms.RowsDefaultCellStyle = DataGridViewCellStyle3
+        Me.grdAppFrgtTms.RowTemplate.Height = 18
+        Me.grdAppFrgtTms.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.CellSelect
+        Me.grdAppFrgtTms.Size = New System.Drawing.Size(919, 554)
+        Me.grdAppFrgtTms.TabIndex = 38
+        Me.grdAppFrgtTms.TabStop = False
+        '
+        'chkAppAll
+        '
+        Me.chkAppAll.AutoSize = True
+        Me.chkAppAll.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.chkAppAll.Location = New System.Drawing.Point(873, 100)
+        Me.chkAppAll.Name = "chkAppAll"
+        Me.chkAppAll.Size = New System.Drawing.Size(91, 17)
+        Me.chkAppAll.TabIndex = 40
+        Me.chkAppAll.Text = "Approve All"
+        Me.chkAppAll.UseVisualStyleBackColor = True
+        '
+        'Button1
+        '
+        Me.Button1.Location = New System.Drawing.Point(202, 624)
+        Me.Button1.Name = "Button1"
+        Me.Button1.Size = New System.Drawing.Size(75, 23)
+        Me.Button1.TabIndex = 41
+        Me.Button1.Text = "Button1"
+        Me.Button1.UseVisualStyleBackColor = True
+        '
+        'epFrgtTms
+        '
+        Me.epFrgtTms.ContainerControl = Me
+        '
+        'btnPrev
+        '
+        Me.btnPrev.BackColor = System.Drawing.Color.Transparent
+        Me.btnPrev.BackgroundImage = Global.TimeTracker.My.Resources.Resources.green_left
+        Me.btnPrev.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Zoom
+        Me.btnPrev.FlatAppearance.BorderColor = System.Drawing.Color.DimGray
+        Me.btnPrev.FlatAppearance.BorderSize = 0
+        Me.btnPrev.FlatAppearance.CheckedBackColor = System.Drawing.Color.Gray
+        Me.btnPrev.FlatAppearance.MouseDownBackColor = System.Drawing.Color.DimGray
+        Me.btnPrev.FlatAppearance.MouseOverBackColor = System.Drawing.Color.DimGray
+        Me.btnPrev.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.btnPrev.Location = New System.Drawing.Point(776, 20)
+        Me.btnPrev.Name = "btnPrev"
+        Me.btnPrev.Size = New System.Drawing.Size(30, 26)
+        Me.btnPrev.TabIndex = 658
+        Me.btnPrev.UseVisualStyleBackColor = False
+        Me.btnPrev.Visible = False
+        '
+        'lblAppTms
+        '
+        Me.lblAppTms.AutoSize = True
+        Me.lblAppTms.Font = New System.Drawing.Font("Verdana", 20.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblAppTms.ForeColor = System.Drawing.Color.White
+        Me.lblAppTms.Location = New System.Drawing.Point(39, 11)
+        Me.lblAppTms.Name = "lblAppTms"
+        Me.lblAppTms.Size = New System.Drawing.Size(225, 32)
+        Me.lblAppTms.TabIndex = 664
+        Me.lblAppTms.Text = "Approve Forgot"
+        '
+        'btnNext
+        '
+        Me.btnNext.BackColor = System.Drawing.Color.Transparent
+        Me.btnNext.BackgroundImage = Global.TimeTracker.My.Resources.Resources.green_right
+        Me.btnNext.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Zoom
+        Me.btnNext.FlatAppearance.BorderColor = System.Drawing.Color.DimGray
+        Me.btnNext.FlatAppearance.BorderSize = 0
+        Me.btnNext.FlatAppearance.CheckedBackColor = System.Drawing.Color.Gray
+        Me.btnNext.FlatAppearance.MouseDownBackColor = System.Drawing.Color.DimGray
+        Me.btnNext.FlatAppearance.MouseOverBackColor = System.Drawing.Color.DimGray
+        Me.btnNext.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.btnNext.Location = New System.Drawing.Point(950, 20)
+        Me.btnNext.Name = "btnNext"
+        Me.btnNext.Size = New System.Drawing.Size(30, 26)
+        Me.btnNext.TabIndex = 657
+        Me.btnNext.UseVisualStyleBackColor = False
+        Me.btnNext.Visible = False
+        '
+        'lbltsk
+        '
+        Me.lbltsk.AutoSize = True
+        Me.lbltsk.Font = New System.Drawing.Font("Verdana", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lbltsk.ForeColor = System.Drawing.Color.WhiteSmoke
+        Me.lbltsk.Location = New System.Drawing.Point(811, 25)
+        Me.lbltsk.Name = "lbltsk"
+        Me.lbltsk.Size = New System.Drawing.Size(0, 18)
+        Me.lbltsk.TabIndex = 663
+        '
+        'ugbDetails
+        '
+        Appearance1.BackColor = System.Drawing.Color.FromArgb(CType(CType(71, Byte), Integer), CType(CType(71, Byte), Integer), CType(CType(71, Byte), Integer))
+        Me.ugbDetails.Appearance = Appearance1
+        Me.ugbDetails.BorderStyle = Infragistics.Win.Misc.GroupBoxBorderStyle.RoundedRectangle3D
+        Me.ugbDetails.Controls.Add(Me.lblMyRep)
+        Me.ugbDetails.Controls.Add(Me.lbltsk)
+        Me.ugbDetails.Controls.Add(Me.btnNext)
+        Me.ugbDetails.Controls.Add(Me.lblAppTms)
+        Me.ugbDetails.Controls.Add(Me.btnPrev)
+        Me.ugbDetails.Dock = System.Windows.Forms.DockStyle.Top
+        Appearance2.BackColor = System.Drawing.Color.FromArgb(CType(CType(244, Byte), Integer), CType(CType(128, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.ugbDetails.HeaderAppearance = Appearance2
+        Me.ugbDetails.HeaderBorderStyle = Infragistics.Win.UIElementBorderStyle.Solid
+        Me.ugbDetails.HeaderPosition = Infragistics.Win.Misc.GroupBoxHeaderPosition.RightTop
+        Me.ugbDetails.Location = New System.Drawing.Point(0, 36)
+        Me.ugbDetails.Name = "ugbDetails"
+        Me.ugbDetails.Size = New System.Drawing.Size(1022, 58)
+        Me.ugbDetails.TabIndex = 671
+        '
+        'lblMyRep
+        '
+        Me.lblMyRep.AutoSize = True
+        Me.lblMyRep.Font = New System.Drawing.Font("Verdana", 20.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblMyRep.ForeColor = System.Drawing.Color.FromArgb(CType(CType(244, Byte), Integer), CType(CType(128, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.lblMyRep.Location = New System.Drawing.Point(258, 11)
+        Me.lblMyRep.Name = "lblMyRep"
+        Me.lblMyRep.Size = New System.Drawing.Size(155, 32)
+        Me.lblMyRep.TabIndex = 667
+        Me.lblMyRep.Text = "Timesheet"
+        '
+        'frmApproveForgotTimesheet
+        '
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
+        Me.BackColor = System.Drawing.Color.White
+        Me.ClientSize = New System.Drawing.Size(1022, 746)
+        Me.Controls.Add(Me.ugbDetails)
+        Me.Controls.Add(Me.chkAppAll)
+        Me.Controls.Add(Me.grdAppFrgtTms)
+        Me.Controls.Add(Me.tsAppFrgtTimesheet)
+        Me.Controls.Add(Me.Button1)
+        Me.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ForeColor = System.Drawing.Color.Black
+        Me.Name = "frmApproveForgotTimesheet"
+        Me.ShowInTaskbar = False
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "Approve Forgot Timesheet"
+        Me.WindowState = System.Windows.Forms.FormWindowState.Maximized
+        Me.tsAppFrgtTimesheet.ResumeLayout(False)
+        Me.tsAppFrgtTimesheet.PerformLayout()
+        CType(Me.grdAppFrgtTms, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.epFrgtTms, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ugbDetails, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ugbDetails.ResumeLayout(False)
+        Me.ugbDetails.PerformLayout()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents tsAppFrgtTimesheet As System.Windows.Forms.ToolStrip
+    Friend WithEvents btnNew As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tssNew As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnSave As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tssSave As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnDelete As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tssDelete As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnClose As System.Windows.Forms.ToolStripButton
+    Friend WithEvents grdAppFrgtTms As System.Windows.Forms.DataGridView
+    Friend WithEvents chkAppAll As System.Windows.Forms.CheckBox
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents epFrgtTms As System.Windows.Forms.ErrorProvider
+    Friend WithEvents ugbDetails As Infragistics.Win.Misc.UltraGroupBox
+    Friend WithEvents lblMyRep As System.Windows.Forms.Label
+    Friend WithEvents lbltsk As System.Windows.Forms.Label
+    Friend WithEvents btnNext As System.Windows.Forms.Button
+    Friend WithEvents lblAppTms As System.Windows.Forms.Label
+    Friend WithEvents btnPrev As System.Windows.Forms.Button
+End Class

@@ -1,0 +1,568 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmPMMonthview
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container
+        Dim DockAreaPane1 As Infragistics.Win.UltraWinDock.DockAreaPane = New Infragistics.Win.UltraWinDock.DockAreaPane(Infragistics.Win.UltraWinDock.DockedLocation.DockedLeft, New System.Guid("6cb7e819-89ea-465c-be79-e70fefbc25b7"))
+        Dim DockableControlPane1 As Infragistics.Win.UltraWinDock.DockableControlPane = New Infragistics.Win.UltraWinDock.DockableControlPane(New System.Guid("0c522ccf-56c2-4d56-9f46-61ca818fd806"), New System.Guid("00000000-0000-0000-0000-000000000000"), -1, New System.Guid("6cb7e819-89ea-465c-be79-e70fefbc25b7"), -1)
+        Dim Appearance22 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance
+        Dim Appearance23 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance
+        Dim Appearance11 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance
+        Dim Appearance7 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance
+        Dim Appearance10 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance
+        Dim Appearance15 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance
+        Dim Appearance12 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance
+        Dim Appearance4 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance
+        Dim Appearance5 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance
+        Dim DayOfWeekLook1 As Infragistics.Win.UltraWinSchedule.DayOfWeekLook = New Infragistics.Win.UltraWinSchedule.DayOfWeekLook(System.DayOfWeek.Sunday)
+        Dim Appearance1 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance
+        Dim Appearance2 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance
+        Dim DayOfWeekLook2 As Infragistics.Win.UltraWinSchedule.DayOfWeekLook = New Infragistics.Win.UltraWinSchedule.DayOfWeekLook(System.DayOfWeek.Monday)
+        Dim Appearance3 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance
+        Dim DayOfWeekLook3 As Infragistics.Win.UltraWinSchedule.DayOfWeekLook = New Infragistics.Win.UltraWinSchedule.DayOfWeekLook(System.DayOfWeek.Tuesday)
+        Dim Appearance6 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance
+        Dim DayOfWeekLook4 As Infragistics.Win.UltraWinSchedule.DayOfWeekLook = New Infragistics.Win.UltraWinSchedule.DayOfWeekLook(System.DayOfWeek.Wednesday)
+        Dim Appearance8 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance
+        Dim DayOfWeekLook5 As Infragistics.Win.UltraWinSchedule.DayOfWeekLook = New Infragistics.Win.UltraWinSchedule.DayOfWeekLook(System.DayOfWeek.Thursday)
+        Dim Appearance9 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance
+        Dim DayOfWeekLook6 As Infragistics.Win.UltraWinSchedule.DayOfWeekLook = New Infragistics.Win.UltraWinSchedule.DayOfWeekLook(System.DayOfWeek.Friday)
+        Dim Appearance13 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance
+        Dim DayOfWeekLook7 As Infragistics.Win.UltraWinSchedule.DayOfWeekLook = New Infragistics.Win.UltraWinSchedule.DayOfWeekLook(System.DayOfWeek.Saturday)
+        Dim Appearance16 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance
+        Dim Appearance17 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance
+        Dim Appearance18 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance
+        Dim Appearance19 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance
+        Dim Appearance20 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance
+        Dim Appearance21 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance
+        Dim Appearance14 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance
+        Me.tvPMMonthview = New System.Windows.Forms.TreeView()
+        Me.tsPMMonthView = New System.Windows.Forms.ToolStrip()
+        Me.btnNew = New System.Windows.Forms.ToolStripButton()
+        Me.tssNew = New System.Windows.Forms.ToolStripSeparator()
+        Me.btnSave = New System.Windows.Forms.ToolStripButton()
+        Me.tssSave = New System.Windows.Forms.ToolStripSeparator()
+        Me.btnClose = New System.Windows.Forms.ToolStripButton()
+        Me.udmPMMonthview = New Infragistics.Win.UltraWinDock.UltraDockManager(Me.components)
+        Me._frmPMMonthviewUnpinnedTabAreaLeft = New Infragistics.Win.UltraWinDock.UnpinnedTabArea()
+        Me._frmPMMonthviewUnpinnedTabAreaRight = New Infragistics.Win.UltraWinDock.UnpinnedTabArea()
+        Me._frmPMMonthviewUnpinnedTabAreaTop = New Infragistics.Win.UltraWinDock.UnpinnedTabArea()
+        Me._frmPMMonthviewUnpinnedTabAreaBottom = New Infragistics.Win.UltraWinDock.UnpinnedTabArea()
+        Me._frmPMMonthviewAutoHideControl = New Infragistics.Win.UltraWinDock.AutoHideControl()
+        Me.WindowDockingArea1 = New Infragistics.Win.UltraWinDock.WindowDockingArea()
+        Me.DockableWindow1 = New Infragistics.Win.UltraWinDock.DockableWindow()
+        Me.UmvsMonthview = New Infragistics.Win.UltraWinSchedule.UltraMonthViewSingle()
+        Me.uciMonthView = New Infragistics.Win.UltraWinSchedule.UltraCalendarInfo(Me.components)
+        Me.UltraCalendarLook2 = New Infragistics.Win.UltraWinSchedule.UltraCalendarLook(Me.components)
+        Me.chkShowProject = New System.Windows.Forms.CheckBox()
+        Me.ugbDetails = New Infragistics.Win.Misc.UltraGroupBox()
+        Me.Label16 = New System.Windows.Forms.Label()
+        Me.btnNext = New System.Windows.Forms.Button()
+        Me.Label15 = New System.Windows.Forms.Label()
+        Me.btnPrev = New System.Windows.Forms.Button()
+        Me.lblMonth = New System.Windows.Forms.Label()
+        Me.PictureBox2 = New System.Windows.Forms.PictureBox()
+        Me.PictureBox1 = New System.Windows.Forms.PictureBox()
+        Me.tsPMMonthView.SuspendLayout()
+        CType(Me.udmPMMonthview, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.WindowDockingArea1.SuspendLayout()
+        Me.DockableWindow1.SuspendLayout()
+        CType(Me.UmvsMonthview, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ugbDetails, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.ugbDetails.SuspendLayout()
+        CType(Me.PictureBox2, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'tvPMMonthview
+        '
+        Me.tvPMMonthview.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tvPMMonthview.ForeColor = System.Drawing.Color.Black
+        Me.tvPMMonthview.HideSelection = False
+        Me.tvPMMonthview.Location = New System.Drawing.Point(0, 19)
+        Me.tvPMMonthview.Name = "tvPMMonthview"
+        Me.tvPMMonthview.Size = New System.Drawing.Size(201, 691)
+        Me.tvPMMonthview.TabIndex = 1
+        '
+        'tsPMMonthView
+        '
+        Me.tsPMMonthView.BackColor = System.Drawing.Color.White
+        Me.tsPMMonthView.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.btnNew, Me.tssNew, Me.btnSave, Me.tssSave, Me.btnClose})
+        Me.tsPMMonthView.Location = New System.Drawing.Point(0, 0)
+        Me.tsPMMonthView.Name = "tsPMMonthView"
+        Me.tsPMMonthView.RenderMode = System.Windows.Forms.ToolStripRenderMode.System
+        Me.tsPMMonthView.Size = New System.Drawing.Size(1022, 36)
+        Me.tsPMMonthView.TabIndex = 15
+        Me.tsPMMonthView.Text = "ToolStrip"
+        '
+        'btnNew
+        '
+        Me.btnNew.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.btnNew.Image = My.Resources.Resources._New
+        Me.btnNew.ImageTransparentColor = System.Drawing.Color.Black
+        Me.btnNew.Name = "btnNew"
+        Me.btnNew.Size = New System.Drawing.Size(23, 33)
+        Me.btnNew.Text = "New"
+        Me.btnNew.Visible = False
+        '
+        'tssNew
+        '
+        Me.tssNew.Name = "tssNew"
+        Me.tssNew.Size = New System.Drawing.Size(6, 36)
+        Me.tssNew.Visible = False
+        '
+        'btnSave
+        '
+        Me.btnSave.Image = My.Resources.Resources.Save
+        Me.btnSave.ImageTransparentColor = System.Drawing.Color.Black
+        Me.btnSave.Name = "btnSave"
+        Me.btnSave.Size = New System.Drawing.Size(35, 33)
+        Me.btnSave.Text = "Save"
+        Me.btnSave.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
+        Me.btnSave.Visible = False
+        '
+        'tssSave
+        '
+        Me.tssSave.Name = "tssSave"
+        Me.tssSave.Size = New System.Drawing.Size(6, 36)
+        Me.tssSave.Visible = False
+        '
+        'btnClose
+        '
+        Me.btnClose.Alignment = System.Windows.Forms.ToolStripItemAlignment.Right
+        Me.btnClose.Image = My.Resources.Resources.Close
+        Me.btnClose.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.btnClose.Name = "btnClose"
+        Me.btnClose.Size = New System.Drawing.Size(37, 33)
+        Me.btnClose.Text = "Close"
+        Me.btnClose.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
+        '
+        'udmPMMonthview
+        '
+        Me.udmPMMonthview.AnimationSpeed = Infragistics.Win.UltraWinDock.AnimationSpeed.Fast
+        Me.udmPMMonthview.AutoHideDelay = 100
+        Me.udmPMMonthview.BorderStyleSplitterBars = Infragistics.Win.UIElementBorderStyle.None
+        Me.udmPMMonthview.CaptionButtonStyle = Infragistics.Win.UIElementButtonStyle.WindowsXPCommandButton
+        Me.udmPMMonthview.CaptionStyle = Infragistics.Win.UltraWinDock.CaptionStyle.System
+        DockableControlPane1.Control = Me.tvPMMonthview
+        DockableControlPane1.FlyoutSize = New System.Drawing.Size(203, -1)
+        DockableControlPane1.OriginalControlBounds = New System.Drawing.Rectangle(1, 38, 217, 636)
+        Appearance22.BackColor = System.Drawing.Color.FromArgb(CType(CType(244, Byte), Integer), CType(CType(128, Byte), Integer), CType(CType(0, Byte), Integer))
+        Appearance22.BackColor2 = System.Drawing.Color.White
+        Appearance22.BackGradientStyle = Infragistics.Win.GradientStyle.None
+        Appearance22.FontData.Name = "Verdana"
+        Appearance22.FontData.SizeInPoints = 9.0!
+        Appearance22.ForeColor = System.Drawing.Color.White
+        DockableControlPane1.Settings.ActiveCaptionAppearance = Appearance22
+        DockableControlPane1.Settings.AllowDockAsTab = Infragistics.Win.DefaultableBoolean.[False]
+        DockableControlPane1.Settings.AllowDockBottom = Infragistics.Win.DefaultableBoolean.[False]
+        DockableControlPane1.Settings.AllowDockLeft = Infragistics.Win.DefaultableBoolean.[False]
+        DockableControlPane1.Settings.AllowDockRight = Infragistics.Win.DefaultableBoolean.[False]
+        DockableControlPane1.Settings.AllowDockTop = Infragistics.Win.DefaultableBoolean.[False]
+        DockableControlPane1.Settings.AllowDragging = Infragistics.Win.DefaultableBoolean.[False]
+        DockableControlPane1.Settings.AllowFloating = Infragistics.Win.DefaultableBoolean.[False]
+        DockableControlPane1.Settings.AllowPin = Infragistics.Win.DefaultableBoolean.[True]
+        Appearance23.BackColor = System.Drawing.Color.FromArgb(CType(CType(244, Byte), Integer), CType(CType(128, Byte), Integer), CType(CType(0, Byte), Integer))
+        Appearance23.BackColor2 = System.Drawing.Color.White
+        Appearance23.BackGradientStyle = Infragistics.Win.GradientStyle.None
+        Appearance23.FontData.Name = "Verdana"
+        Appearance23.FontData.SizeInPoints = 9.0!
+        Appearance23.ForeColor = System.Drawing.Color.White
+        DockableControlPane1.Settings.Appearance = Appearance23
+        Appearance11.BackColor = System.Drawing.Color.FromArgb(CType(CType(244, Byte), Integer), CType(CType(128, Byte), Integer), CType(CType(0, Byte), Integer))
+        Appearance11.BackColor2 = System.Drawing.Color.White
+        Appearance11.BackGradientStyle = Infragistics.Win.GradientStyle.None
+        Appearance11.FontData.BoldAsString = "True"
+        Appearance11.ForeColor = System.Drawing.Color.White
+        DockableControlPane1.Settings.CaptionAppearance = Appearance11
+        DockableControlPane1.Size = New System.Drawing.Size(100, 100)
+        DockableControlPane1.Text = "Project Manager View"
+        DockAreaPane1.Panes.AddRange(New Infragistics.Win.UltraWinDock.DockablePaneBase() {DockableControlPane1})
+        DockAreaPane1.Size = New System.Drawing.Size(201, 710)
+        Me.udmPMMonthview.DockAreas.AddRange(New Infragistics.Win.UltraWinDock.DockAreaPane() {DockAreaPane1})
+        Me.udmPMMonthview.HostControl = Me
+        Me.udmPMMonthview.ShowCloseButton = False
+        Me.udmPMMonthview.ShowDisabledButtons = False
+        Me.udmPMMonthview.ShowMenuButton = Infragistics.Win.DefaultableBoolean.[False]
+        Me.udmPMMonthview.ShowPinButton = False
+        Appearance7.BackColor = System.Drawing.Color.LightGray
+        Me.udmPMMonthview.SplitterBarAppearance = Appearance7
+        Me.udmPMMonthview.SplitterBarWidth = 2
+        Appearance10.BackColor = System.Drawing.Color.Silver
+        Me.udmPMMonthview.UnpinnedTabAreaAppearance = Appearance10
+        Me.udmPMMonthview.UnpinnedTabStyle = Infragistics.Win.UltraWinTabs.TabStyle.VisualStudio
+        '
+        '_frmPMMonthviewUnpinnedTabAreaLeft
+        '
+        Me._frmPMMonthviewUnpinnedTabAreaLeft.Dock = System.Windows.Forms.DockStyle.Left
+        Me._frmPMMonthviewUnpinnedTabAreaLeft.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me._frmPMMonthviewUnpinnedTabAreaLeft.Location = New System.Drawing.Point(0, 36)
+        Me._frmPMMonthviewUnpinnedTabAreaLeft.Name = "_frmPMMonthviewUnpinnedTabAreaLeft"
+        Me._frmPMMonthviewUnpinnedTabAreaLeft.Owner = Me.udmPMMonthview
+        Me._frmPMMonthviewUnpinnedTabAreaLeft.Size = New System.Drawing.Size(0, 710)
+        Me._frmPMMonthviewUnpinnedTabAreaLeft.TabIndex = 18
+        '
+        '_frmPMMonthviewUnpinnedTabAreaRight
+        '
+        Me._frmPMMonthviewUnpinnedTabAreaRight.Dock = System.Windows.Forms.DockStyle.Right
+        Me._frmPMMonthviewUnpinnedTabAreaRight.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me._frmPMMonthviewUnpinnedTabAreaRight.Location = New System.Drawing.Point(1022, 36)
+        Me._frmPMMonthviewUnpinnedTabAreaRight.Name = "_frmPMMonthviewUnpinnedTabAreaRight"
+        Me._frmPMMonthviewUnpinnedTabAreaRight.Owner = Me.udmPMMonthview
+        Me._frmPMMonthviewUnpinnedTabAreaRight.Size = New System.Drawing.Size(0, 710)
+        Me._frmPMMonthviewUnpinnedTabAreaRight.TabIndex = 19
+        '
+        '_frmPMMonthviewUnpinnedTabAreaTop
+        '
+        Me._frmPMMonthviewUnpinnedTabAreaTop.Dock = System.Windows.Forms.DockStyle.Top
+        Me._frmPMMonthviewUnpinnedTabAreaTop.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me._frmPMMonthviewUnpinnedTabAreaTop.Location = New System.Drawing.Point(0, 36)
+        Me._frmPMMonthviewUnpinnedTabAreaTop.Name = "_frmPMMonthviewUnpinnedTabAreaTop"
+        Me._frmPMMonthviewUnpinnedTabAreaTop.Owner = Me.udmPMMonthview
+        Me._frmPMMonthviewUnpinnedTabAreaTop.Size = New System.Drawing.Size(1022, 0)
+        Me._frmPMMonthviewUnpinnedTabAreaTop.TabIndex = 20
+        '
+        '_frmPMMonthviewUnpinnedTabAreaBottom
+        '
+        Me._frmPMMonthviewUnpinnedTabAreaBottom.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me._frmPMMonthviewUnpinnedTabAreaBottom.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me._frmPMMonthviewUnpinnedTabAreaBottom.Location = New System.Drawing.Point(0, 746)
+        Me._frmPMMonthviewUnpinnedTabAreaBottom.Name = "_frmPMMonthviewUnpinnedTabAreaBottom"
+        Me._frmPMMonthviewUnpinnedTabAreaBottom.Owner = Me.udmPMMonthview
+        Me._frmPMMonthviewUnpinnedTabAreaBottom.Size = New System.Drawing.Size(1022, 0)
+        Me._frmPMMonthviewUnpinnedTabAreaBottom.TabIndex = 21
+        '
+        '_frmPMMonthviewAutoHideControl
+        '
+        Me._frmPMMonthviewAutoHideControl.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me._frmPMMonthviewAutoHideControl.Location = New System.Drawing.Point(0, 0)
+        Me._frmPMMonthviewAutoHideControl.Name = "_frmPMMonthviewAutoHideControl"
+        Me._frmPMMonthviewAutoHideControl.Owner = Me.udmPMMonthview
+        Me._frmPMMonthviewAutoHideControl.Size = New System.Drawing.Size(0, 0)
+        Me._frmPMMonthviewAutoHideControl.TabIndex = 22
+        '
+        'WindowDockingArea1
+        '
+        Me.WindowDockingArea1.Controls.Add(Me.DockableWindow1)
+        Me.WindowDockingArea1.Dock = System.Windows.Forms.DockStyle.Left
+        Me.WindowDockingArea1.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.WindowDockingArea1.Location = New System.Drawing.Point(0, 36)
+        Me.WindowDockingArea1.Name = "WindowDockingArea1"
+        Me.WindowDockingArea1.Owner = Me.udmPMMonthview
+        Me.WindowDockingArea1.Size = New System.Drawing.Size(203, 710)
+        Me.WindowDockingArea1.TabIndex = 23
+        '
+        'DockableWindow1
+        '
+        Me.DockableWindow1.Controls.Add(Me.tvPMMonthview)
+        Me.DockableWindow1.Location = New System.Drawing.Point(0, 0)
+        Me.DockableWindow1.Name = "DockableWindow1"
+        Me.DockableWindow1.Owner = Me.udmPMMonthview
+        Me.DockableWindow1.Size = New System.Drawing.Size(201, 710)
+        Me.DockableWindow1.TabIndex = 669
+        '
+        'UmvsMonthview
+        '
+        Me.UmvsMonthview.ActivityDisplayStyle = Infragistics.Win.UltraWinSchedule.ActivityDisplayStyleEnum.Appointments
+        Appearance15.BackColor = System.Drawing.Color.White
+        Me.UmvsMonthview.Appearance = Appearance15
+        Me.UmvsMonthview.AppointmentEndTimeVisible = True
+        Me.UmvsMonthview.AutoAppointmentDialog = False
+        Me.UmvsMonthview.BorderStyle = Infragistics.Win.UIElementBorderStyle.None
+        Me.UmvsMonthview.BorderStyleDay = Infragistics.Win.UIElementBorderStyle.Raised
+        Me.UmvsMonthview.CalendarInfo = Me.uciMonthView
+        Me.UmvsMonthview.CalendarLook = Me.UltraCalendarLook2
+        Me.UmvsMonthview.DayDisplayStyle = Infragistics.Win.UltraWinSchedule.DayDisplayStyleEnum.WrittenTextualDate
+        Me.UmvsMonthview.DayOfWeekHeaderDisplayStyle = Infragistics.Win.UltraWinSchedule.DayDisplayStyleEnum.TextualDate
+        Me.UmvsMonthview.Location = New System.Drawing.Point(224, 130)
+        Me.UmvsMonthview.Name = "UmvsMonthview"
+        Me.UmvsMonthview.ScrollbarVisible = False
+        Me.UmvsMonthview.ShowClickToAddIndicator = Infragistics.Win.DefaultableBoolean.[False]
+        Me.UmvsMonthview.Size = New System.Drawing.Size(766, 524)
+        Me.UmvsMonthview.TabIndex = 637
+        Me.UmvsMonthview.TimeDisplayStyle = Infragistics.Win.UltraWinSchedule.TimeDisplayStyleEnum.WrittenTextual
+        Me.UmvsMonthview.WeekendDisplayStyle = Infragistics.Win.UltraWinSchedule.WeekendDisplayStyleEnum.Compressed
+        Me.UmvsMonthview.YearDisplayStyle = Infragistics.Win.UltraWinSchedule.YearDisplayStyleEnum.TextualDate
+        '
+        'uciMonthView
+        '
+        '
+        'UltraCalendarLook2
+        '
+        Appearance12.BackColor = System.Drawing.Color.White
+        Appearance12.ForeColor = System.Drawing.Color.FromArgb(CType(CType(155, Byte), Integer), CType(CType(155, Byte), Integer), CType(CType(155, Byte), Integer))
+        Me.UltraCalendarLook2.AlternateMonthDayAppearance = Appearance12
+        Appearance4.BorderColor = System.Drawing.Color.Gainsboro
+        Me.UltraCalendarLook2.DayAppearance = Appearance4
+        Appearance5.FontData.SizeInPoints = 11.0!
+        Me.UltraCalendarLook2.DayOfWeekHeaderAppearance = Appearance5
+        Appearance1.BackColor = System.Drawing.Color.FromArgb(CType(CType(252, Byte), Integer), CType(CType(240, Byte), Integer), CType(CType(227, Byte), Integer))
+        Appearance1.ForeColor = System.Drawing.Color.FromArgb(CType(CType(226, Byte), Integer), CType(CType(118, Byte), Integer), CType(CType(0, Byte), Integer))
+        DayOfWeekLook1.Appearance = Appearance1
+        Appearance2.BackColor = System.Drawing.Color.FromArgb(CType(CType(217, Byte), Integer), CType(CType(114, Byte), Integer), CType(CType(0, Byte), Integer))
+        Appearance2.BackColor2 = System.Drawing.Color.FromArgb(CType(CType(244, Byte), Integer), CType(CType(128, Byte), Integer), CType(CType(0, Byte), Integer))
+        Appearance2.BackGradientStyle = Infragistics.Win.GradientStyle.Vertical
+        Appearance2.FontData.BoldAsString = "True"
+        Appearance2.ForeColor = System.Drawing.Color.White
+        DayOfWeekLook1.HeaderAppearance = Appearance2
+        Appearance3.BackColor = System.Drawing.Color.FromArgb(CType(CType(71, Byte), Integer), CType(CType(71, Byte), Integer), CType(CType(71, Byte), Integer))
+        Appearance3.BackColor2 = System.Drawing.Color.FromArgb(CType(CType(103, Byte), Integer), CType(CType(103, Byte), Integer), CType(CType(103, Byte), Integer))
+        Appearance3.BackGradientStyle = Infragistics.Win.GradientStyle.Vertical
+        Appearance3.FontData.BoldAsString = "True"
+        Appearance3.ForeColor = System.Drawing.Color.White
+        DayOfWeekLook2.HeaderAppearance = Appearance3
+        Appearance6.BackColor = System.Drawing.Color.FromArgb(CType(CType(71, Byte), Integer), CType(CType(71, Byte), Integer), CType(CType(71, Byte), Integer))
+        Appearance6.BackColor2 = System.Drawing.Color.FromArgb(CType(CType(103, Byte), Integer), CType(CType(103, Byte), Integer), CType(CType(103, Byte), Integer))
+        Appearance6.BackGradientStyle = Infragistics.Win.GradientStyle.Vertical
+        Appearance6.FontData.BoldAsString = "True"
+        Appearance6.ForeColor = System.Drawing.Color.White
+        DayOfWeekLook3.HeaderAppearance = Appearance6
+        Appearance8.BackColor = System.Drawing.Color.FromArgb(CType(CType(71, Byte), Integer), CType(CType(71, Byte), Integer), CType(CType(71, Byte), Integer))
+        Appearance8.BackColor2 = System.Drawing.Color.FromArgb(CType(CType(103, Byte), Integer), CType(CType(103, Byte), Integer), CType(CType(103, Byte), Integer))
+        Appearance8.BackGradientStyle = Infragistics.Win.GradientStyle.Vertical
+        Appearance8.FontData.BoldAsString = "True"
+        Appearance8.ForeColor = System.Drawing.Color.White
+        DayOfWeekLook4.HeaderAppearance = Appearance8
+        Appearance9.BackColor = System.Drawing.Color.FromArgb(CType(CType(71, Byte), Integer), CType(CType(71, Byte), Integer), CType(CType(71, Byte), Integer))
+        Appearance9.BackColor2 = System.Drawing.Color.FromArgb(CType(CType(103, Byte), Integer), CType(CType(103, Byte), Integer), CType(CType(103, Byte), Integer))
+        Appearance9.BackGradientStyle = Infragistics.Win.GradientStyle.Vertical
+        Appearance9.FontData.BoldAsString = "True"
+        Appearance9.ForeColor = System.Drawing.Color.White
+        DayOfWeekLook5.HeaderAppearance = Appearance9
+        Appearance13.BackColor = System.Drawing.Color.FromArgb(CType(CType(71, Byte), Integer), CType(CType(71, Byte), Integer), CType(CType(71, Byte), Integer))
+        Appearance13.BackColor2 = System.Drawing.Color.FromArgb(CType(CType(103, Byte), Integer), CType(CType(103, Byte), Integer), CType(CType(103, Byte), Integer))
+        Appearance13.BackGradientStyle = Infragistics.Win.GradientStyle.Vertical
+        Appearance13.FontData.BoldAsString = "True"
+        Appearance13.ForeColor = System.Drawing.Color.White
+        DayOfWeekLook6.HeaderAppearance = Appearance13
+        Appearance16.BackColor = System.Drawing.Color.FromArgb(CType(CType(71, Byte), Integer), CType(CType(71, Byte), Integer), CType(CType(71, Byte), Integer))
+        Appearance16.BackColor2 = System.Drawing.Color.FromArgb(CType(CType(103, Byte), Integer), CType(CType(103, Byte), Integer), CType(CType(103, Byte), Integer))
+        Appearance16.BackGradientStyle = Infragistics.Win.GradientStyle.Vertical
+        Appearance16.FontData.BoldAsString = "True"
+        Appearance16.ForeColor = System.Drawing.Color.White
+        DayOfWeekLook7.HeaderAppearance = Appearance16
+        Me.UltraCalendarLook2.DaysOfWeekLook.Add(DayOfWeekLook1)
+        Me.UltraCalendarLook2.DaysOfWeekLook.Add(DayOfWeekLook2)
+        Me.UltraCalendarLook2.DaysOfWeekLook.Add(DayOfWeekLook3)
+        Me.UltraCalendarLook2.DaysOfWeekLook.Add(DayOfWeekLook4)
+        Me.UltraCalendarLook2.DaysOfWeekLook.Add(DayOfWeekLook5)
+        Me.UltraCalendarLook2.DaysOfWeekLook.Add(DayOfWeekLook6)
+        Me.UltraCalendarLook2.DaysOfWeekLook.Add(DayOfWeekLook7)
+        Appearance17.BackColor = System.Drawing.Color.White
+        Appearance17.FontData.SizeInPoints = 14.0!
+        Appearance17.ForeColor = System.Drawing.Color.FromArgb(CType(CType(155, Byte), Integer), CType(CType(155, Byte), Integer), CType(CType(155, Byte), Integer))
+        Me.UltraCalendarLook2.MonthDayAppearance = Appearance17
+        Appearance18.BackColor = System.Drawing.Color.FromArgb(CType(CType(226, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(225, Byte), Integer))
+        Appearance18.ForeColor = System.Drawing.Color.Black
+        Me.UltraCalendarLook2.SelectedDayAppearance = Appearance18
+        Appearance19.BackColor = System.Drawing.Color.White
+        Me.UltraCalendarLook2.TodayAppearance = Appearance19
+        Appearance20.BackColor = System.Drawing.Color.White
+        Appearance20.BackColor2 = System.Drawing.Color.White
+        Appearance20.BorderColor = System.Drawing.Color.Orange
+        Me.UltraCalendarLook2.TodayHeaderAppearance = Appearance20
+        '
+        'chkShowProject
+        '
+        Me.chkShowProject.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.chkShowProject.AutoSize = True
+        Me.chkShowProject.Checked = True
+        Me.chkShowProject.CheckState = System.Windows.Forms.CheckState.Checked
+        Me.chkShowProject.Location = New System.Drawing.Point(808, 103)
+        Me.chkShowProject.Name = "chkShowProject"
+        Me.chkShowProject.Size = New System.Drawing.Size(132, 17)
+        Me.chkShowProject.TabIndex = 500
+        Me.chkShowProject.Text = "Show selected project"
+        Me.chkShowProject.UseVisualStyleBackColor = True
+        '
+        'ugbDetails
+        '
+        Appearance21.BackColor = System.Drawing.Color.FromArgb(CType(CType(71, Byte), Integer), CType(CType(71, Byte), Integer), CType(CType(71, Byte), Integer))
+        Me.ugbDetails.Appearance = Appearance21
+        Me.ugbDetails.BorderStyle = Infragistics.Win.Misc.GroupBoxBorderStyle.Etched
+        Me.ugbDetails.Controls.Add(Me.Label16)
+        Me.ugbDetails.Controls.Add(Me.btnNext)
+        Me.ugbDetails.Controls.Add(Me.Label15)
+        Me.ugbDetails.Controls.Add(Me.btnPrev)
+        Me.ugbDetails.Controls.Add(Me.lblMonth)
+        Me.ugbDetails.Dock = System.Windows.Forms.DockStyle.Top
+        Appearance14.BackColor = System.Drawing.Color.FromArgb(CType(CType(244, Byte), Integer), CType(CType(128, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.ugbDetails.HeaderAppearance = Appearance14
+        Me.ugbDetails.HeaderBorderStyle = Infragistics.Win.UIElementBorderStyle.Rounded1
+        Me.ugbDetails.HeaderPosition = Infragistics.Win.Misc.GroupBoxHeaderPosition.TopCenter
+        Me.ugbDetails.Location = New System.Drawing.Point(203, 36)
+        Me.ugbDetails.Name = "ugbDetails"
+        Me.ugbDetails.Size = New System.Drawing.Size(819, 58)
+        Me.ugbDetails.TabIndex = 665
+        '
+        'Label16
+        '
+        Me.Label16.AutoSize = True
+        Me.Label16.Font = New System.Drawing.Font("Verdana", 20.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label16.ForeColor = System.Drawing.Color.White
+        Me.Label16.Location = New System.Drawing.Point(19, 11)
+        Me.Label16.Name = "Label16"
+        Me.Label16.Size = New System.Drawing.Size(99, 32)
+        Me.Label16.TabIndex = 664
+        Me.Label16.Text = "Month"
+        '
+        'btnNext
+        '
+        Me.btnNext.BackColor = System.Drawing.Color.Transparent
+        Me.btnNext.BackgroundImage = My.Resources.Resources.green_right
+        Me.btnNext.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Zoom
+        Me.btnNext.FlatAppearance.BorderColor = System.Drawing.Color.DimGray
+        Me.btnNext.FlatAppearance.BorderSize = 0
+        Me.btnNext.FlatAppearance.MouseDownBackColor = System.Drawing.Color.FromArgb(CType(CType(71, Byte), Integer), CType(CType(71, Byte), Integer), CType(CType(71, Byte), Integer))
+        Me.btnNext.FlatAppearance.MouseOverBackColor = System.Drawing.Color.FromArgb(CType(CType(71, Byte), Integer), CType(CType(71, Byte), Integer), CType(CType(71, Byte), Integer))
+        Me.btnNext.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.btnNext.ForeColor = System.Drawing.Color.Black
+        Me.btnNext.Location = New System.Drawing.Point(757, 18)
+        Me.btnNext.Name = "btnNext"
+        Me.btnNext.Size = New System.Drawing.Size(30, 26)
+        Me.btnNext.TabIndex = 643
+        Me.btnNext.UseVisualStyleBackColor = False
+        '
+        'Label15
+        '
+        Me.Label15.AutoSize = True
+        Me.Label15.Font = New System.Drawing.Font("Verdana", 20.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label15.ForeColor = System.Drawing.Color.FromArgb(CType(CType(244, Byte), Integer), CType(CType(128, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Label15.Location = New System.Drawing.Point(112, 11)
+        Me.Label15.Name = "Label15"
+        Me.Label15.Size = New System.Drawing.Size(151, 32)
+        Me.Label15.TabIndex = 663
+        Me.Label15.Text = "View (PM)"
+        '
+        'btnPrev
+        '
+        Me.btnPrev.BackColor = System.Drawing.Color.Transparent
+        Me.btnPrev.BackgroundImage = My.Resources.Resources.green_left
+        Me.btnPrev.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Zoom
+        Me.btnPrev.FlatAppearance.BorderColor = System.Drawing.Color.DimGray
+        Me.btnPrev.FlatAppearance.BorderSize = 0
+        Me.btnPrev.FlatAppearance.MouseDownBackColor = System.Drawing.Color.FromArgb(CType(CType(71, Byte), Integer), CType(CType(71, Byte), Integer), CType(CType(71, Byte), Integer))
+        Me.btnPrev.FlatAppearance.MouseOverBackColor = System.Drawing.Color.FromArgb(CType(CType(71, Byte), Integer), CType(CType(71, Byte), Integer), CType(CType(71, Byte), Integer))
+        Me.btnPrev.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.btnPrev.ForeColor = System.Drawing.Color.Black
+        Me.btnPrev.Location = New System.Drawing.Point(605, 18)
+        Me.btnPrev.Name = "btnPrev"
+        Me.btnPrev.Size = New System.Drawing.Size(30, 26)
+        Me.btnPrev.TabIndex = 642
+        Me.btnPrev.UseVisualStyleBackColor = False
+        '
+        'lblMonth
+        '
+        Me.lblMonth.BackColor = System.Drawing.Color.Transparent
+        Me.lblMonth.Font = New System.Drawing.Font("Verdana", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblMonth.ForeColor = System.Drawing.Color.White
+        Me.lblMonth.Location = New System.Drawing.Point(641, 19)
+        Me.lblMonth.Name = "lblMonth"
+        Me.lblMonth.Size = New System.Drawing.Size(110, 27)
+        Me.lblMonth.TabIndex = 640
+        Me.lblMonth.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'PictureBox2
+        '
+        Me.PictureBox2.BackColor = System.Drawing.Color.FromArgb(CType(CType(71, Byte), Integer), CType(CType(71, Byte), Integer), CType(CType(71, Byte), Integer))
+        Me.PictureBox2.Location = New System.Drawing.Point(334, 655)
+        Me.PictureBox2.Name = "PictureBox2"
+        Me.PictureBox2.Size = New System.Drawing.Size(656, 4)
+        Me.PictureBox2.TabIndex = 668
+        Me.PictureBox2.TabStop = False
+        '
+        'PictureBox1
+        '
+        Me.PictureBox1.BackColor = System.Drawing.Color.FromArgb(CType(CType(217, Byte), Integer), CType(CType(114, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.PictureBox1.Location = New System.Drawing.Point(224, 655)
+        Me.PictureBox1.Name = "PictureBox1"
+        Me.PictureBox1.Size = New System.Drawing.Size(109, 4)
+        Me.PictureBox1.TabIndex = 667
+        Me.PictureBox1.TabStop = False
+        '
+        'frmPMMonthview
+        '
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
+        Me.BackColor = System.Drawing.Color.White
+        Me.ClientSize = New System.Drawing.Size(1022, 746)
+        Me.Controls.Add(Me._frmPMMonthviewAutoHideControl)
+        Me.Controls.Add(Me.PictureBox2)
+        Me.Controls.Add(Me.PictureBox1)
+        Me.Controls.Add(Me.ugbDetails)
+        Me.Controls.Add(Me.UmvsMonthview)
+        Me.Controls.Add(Me.chkShowProject)
+        Me.Controls.Add(Me._frmPMMonthviewUnpinnedTabAreaLeft)
+        Me.Controls.Add(Me._frmPMMonthviewUnpinnedTabAreaTop)
+        Me.Controls.Add(Me._frmPMMonthviewUnpinnedTabAreaBottom)
+        Me.Controls.Add(Me._frmPMMonthviewUnpinnedTabAreaRight)
+        Me.Controls.Add(Me.WindowDockingArea1)
+        Me.Controls.Add(Me.tsPMMonthView)
+        Me.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ForeColor = System.Drawing.Color.Black
+        Me.Name = "frmPMMonthview"
+        Me.ShowInTaskbar = False
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "Month View"
+        Me.WindowState = System.Windows.Forms.FormWindowState.Maximized
+        Me.tsPMMonthView.ResumeLayout(False)
+        Me.tsPMMonthView.PerformLayout()
+        CType(Me.udmPMMonthview, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.WindowDockingArea1.ResumeLayout(False)
+        Me.DockableWindow1.ResumeLayout(False)
+        CType(Me.UmvsMonthview, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ugbDetails, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ugbDetails.ResumeLayout(False)
+        Me.ugbDetails.PerformLayout()
+        CType(Me.PictureBox2, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents tsPMMonthView As System.Windows.Forms.ToolStrip
+    Friend WithEvents btnNew As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tssNew As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnSave As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tssSave As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents btnClose As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tvPMMonthview As System.Windows.Forms.TreeView
+    Friend WithEvents udmPMMonthview As Infragistics.Win.UltraWinDock.UltraDockManager
+    Friend WithEvents _frmPMMonthviewUnpinnedTabAreaLeft As Infragistics.Win.UltraWinDock.UnpinnedTabArea
+    Friend WithEvents _frmPMMonthviewUnpinnedTabAreaRight As Infragistics.Win.UltraWinDock.UnpinnedTabArea
+    Friend WithEvents _frmPMMonthviewUnpinnedTabAreaTop As Infragistics.Win.UltraWinDock.UnpinnedTabArea
+    Friend WithEvents _frmPMMonthviewUnpinnedTabAreaBottom As Infragistics.Win.UltraWinDock.UnpinnedTabArea
+    Friend WithEvents _frmPMMonthviewAutoHideControl As Infragistics.Win.UltraWinDock.AutoHideControl
+    Friend WithEvents WindowDockingArea1 As Infragistics.Win.UltraWinDock.WindowDockingArea
+    Friend WithEvents DockableWindow1 As Infragistics.Win.UltraWinDock.DockableWindow
+    Friend WithEvents UmvsMonthview As Infragistics.Win.UltraWinSchedule.UltraMonthViewSingle
+    Friend WithEvents UltraCalendarLook2 As Infragistics.Win.UltraWinSchedule.UltraCalendarLook
+    Friend WithEvents uciMonthView As Infragistics.Win.UltraWinSchedule.UltraCalendarInfo
+    Friend WithEvents chkShowProject As System.Windows.Forms.CheckBox
+    Friend WithEvents ugbDetails As Infragistics.Win.Misc.UltraGroupBox
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents btnNext As System.Windows.Forms.Button
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents btnPrev As System.Windows.Forms.Button
+    Friend WithEvents lblMonth As System.Windows.Forms.Label
+    Friend WithEvents PictureBox2 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+End Class

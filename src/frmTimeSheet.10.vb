@@ -1,0 +1,599 @@
+Option Explicit On
+
+Imports Infragistics.Win.UltraWinSchedule
+
+Partial Public Class frmTimeSheet
+    Inherits System.Windows.Forms.Form
+    Implements ITransaction
+
+#Region " Variables "
+
+    ''' <summary>Defines whether the form is opened from timesheet or month view</summary>
+    ''' <remarks></remarks>
+    Friend Enum eLoadType
+        FromTimeSheet = 1
+        FromMonthView = 2
+    End Enum
+
+#End Region
+
+#Region " User defined functions "
+
+    ''' <summary>
+    ''' Builds three empty tables with the same layout: task links, task attachments and FTP files.
+    ''' Each has a local auto-increment key, a database ID, the owning tmdID, file details and an
+    ''' IsDeleted flag.
+    ''' </summary>
+    Private Sub wp_Datatable()
+
+        Try
+            'Task Link
+            odt_TskLink = New DataTable
+            'TskLnkStaticID Pkey
+            ' first column type long (autoincrement)  
+            odt_TskLink.Columns.Add().ColumnName = "TskLnkStaticID"
+            odt_TskLink.Columns("TskLnkStaticID").DataType = GetType(Long)
+            ' Each table is keyed on its local static ID, which starts at 1. A new row therefore
+            ' never gets key 0, even before it has a database ID.
+            odt_TskLink.PrimaryKey = New DataColumn() {odt_TskLink.Columns("TskLnkStaticID")}
+            odt_TskLink.Columns("TskLnkStaticID").AutoIncrement = True
+            odt_TskLink.Columns("TskLnkStaticID").AutoIncrementSeed = 1
+            ' ID
+            odt_TskLink.Columns.Add().ColumnName = "ltmdID"
+            odt_TskLink.Columns("ltmdID").DataType = GetType(Long)
+            ' New rows start with database ID 0 and tmdID 0 until a value is assigned.
+            odt_TskLink.Columns("ltmdID").DefaultValue = 0
+            'tmd ID
+            odt_TskLink.Columns.Add().ColumnName = "tmdID"
+            odt_TskLink.Columns("tmdID").DataType = GetType(Long)
+            odt_TskLink.Columns("tmdID").DefaultValue = 0
+            'File Path
+            odt_TskLink.Columns.Add().ColumnName = "ltmdFilePath"
+            odt_TskLink.Columns("ltmdFilePath").DataType = GetType(String)
+            odt_TskLink.Columns("ltmdFilePath").DefaultValue = ""
+            ' ColumnName File Name
+            odt_TskLink.Columns.Add().ColumnName = "ltmdFileName"
+            odt_TskLink.Columns("ltmdFileName").DataType = GetType(String)
+            odt_TskLink.Columns("ltmdFileName").DefaultValue = ""
+            'File Notes
+            odt_TskLink.Columns.Add().ColumnName = "ltmdNotes"
+            odt_TskLink.Columns("ltmdNotes").DataType = GetType(String)
+            odt_TskLink.Columns("ltmdNotes").DefaultValue = ""
+            'IsDeleted
+            odt_TskLink.Columns.Add().ColumnName = "IsDeleted"
+            odt_TskLink.Columns("IsDeleted").DataType = GetType(Boolean)
+            ' New rows start with IsDeleted False.
+            odt_TskLink.Columns("IsDeleted").DefaultValue = False
+
+            'Task attachment
+            odt_TskAttachment = New DataTable
+            'TskAttStaticID Pkey
+            ' first column type long (autoincrement)  
+            odt_TskAttachment.Columns.Add().ColumnName = "TskAttStaticID"
+            odt_TskAttachment.Columns("TskAttStaticID").DataType = GetType(Long)
+            odt_TskAttachment.PrimaryKey = New DataColumn() {odt_TskAttachment.Columns("TskAttStaticID")}
+            odt_TskAttachment.Columns("TskAttStaticID").AutoIncrement = True
+            odt_TskAttachment.Columns("TskAttStaticID").AutoIncrementSeed = 1
+            ' ID
+            odt_TskAttachment.Columns.Add().ColumnName = "atmdID"
+            odt_TskAttachment.Columns("atmdID").DataType = GetType(Long)
+            odt_TskAttachment.Columns("atmdID").DefaultValue = 0
+            'tmd ID
+            odt_TskAttachment.Columns.Add().ColumnName = "tmdID"
+            odt_TskAttachment.Columns("tmdID").DataType = GetType(Long)
+            odt_TskAttachment.Columns("tmdID").DefaultValue = 0
+            'File Path
+            odt_TskAttachment.Columns.Add().ColumnName = "atmdFilePath"
+            odt_TskAttachment.Columns("atmdFilePath").DataType = GetType(String)
+            odt_TskAttachment.Columns("atmdFilePath").DefaultValue = ""
+            ' ColumnName File Name
+            odt_TskAttachment.Columns.Add().ColumnName = "atmdFileName"
+            odt_TskAttachment.Columns("atmdFileName").DataType = GetType(String)
+            odt_TskAttachment.Columns("atmdFileName").DefaultValue = ""
+            'File Notes
+            odt_TskAttachment.Columns.Add().ColumnName = "atmdNotes"
+            odt_TskAttachment.Columns("atmdNotes").DataType = GetType(String)
+            odt_TskAttachment.Columns("atmdNotes").DefaultValue = ""
+            'Is Deleted
+            odt_TskAttachment.Columns.Add().ColumnName = "IsDeleted"
+            odt_TskAttachment.Columns("IsDeleted").DataType = GetType(Boolean)
+            odt_TskAttachment.Columns("IsDeleted").DefaultValue = False
+
+            'FTP 
+            odt_FTP = New DataTable
+            'TskFtpStaticID Pkey
+            ' first column type long (autoincrement)  
+            odt_FTP.Columns.Add().ColumnName = "TskFtpStaticID"
+            odt_FTP.Columns("TskFtpStaticID").DataType = GetType(Long)
+            odt_FTP.PrimaryKey = New DataColumn() {odt_FTP.Columns("TskFtpStaticID")}
+            odt_FTP.Columns("TskFtpStaticID").AutoIncrement = True
+            odt_FTP.Columns("TskFtpStaticID").AutoIncrementSeed = 1
+            ' ID
+            odt_FTP.Columns.Add().ColumnName = "ftmdID"
+            odt_FTP.Columns("ftmdID").DataType = GetType(Long)
+            odt_FTP.Columns("ftmdID").DefaultValue = 0
+            'tmd ID
+            odt_FTP.Columns.Add().ColumnName = "tmdID"
+            odt_FTP.Columns("tmdID").DataType = GetType(Long)
+            odt_FTP.Columns("tmdID").DefaultValue = 0
+            'File Path
+            odt_FTP.Columns.Add().ColumnName = "ftmdFilePath"
+            odt_FTP.Columns("ftmdFilePath").DataType = GetType(String)
+            odt_FTP.Columns("ftmdFilePath").DefaultValue = ""
+            ' ColumnName File Name
+            odt_FTP.Columns.Add().ColumnName = "ftmdFileName"
+            odt_FTP.Columns("ftmdFileName").DataType = GetType(String)
+            odt_FTP.Columns("ftmdFileName").DefaultValue = ""
+            'File Notes
+            odt_FTP.Columns.Add().ColumnName = "ftmdNotes"
+            odt_FTP.Columns("ftmdNotes").DataType = GetType(String)
+            odt_FTP.Columns("ftmdNotes").DefaultValue = ""
+
+            'File Size
+            odt_FTP.Columns.Add().ColumnName = "ftmdFilesize"
+            ' Unlike the link and attachment tables, the FTP table also records a file size,
+            ' stored as a Double.
+            odt_FTP.Columns("ftmdFilesize").DataType = GetType(Double)
+            odt_FTP.Columns("ftmdFilesize").DefaultValue = 0
+
+            'Is Deleted
+            odt_FTP.Columns.Add().ColumnName = "IsDeleted"
+            odt_FTP.Columns("IsDeleted").DataType = GetType(Boolean)
+            odt_FTP.Columns("IsDeleted").DefaultValue = False
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "TimeTracker")
+        End Try
+
+    End Sub
+
+    ''' <summary>
+    ''' Gets the overtime reason
+    ''' </summary>
+    ''' <remarks></remarks>
+    Private Sub wp_GetOTReason()
+
+        Try
+            Dim ls_sql As String
+            Dim ls_Reason As String
+            ' wl_TmID is a Long, so concatenating it can only add a number to the statement. The
+            ' LEFT JOIN yields a null name when the reason has no UsrChild row, and that hides the
+            ' label.
+            ls_sql = "SELECT usrchild.usrcName FROM OTReasonTimesheet LEFT JOIN UsrChild ON  " & _
+                    "OTReasonTimesheet.ortReason_usrcID = UsrChild.usrcID WHERE tmID = " & _
+                    wl_TmID
+
+            ' IIf evaluates both of its arguments, so GetSingleValue runs the query twice on every
+            ' call.
+            ls_Reason = IIf(IsDBNull(clsDataStore.Access.GetSingleValue(ls_sql)), "", clsDataStore.Access.GetSingleValue(ls_sql))
+
+            ' An empty or null reason hides the label, so a reason left over from a previous day
+            ' is not shown.
+            If ls_Reason <> "" Then
+                lblOvertimeReason.Visible = True
+                lblOvertimeReason.Text = "OT Reason : " & ls_Reason
+            Else
+                lblOvertimeReason.Visible = False
+            End If
+
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "TimeTracker")
+        End Try
+
+    End Sub
+
+    ''' <summary>
+    ''' Gets the reject reason
+    ''' </summary>
+    ''' <remarks></remarks>
+    Private Sub wp_GetRejectReason()
+
+        Dim obj_Cond As New ClsConditionBuilder
+
+        Try
+
+            Dim ls_sql As String
+            Dim ls_Reason As String
+            Dim ls_FromDate As String
+
+            ' The active day is sent in yyyy-MM-dd form to the date conditions below.
+            ls_FromDate = Format(umvmMonth.CalendarInfo.ActiveDay.Date, "yyyy-MM-dd")
+            ' Status 5 is Rejected, matching tsmiQlCheckStatus_Click.
+            ls_sql = "SELECT stmStatusReason FROM SubmitTimesheet  WHERE stmStatus_syscID = " _
+                     + CStr(5) & ""
+            obj_Cond.BaseQuery = ls_sql
+
+            obj_Cond.Add("empID", ClsConditionBuilder.ComparisionOperator.Equals,
+                         ClsConditionBuilder.DataType.NumericType, ObjectForm.gl_EmpID, Nothing, True)
+            ' These two conditions match the submission whose period contains the active day. For
+            ' example, a period from the 1st to the 15th matches an active day of the 10th but not
+            ' the 16th.
+            obj_Cond.Add("stmToDate", ClsConditionBuilder.ComparisionOperator.GreaterThanEquals,
+                         ClsConditionBuilder.DataType.DateType, ls_FromDate, Nothing, True)
+            obj_Cond.Add("stmFromDate", ClsConditionBuilder.ComparisionOperator.LesserThanEquals,
+                         ClsConditionBuilder.DataType.DateType, ls_FromDate, Nothing, True)
+
+            ls_sql = obj_Cond.GetQuery
+
+            ls_Reason = IIf(IsDBNull(clsDataStore.Access.GetSingleValue(ls_sql)), "", clsDataStore.Access.GetSingleValue(ls_sql))
+
+            ' The tooltip is set even when the reason is empty, giving just "Rejected : ".
+            ttTimeSheet.SetToolTip(lblStatusRejected, "Rejected : " & ls_Reason)
+
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "TimeTracker")
+        End Try
+
+    End Sub
+
+    ''' <summary>
+    ''' Deletes the attachment folder of entry wl_TmdID and everything beneath it. The path is
+    ''' DMSPath\TimeTracker_DMS\Task\&lt;wl_TmdID&gt;.
+    ''' </summary>
+    Private Sub wp_DeleteDMS()
+        Try
+
+            Dim ls_DMSPath As String
+            ls_DMSPath = BasCommon.DMSPath
+            ' Directory.Delete throws when the folder is missing, so existence is checked first. A
+            ' missing folder is not an error.
+            If System.IO.Directory.Exists(ls_DMSPath & "\TimeTracker_DMS\Task\" & wl_TmdID) Then
+                System.IO.Directory.Delete(ls_DMSPath & "\TimeTracker_DMS\Task\" & wl_TmdID, True)
+            End If
+
+        Catch ex As Exception
+            ' Errors are passed on to the caller rather than shown here.
+            Throw ex
+        End Try
+    End Sub
+
+    Private Function wf_GetDMSPath() As String
+        Dim ls_DMSPath As String = ""
+        Try
+
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
+        End Try
+        Return ls_DMSPath
+    End Function
+
+#End Region
+
+#Region " Control Events & function "
+
+    Private Sub btnPreMonth_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPreMonth.Click
+        Try
+            ' The previous and next month buttons move the multi-month calendar, and the active
+            ' day moves with it. The add, edit and delete checks read that active day.
+            umvmMonth.PerformAction(Infragistics.Win.UltraWinSchedule.MonthViewMulti.MonthViewMultiAction.PreviousMonthMulti)
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "TimeTracker")
+        End Try
+    End Sub
+
+    Private Sub btnNxtMnth_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNxtMnth.Click
+        Try
+            umvmMonth.PerformAction(Infragistics.Win.UltraWinSchedule.MonthViewMulti.MonthViewMultiAction.NextMonthMulti)
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "TimeTracker")
+        End Try
+    End Sub
+
+    Private Sub tsbAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbAdd.Click
+        Me.Cursor = Cursors.WaitCursor
+
+        Using ofrmTime As New frmTimeDetails
+            Dim ls_Date As String
+
+            Try
+                ls_Date = umvmMonth.CalendarInfo.ActiveDay.Date
+
+                ' The backdate rule applies only when wb_CanEdit is False, and it is checked
+                ' before the status rule, so a backdated day reports the backdate message even if
+                ' its timesheet is also submitted or approved.
+                If ls_Date < wdt_BackDate And wb_CanEdit = False Then
+                    MsgBox("You cannot add backdated entry", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "TimeTracker")
+                    ' Exit Try skips the dialog and the refresh, but the cursor is still reset
+                    ' after End Using.
+                    Exit Try
+                ElseIf wl_StatusID = 4 Or wl_StatusID = 6 Then
+                    MsgBox("Timesheet is already Submitted/Approved, hence cannot be modified", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "TimeTracker")
+                    Exit Try
+                End If
+
+                With ofrmTime
+                    .StaticID = 0
+                    .odt_TimeDetails = odt_DayTable
+                    .o_Dayview = udvDay
+                    .odt_ProSum = odt_ProSummary
+                    .odt_TaskSum = odt_TaskSummary
+                    .o_MonthView = umvmMonth
+                    .wl_EmployeeID = gl_EmpID
+                    .HolidayID = wl_HllID
+                    .ReqLeaveID = wl_ReqLeave
+                    .LeaveID = wl_LvID
+                    .HalfDay = wl_LvType
+                    .OTHrs = wd_OThrs
+                    .ForGotTmsDate = ws_ForogotTmsDate
+                    .ShowDialog()
+                End With
+
+                ' Clear the appointments and the day table before wp_Retrieve reloads them,
+                ' otherwise the reloaded entries would appear twice.
+                udvDay.CalendarInfo.Appointments.Clear()
+                odt_DayTable.Clear()
+                wp_Retrieve()
+                ' wp_GetTmID must run before wp_Appearance and wp_GetOTReason, because the
+                ' overtime reason query filters on wl_TmID.
+                wp_GetTmID()
+                wp_Appearance()
+                wp_GetOTReason()
+                wp_FillRecentTask()
+                wp_AddTableStyles()
+            Catch ex As Exception
+                MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "TimeTracker")
+            End Try
+        End Using
+
+        Me.Cursor = Cursors.Arrow
+
+    End Sub
+    Private Sub tsbEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbEdit.Click
+
+        Me.Cursor = Cursors.WaitCursor
+
+        Using ofrmTime As New frmTimeDetails
+            Dim ls_Date As String
+
+            Try
+
+                ls_Date = umvmMonth.CalendarInfo.ActiveDay.Date
+                If ls_Date < wdt_BackDate And wb_CanEdit = False Then
+                    MsgBox("You cannot edit backdated entry", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "TimeTracker")
+                    Exit Try
+
+                ElseIf wl_StatusID = 4 Or wl_StatusID = 6 Then
+                    MsgBox("Timesheet is already Submitted/Approved, hence cannot be modified", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "TimeTracker")
+                    Exit Try
+
+                ElseIf wl_StaticID = 0 Then
+                    MsgBox("Please select a record to edit", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly)
+                    Exit Try
+                End If
+
+                ' Only the first selected appointment is used. With nothing selected, wl_StaticID
+                ' keeps its earlier value. The loop variable is the OAppointment field, so that
+                ' field still points at the appointment afterwards.
+                For Each OAppointment In udvDay.CalendarInfo.SelectedAppointments.All
+                    ' CLng throws if DataKey is not numeric, and the Catch below reports it.
+                    wl_StaticID = CLng(OAppointment.DataKey)
+                    Exit For
+                Next
+
+                With ofrmTime
+                    ' Add passes 0 here. Edit passes the key of the selected entry, and 0 is the
+                    ' value the guard above treats as no record.
+                    .StaticID = wl_StaticID
+                    .odt_TimeDetails = odt_DayTable
+                    .odt_ProSum = odt_ProSummary
+                    .odt_TaskSum = odt_TaskSummary
+                    .o_Dayview = udvDay
+                    .o_MonthView = umvmMonth
+                    .wl_EmployeeID = gl_EmpID
+                    .HolidayID = wl_HllID
+                    .ReqLeaveID = wl_ReqLeave
+                    .LeaveID = wl_LvID
+                    .HalfDay = wl_LvType
+                    .OTHrs = wd_OThrs
+                    .ForGotTmsDate = ws_ForogotTmsDate
+                    .ShowDialog()
+                End With
+
+                udvDay.CalendarInfo.Appointments.Clear()
+                odt_DayTable.Clear()
+                ' Unlike the add path, wp_GetTmID is not called here, so wl_TmID keeps the value
+                ' it had before the dialog.
+                wp_Retrieve()
+                wp_Appearance()
+                wp_GetOTReason()
+                wp_FillRecentTask()
+                wp_AddTableStyles()
+                ' The day view was rebuilt, so no appointment is selected any more. The
+                ' selection-based edit, delete and attachment commands are switched off until a
+                ' new selection is made.
+                btnEdit.Enabled = False
+                btnDelete.Enabled = False
+                tsmEdit.Enabled = False
+                tsmDelete.Enabled = False
+                tsmOpenAtt.Visible = False
+
+            Catch ex As Exception
+                MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "TimeTracker")
+            End Try
+        End Using
+        Me.Cursor = Cursors.Arrow
+    End Sub
+
+    Private Sub tsbQukLnk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbQukLnk.Click
+
+    End Sub
+
+    Private Sub tsbDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbDelete.Click
+        Me.Cursor = Cursors.WaitCursor
+        Try
+            Dim ls_Date As String
+
+            ls_Date = umvmMonth.CalendarInfo.ActiveDay.Date
+            ' Only the backdate rule is checked here before wp_Delete runs.
+            If ls_Date < wdt_BackDate And wb_CanEdit = False Then
+                MsgBox("You cannot delete backdated entry", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "TimeTracker")
+                Exit Try
+            Else : wp_Delete()
+            End If
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "TimeTracker")
+        End Try
+        Me.Cursor = Cursors.Arrow
+    End Sub
+
+    Private Sub tsmiQlSubmit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiQlSubmit.Click
+
+        Me.Cursor = Cursors.WaitCursor
+
+        Try
+            ' Only one submit form is kept, in ObjectForm. A second request focuses the existing
+            ' form instead of opening another.
+            If IsNothing(ObjectForm.objfrmSubmitTimesheet) Then
+                ObjectForm.objfrmSubmitTimesheet = New frmSubmitTimesheet()
+                ObjectForm.objfrmSubmitTimesheet.MdiParent = BasCommon.ow_Main
+                ' The property is set before Show so it is already in place when the form's Load
+                ' event runs.
+                ObjectForm.objfrmSubmitTimesheet.LoadSubTimesheet = 2
+                ObjectForm.objfrmSubmitTimesheet.Show()
+            Else
+                ObjectForm.objfrmSubmitTimesheet.Focus()
+            End If
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "TimeTracker")
+        End Try
+
+        Me.Cursor = Cursors.Arrow
+
+    End Sub
+
+    Private Sub tsmiQlCheckStatus_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiQlCheckStatus.Click
+        Try
+            ' Any status other than 4, 5 or 6 is reported as pending.
+            If wl_StatusID = 6 Then
+                MsgBox("Approved", MsgBoxStyle.Information, "TimeTracker")
+            ElseIf wl_StatusID = 4 Then
+                MsgBox("Submitted", MsgBoxStyle.Information, "TimeTracker")
+            ElseIf wl_StatusID = 5 Then
+                MsgBox("Rejected", MsgBoxStyle.Information, "TimeTracker")
+            Else
+                MsgBox("Pending for Submission", MsgBoxStyle.Information, "TimeTracker")
+            End If
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "TimeTracker")
+        End Try
+    End Sub
+
+    Private Sub ExpenseDetailToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiQlExpDet.Click
+
+        Me.Cursor = Cursors.WaitCursor
+
+        Try
+            ' Same single-instance pattern as the submit form: the existing expense form is reused
+            ' if present.
+            If IsNothing(ObjectForm.objfrmExpense) Then
+                ObjectForm.objfrmExpense = New frmExpense()
+                ObjectForm.objfrmExpense.MdiParent = BasCommon.ow_Main
+                ObjectForm.objfrmExpense.LoadExpDetail = 4
+                ObjectForm.objfrmExpense.Show()
+            Else
+                ObjectForm.objfrmExpense.Focus()
+            End If
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "TimeTracker")
+        End Try
+
+        Me.Cursor = Cursors.Arrow
+
+    End Sub
+
+    Private Sub tsmiRequestQl_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiRequestQl.Click
+
+        Me.Cursor = Cursors.WaitCursor
+
+        Try
+            ' Same single-instance pattern: the existing leave request form is reused if present.
+            If IsNothing(ObjectForm.objfrmRequestLeave) Then
+                ObjectForm.objfrmRequestLeave = New frmRequestLeave()
+                ObjectForm.objfrmRequestLeave.MdiParent = BasCommon.ow_Main
+                ObjectForm.objfrmRequestLeave.LoadRequestLeave = 3
+                ObjectForm.objfrmRequestLeave.Show()
+            Else
+                ObjectForm.objfrmRequestLeave.Focus()
+            End If
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "TimeTracker")
+        End Try
+
+        Me.Cursor = Cursors.Arrow
+
+    End Sub
+
+    ''' <summary>
+    ''' The hover and leave handlers swap the orange and green arrow images. Each button is returned
+    ''' to green when the mouse leaves.
+    ''' </summary>
+    Private Sub btnPrev_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnPrev.MouseHover
+        Try
+            btnPrev.BackgroundImage = My.Resources.orange_left
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "TimeTracker")
+        End Try
+    End Sub
+
+    Private Sub btnPrev_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnPrev.MouseLeave
+        Try
+            btnPrev.BackgroundImage = My.Resources.green_left
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "TimeTracker")
+        End Try
+    End Sub
+
+    Private Sub btnNext_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnNext.MouseHover
+        Try
+            btnNext.BackgroundImage = My.Resources.orange_right
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "TimeTracker")
+        End Try
+    End Sub
+
+    Private Sub btnNext_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnNext.MouseLeave
+        Try
+            btnNext.BackgroundImage = My.Resources.green_right
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "TimeTracker")
+        End Try
+    End Sub
+
+    Private Sub btnPreMonth_MouseHover(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPreMonth.MouseHover
+        Try
+            btnPreMonth.BackgroundImage = My.Resources.orange_left
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "TimeTracker")
+        End Try
+    End Sub
+
+    Private Sub btnPreMonth_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPreMonth.MouseLeave
+        Try
+            btnPreMonth.BackgroundImage = My.Resources.green_left
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "TimeTracker")
+        End Try
+    End Sub
+
+    Private Sub btnNxtMnth_MouseHover(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNxtMnth.MouseHover
+        Try
+            btnNxtMnth.BackgroundImage = My.Resources.orange_right
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "TimeTracker")
+        End Try
+    End Sub
+
+    Private Sub btnNxtMnth_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNxtMnth.MouseLeave
+        Try
+            btnNxtMnth.BackgroundImage = My.Resources.green_right
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "TimeTracker")
+        End Try
+    End Sub
+
+    Private Sub udvDay_BeforeTimeSlotSelectionChanged(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinSchedule.BeforeTimeSlotSelectionChangedEventArgs) Handles udvDay.BeforeTimeSlotSelectionChanged
+
+    End Sub
+
+#End Region
+
+End Class

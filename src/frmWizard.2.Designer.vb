@@ -1,0 +1,56 @@
+Partial Class frmWizard
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents tcTTWizard As System.Windows.Forms.TabControl
+    Friend WithEvents tpIntroduction As System.Windows.Forms.TabPage
+    Friend WithEvents tpEmployee As System.Windows.Forms.TabPage
+    Friend WithEvents tpReportingManager As System.Windows.Forms.TabPage
+    Friend WithEvents tpProject As System.Windows.Forms.TabPage
+    Friend WithEvents tpTask As System.Windows.Forms.TabPage
+    Friend WithEvents tpExpense As System.Windows.Forms.TabPage
+    Friend WithEvents tpWeeklyOff As System.Windows.Forms.TabPage
+    Friend WithEvents tpLeave As System.Windows.Forms.TabPage
+    Friend WithEvents tpOT As System.Windows.Forms.TabPage
+    Friend WithEvents tpBDEntry As System.Windows.Forms.TabPage
+    Friend WithEvents tpThankyou As System.Windows.Forms.TabPage
+    Friend WithEvents txtEmployee As System.Windows.Forms.TextBox
+    Friend WithEvents cboRM As System.Windows.Forms.ComboBox
+    Friend WithEvents rbNoProject As System.Windows.Forms.RadioButton
+    Friend WithEvents rbProject As System.Windows.Forms.RadioButton
+    Friend WithEvents txtProject As System.Windows.Forms.TextBox
+    Friend WithEvents cboTask As System.Windows.Forms.ComboBox
+    Friend WithEvents lstTask As System.Windows.Forms.ListBox
+    Friend WithEvents txtTask As System.Windows.Forms.TextBox
+    Friend WithEvents btnIntro As System.Windows.Forms.Button
+    Friend WithEvents btnClose As System.Windows.Forms.Button
+    Friend WithEvents btnPreEmp As System.Windows.Forms.Button
+    Friend WithEvents btnCloseEmp As System.Windows.Forms.Button
+    Friend WithEvents btnPreRM As System.Windows.Forms.Button
+    Friend WithEvents btnClosePro As System.Windows.Forms.Button
+    Friend WithEvents btnPreProject As System.Windows.Forms.Button
+    Friend WithEvents btnCloseTsk As System.Windows.Forms.Button
+    Friend WithEvents btnpreTask As System.Windows.Forms.Button
+    Friend WithEvents btnCloseExpenseType As System.Windows.Forms.Button
+    Friend WithEvents lstExpenseType As System.Windows.Forms.ListBox
+    Friend WithEvents txtExpenseType As System.Windows.Forms.TextBox
+    Friend WithEvents chkMonday As System.Windows.Forms.CheckBox
+    Friend WithEvents chkSunday As System.Windows.Forms.CheckBox
+    Friend WithEvents lblFromDate As System.Windows.Forms.Label
+    Friend WithEvents chkSaturday As System.Windows.Forms.CheckBox
+    Friend WithEvents chkFriday As System.Windows.Forms.CheckBox
+    Friend WithEvents chkThursday As System.Windows.Forms.CheckBox
+    Friend WithEvents chkWednesday As System.Windows.Forms.CheckBox
+    Friend WithEvents chkTuesday As System.Windows.Forms.CheckBox
+    Friend WithEvents lblTo As System.Windows.Forms.Label
+    Friend WithEvents dtpFromDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtpToDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents btnPreExpense As System.Windows.Forms.Button
+    Friend WithEvents btnCloseWO As System.Windows.Forms.Button
+    Friend WithEvents btnPreLeave As System.Windows.Forms.Button
+    Friend WithEvents btnCloseOT As System.Windows.Forms.Button
+    Friend WithEvents txtOTReason As System.Windows.Forms.TextBox
+    Friend WithEvents rbCOT As System.Windows.Forms.RadioButton
+    Friend WithEvents rbNNCOT As System.Windows.Forms.RadioButton
+    Friend WithEvents txtOTHours As System.Windows.Forms.TextBox
+    Friend WithEvents txtBDEntry As System.Windows.Forms.TextBox
+End Class

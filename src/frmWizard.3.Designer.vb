@@ -1,0 +1,67 @@
+Partial Class frmWizard
+    Inherits System.Windows.Forms.Form
+    Implements ITransaction
+
+    Friend WithEvents btnPreOT As System.Windows.Forms.Button
+    Friend WithEvents btnCloseBDE As System.Windows.Forms.Button
+    Friend WithEvents lblAllowBDE As System.Windows.Forms.Label
+    Friend WithEvents rbAllow As System.Windows.Forms.RadioButton
+    Friend WithEvents rbDNAllow As System.Windows.Forms.RadioButton
+    Friend WithEvents lblThankYou As System.Windows.Forms.Label
+    Friend WithEvents btnNxtEmployee As System.Windows.Forms.Button
+    Friend WithEvents btnPreWO As System.Windows.Forms.Button
+    Friend WithEvents btnLvClose As System.Windows.Forms.Button
+    Friend WithEvents btnPreBD As System.Windows.Forms.Button
+    Friend WithEvents btnFinish As System.Windows.Forms.Button
+    Friend WithEvents txtLeave As System.Windows.Forms.TextBox
+    Friend WithEvents btnAddItemAll As System.Windows.Forms.Button
+    Friend WithEvents btnAddItem As System.Windows.Forms.Button
+    Friend WithEvents btnAddItemAllExp As System.Windows.Forms.Button
+    Friend WithEvents btnItemAddExp As System.Windows.Forms.Button
+    Friend WithEvents ttWizard As System.Windows.Forms.ToolTip
+    Friend WithEvents btnCloseTnk As System.Windows.Forms.Button
+    Friend WithEvents lblProjectManager As System.Windows.Forms.Label
+    Friend WithEvents cboProjectManager As System.Windows.Forms.ComboBox
+    Friend WithEvents lbltsk As System.Windows.Forms.Label
+    Friend WithEvents ttToolTip As System.Windows.Forms.ToolTip
+    Friend WithEvents lblEmployee As System.Windows.Forms.Label
+    Friend WithEvents lblPro As System.Windows.Forms.Label
+    Friend WithEvents lblTk As System.Windows.Forms.Label
+    Friend WithEvents lblexp As System.Windows.Forms.Label
+    Friend WithEvents lbllv As System.Windows.Forms.Label
+    Friend WithEvents lblOtReason As System.Windows.Forms.Label
+    Friend WithEvents ugbDetails As Infragistics.Win.Misc.UltraGroupBox
+    Friend WithEvents lblOrgange As System.Windows.Forms.Label
+    Friend WithEvents lblemp As System.Windows.Forms.Label
+    Friend WithEvents ugbRM As Infragistics.Win.Misc.UltraGroupBox
+    Friend WithEvents lblRep As System.Windows.Forms.Label
+    Friend WithEvents lblRMM As System.Windows.Forms.Label
+    Friend WithEvents ugbPro As Infragistics.Win.Misc.UltraGroupBox
+    Friend WithEvents lblProjc As System.Windows.Forms.Label
+    Friend WithEvents ugbTask As Infragistics.Win.Misc.UltraGroupBox
+    Friend WithEvents lblt As System.Windows.Forms.Label
+    Friend WithEvents ugbExpense As Infragistics.Win.Misc.UltraGroupBox
+    Friend WithEvents lblex As System.Windows.Forms.Label
+    Friend WithEvents ugbWO As Infragistics.Win.Misc.UltraGroupBox
+    Friend WithEvents lblWee As System.Windows.Forms.Label
+    Friend WithEvents lblOff As System.Windows.Forms.Label
+    Friend WithEvents ugbLeave As Infragistics.Win.Misc.UltraGroupBox
+    Friend WithEvents lbllvTt As System.Windows.Forms.Label
+    Friend WithEvents ugbOT As Infragistics.Win.Misc.UltraGroupBox
+    Friend WithEvents lblHot As System.Windows.Forms.Label
+    Friend WithEvents ugbBDE As Infragistics.Win.Misc.UltraGroupBox
+    Friend WithEvents lblbk As System.Windows.Forms.Label
+    Friend WithEvents lblde As System.Windows.Forms.Label
+    Friend WithEvents btnIntroClose As System.Windows.Forms.Button
+    Friend WithEvents lblProDet As System.Windows.Forms.Label
+    Friend WithEvents lblProD As System.Windows.Forms.Label
+    Friend WithEvents lblTskDet As System.Windows.Forms.Label
+    Friend WithEvents lblExpDet As System.Windows.Forms.Label
+    Friend WithEvents lblLvDetails As System.Windows.Forms.Label
+    Friend WithEvents lblOTOr As System.Windows.Forms.Label
+    Friend WithEvents lblIntro As System.Windows.Forms.Label
+    Friend WithEvents ufteEmp As Infragistics.Win.FormattedLinkLabel.UltraFormattedTextEditor
+    Friend WithEvents ufteRM As Infragistics.Win.FormattedLinkLabel.UltraFormattedTextEditor
+    Friend WithEvents ufteProject As Infragistics.Win.FormattedLinkLabel.UltraFormattedTextEditor
+    Friend WithEvents ufteTask As Infragistics.Win.FormattedLinkLabel.UltraFormattedTextEditor
+End Class
