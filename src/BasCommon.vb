@@ -14,6 +14,7 @@ Module BasCommon
     Public Const clg_DataVersion_Last = 101         ' Last Data Version number
 
     Public Const gcs_ApplicationTitle = "TimeTracker"
+    Public gs_ApplicationName As String = gcs_ApplicationTitle
 
     Public gs_MajorVer As String
     Public gs_MinorVer As String
@@ -377,4 +378,50 @@ Module BasCommon
         End Try
 
     End Function
+
+#Region "Base - Directory and Restore"
+    ''' <summary>
+    ''' Creates the folder and any missing parent folders; an existing folder stays as it is.
+    ''' Errors go to the caller.
+    ''' </summary>
+    Public Sub wp_CreateDirectory(ByVal FilePath As String)
+        IO.Directory.CreateDirectory(FilePath)
+    End Sub
+
+    ''' <summary>
+    ''' Data restore: puts the database files of a backup file (.bup, written by the main window's
+    ''' wp_BackUp from the DB folder) back into the DB folder. The backup is first unpacked into the
+    ''' folder wf_Connection_Temp opens, and only one whose DataVersion is clg_DataVersion is
+    ''' restored. Errors go to the menu handler that called it.
+    ''' </summary>
+    Public Sub wp_Restore()
+        Dim ls_TempFolder As String = "C:\Temp\TimeTracker"
+        Dim odt_Check As New DataTable
+        Dim ofDialog As New OpenFileDialog
+        ofDialog.RestoreDirectory = True
+        ofDialog.InitialDirectory = BackupPath
+        ofDialog.Filter = "Galbetia Bup Files(*.bup)|*.bup"
+        ofDialog.ShowDialog()
+        ' Cancelling the dialog leaves FileName empty, and nothing is restored.
+        If ofDialog.FileName = "" Then Exit Sub
+
+        Dim objZip As New KellermanSoftware.SharpZipWrapper.ZipHelper
+        Try
+            If IO.Directory.Exists(ls_TempFolder) Then IO.Directory.Delete(ls_TempFolder, True)
+            IO.Directory.CreateDirectory(ls_TempFolder)
+            objZip.ExtractFilesFromZip(ofDialog.FileName, ls_TempFolder, "")
+
+            clsDataStore.Access.FillStatement_Temp("SELECT MAX(davID) AS MAXDavID FROM DataVersion", odt_Check)
+            If odt_Check.Rows.Count = 0 OrElse IsDBNull(odt_Check.Rows(0)("MAXDavID")) OrElse odt_Check.Rows(0)("MAXDavID") <> clg_DataVersion Then
+                MsgBox("The backup file does not hold data version " & clg_DataVersion & "." & vbNewLine & "Nothing was restored.", MsgBoxStyle.Critical, gcs_ApplicationTitle)
+                Exit Sub
+            End If
+
+            objZip.ExtractFilesFromZip(ofDialog.FileName, modConnection.wf_ReadINI_DBPath() & "\DB", "")
+            MsgBox("Data restoration successful. ", MsgBoxStyle.Information, "Restoration Successful")
+        Finally
+            If IO.Directory.Exists(ls_TempFolder) Then IO.Directory.Delete(ls_TempFolder, True)
+        End Try
+    End Sub
+#End Region
 End Module

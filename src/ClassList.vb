@@ -38,6 +38,10 @@ Module ObjectForm
 
     Public gl_EmpID As Long
     Public gl_ProfileID As Long
+    ' The profile id the forms' rights checks skip: they all compare gl_ProfileID with -1.
+    Public Enum EnumProfile
+        Administrator = -1
+    End Enum
     Public gs_EmpName As String
     'USED TO CANCEL FORM PROCESS WHILE DIALOGE BOX IS OPEN
     Public gs_Dialog As String

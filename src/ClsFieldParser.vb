@@ -16,6 +16,8 @@ Public Class ClsFieldParser
         yyMMdd
         ddMMMyy
         ddMMMyyyy
+        ' Passed on to FormatDateTime, so it keeps the value of Microsoft.VisualBasic.DateFormat.ShortTime.
+        ShortTime = Microsoft.VisualBasic.DateFormat.ShortTime
     End Enum
 
     Public Enum TimeFormat
@@ -150,7 +152,7 @@ Public Class ClsFieldParser
         End Try
 
     End Function
-    Public Shared Function FormatTimeField(ByVal Fieldname As String, ByVal timeformat As TimeFormat, ByVal seperator As String) As String
+    Public Shared Function FormatTimeField(ByVal Fieldname As String, ByVal timeformat As TimeFormat, Optional ByVal seperator As String = ":") As String
         Dim strFunctionCall As String = Nothing
 
         Try

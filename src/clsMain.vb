@@ -8,11 +8,16 @@ Public Class clsLkey
         [Enterprise] = 4
         Online = 5
         MyEdition = 6
+        My = MyEdition
+        ChannelPartner = 7
     End Enum
     Enum eClientType
         [None] = 1
         Client = 2
         Server = 3
+        Local = 4
+        SMB = 5
+        Enterprise = 6
     End Enum
 
     Enum eAMCType

@@ -13,7 +13,7 @@ Public Class frmAMCExpired
     Dim wl_Wait As Int64 = 3
     Private Sub btnIAgree_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnIAgree.Click
         Try
-            Dim lo_cmd As DataCommand = clsDataStore.Access
+            Dim lo_cmd As DataCommand = New clsDataStore.Access
             Dim ls_Sql As String
             ls_Sql = "SELECT COUNT(tsID) FROM Task"
             Dim lo_TaskCount As Int64 = lo_cmd.GetSingleValue(ls_Sql)

@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class frmLeaveRequest
+Partial Class frmRequestLeave
     Inherits System.Windows.Forms.Form
 
     'Form overrides dispose to clean up the component list.
@@ -38,6 +38,14 @@ Partial Class frmLeaveRequest
         Me.dtpStartDate = New System.Windows.Forms.DateTimePicker
         Me.lblEndDate = New System.Windows.Forms.Label
         Me.lblStartDate = New System.Windows.Forms.Label
+        Me.components = New System.ComponentModel.Container
+        Me.lblLeaveType = New System.Windows.Forms.Label
+        Me.cboLeaveType = New System.Windows.Forms.ComboBox
+        Me.lblNotes = New System.Windows.Forms.Label
+        Me.txtNotes = New System.Windows.Forms.TextBox
+        Me.lblNoOfDays = New System.Windows.Forms.Label
+        Me.lblDays = New System.Windows.Forms.Label
+        Me.epLeave = New System.Windows.Forms.ErrorProvider(Me.components)
         Me.tsLeaveRequest.SuspendLayout()
         CType(Me.grdLeave, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
@@ -173,11 +181,73 @@ Partial Class frmLeaveRequest
         Me.lblStartDate.TabIndex = 28
         Me.lblStartDate.Text = "Start Date"
         '
+        'lblNoOfDays
+        '
+        Me.lblNoOfDays.AutoSize = True
+        Me.lblNoOfDays.Location = New System.Drawing.Point(250, 288)
+        Me.lblNoOfDays.Name = "lblNoOfDays"
+        Me.lblNoOfDays.Size = New System.Drawing.Size(62, 13)
+        Me.lblNoOfDays.TabIndex = 30
+        Me.lblNoOfDays.Text = "No. of Days"
+        '
+        'lblDays
+        '
+        Me.lblDays.AutoSize = True
+        Me.lblDays.Location = New System.Drawing.Point(330, 288)
+        Me.lblDays.Name = "lblDays"
+        Me.lblDays.Size = New System.Drawing.Size(13, 13)
+        Me.lblDays.TabIndex = 31
+        Me.lblDays.Text = "0"
+        '
+        'lblLeaveType
+        '
+        Me.lblLeaveType.AutoSize = True
+        Me.lblLeaveType.Location = New System.Drawing.Point(42, 354)
+        Me.lblLeaveType.Name = "lblLeaveType"
+        Me.lblLeaveType.Size = New System.Drawing.Size(62, 13)
+        Me.lblLeaveType.TabIndex = 32
+        Me.lblLeaveType.Text = "Leave Type"
+        '
+        'cboLeaveType
+        '
+        Me.cboLeaveType.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cboLeaveType.Location = New System.Drawing.Point(126, 350)
+        Me.cboLeaveType.Name = "cboLeaveType"
+        Me.cboLeaveType.Size = New System.Drawing.Size(200, 21)
+        Me.cboLeaveType.TabIndex = 28
+        '
+        'lblNotes
+        '
+        Me.lblNotes.AutoSize = True
+        Me.lblNotes.Location = New System.Drawing.Point(42, 387)
+        Me.lblNotes.Name = "lblNotes"
+        Me.lblNotes.Size = New System.Drawing.Size(35, 13)
+        Me.lblNotes.TabIndex = 33
+        Me.lblNotes.Text = "Notes"
+        '
+        'txtNotes
+        '
+        Me.txtNotes.Location = New System.Drawing.Point(126, 384)
+        Me.txtNotes.MaxLength = 100
+        Me.txtNotes.Name = "txtNotes"
+        Me.txtNotes.Size = New System.Drawing.Size(428, 21)
+        Me.txtNotes.TabIndex = 29
+        '
+        'epLeave
+        '
+        Me.epLeave.ContainerControl = Me
+        '
         'frmLeaveRequest
         '
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.BackColor = System.Drawing.Color.LightSteelBlue
         Me.ClientSize = New System.Drawing.Size(1028, 746)
+        Me.Controls.Add(Me.lblNoOfDays)
+        Me.Controls.Add(Me.lblDays)
+        Me.Controls.Add(Me.lblLeaveType)
+        Me.Controls.Add(Me.cboLeaveType)
+        Me.Controls.Add(Me.lblNotes)
+        Me.Controls.Add(Me.txtNotes)
         Me.Controls.Add(Me.dtpEndDate)
         Me.Controls.Add(Me.dtpStartDate)
         Me.Controls.Add(Me.lblEndDate)
@@ -187,7 +257,7 @@ Partial Class frmLeaveRequest
         Me.Controls.Add(Me.tsLeaveRequest)
         Me.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.ForeColor = System.Drawing.Color.Black
-        Me.Name = "frmLeaveRequest"
+        Me.Name = "frmRequestLeave"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Leave Request"
         Me.WindowState = System.Windows.Forms.FormWindowState.Maximized
@@ -212,4 +282,11 @@ Partial Class frmLeaveRequest
     Friend WithEvents dtpStartDate As System.Windows.Forms.DateTimePicker
     Friend WithEvents lblEndDate As System.Windows.Forms.Label
     Friend WithEvents lblStartDate As System.Windows.Forms.Label
+    Friend WithEvents lblLeaveType As System.Windows.Forms.Label
+    Friend WithEvents cboLeaveType As System.Windows.Forms.ComboBox
+    Friend WithEvents lblNotes As System.Windows.Forms.Label
+    Friend WithEvents txtNotes As System.Windows.Forms.TextBox
+    Friend WithEvents lblNoOfDays As System.Windows.Forms.Label
+    Friend WithEvents lblDays As System.Windows.Forms.Label
+    Friend WithEvents epLeave As System.Windows.Forms.ErrorProvider
 End Class

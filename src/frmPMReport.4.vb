@@ -30,7 +30,7 @@ Partial Public Class frmPMReport
             ' already had.
             If ObjectForm.gl_ProfileID <> ObjectForm.EnumProfile.Administrator Then
                 'Check module export rights
-                Call modLogin.gp_CheckModuleRights(modLogin.ObjectForm.EnumModule.ExportExcelPMReport, wb_Export)
+                Call modLogin.gp_CheckModuleRights(modLogin.eModules.ProjectManager_Report, wb_Export)
 
                 ' The result of the rights check is read from wb_Export, so the call above must
                 ' set it before this test.

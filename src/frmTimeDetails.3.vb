@@ -9,7 +9,6 @@ Partial Public Class frmTimeDetails
 
 #Region "Generated Calender Variables"
 
-    Public Property o_MonthView As UltraMonthViewMulti
 #End Region
 
     Public Sub wp_Add() Implements ITransaction.wp_Add

@@ -7,7 +7,6 @@ Partial Public Class frmTimeDetails
 
 #End Region
 
-    Public WithEvents o_MonthView As Infragistics.Win.UltraWinSchedule.UltraMonthViewMulti
 
     Public Sub wp_Edit() Implements ITransaction.wp_Edit
         Dim ld_OTHrs, ld_NoHrs As Double

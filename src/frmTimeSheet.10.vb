@@ -13,6 +13,7 @@ Partial Public Class frmTimeSheet
     Friend Enum eLoadType
         FromTimeSheet = 1
         FromMonthView = 2
+        fromCalendardoubleClick = 3
     End Enum
 
 #End Region

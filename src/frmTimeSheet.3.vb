@@ -1,4 +1,3 @@
-Imports TimeTracker.ClsFieldParser
 Imports TimeTracker.ClsConditionBuilder
 Imports TimeTracker.clsDataStore
 Partial Public Class frmTimeSheet

@@ -16,7 +16,7 @@ Partial Public Class frmTimeSheet
         Dim odr_HolidayRow As DataRow
         Dim odt_calendar As New DataTable
         Try
-            With clsDataStore.Access
+            With New clsDataStore.Access
                 ' Holidays are reached through the holiday list that Employee links by hlID,
                 ' limited to gl_EmpID.
                 ls_sql = "SELECT hllDate FROM (HolidayList " & _
@@ -47,7 +47,7 @@ Partial Public Class frmTimeSheet
         Dim odr_TimesheetRow As DataRow
         Dim odt_Leave As New DataTable
         Try
-            With clsDataStore.Access
+            With New clsDataStore.Access
                 ls_sql = "SELECT rlID,rlFromDate,rlToDate FROM RequestLeave " & _
                          " WHERE MONTH(rlFromDate) = " & Mnth & _
                          " AND YEAR(rlFromDate) = " & year & _
@@ -89,7 +89,7 @@ Partial Public Class frmTimeSheet
         Dim ls_sql As String
         Dim odr_row As DataRow
         Try
-            With clsDataStore.Access
+            With New clsDataStore.Access
                 ls_sql = "SELECT stmID,stmFromDate,stmToDate " & _
                         " FROM SubmitTimesheet " & _
                         " WHERE MONTH(stmFromDate) = " & Mnth & _

@@ -282,6 +282,7 @@ Partial Public Class frmWizard
 
             'Single user: the login user is the project manager.
             Dim lg_ID As Long
+            Dim strSQL As String
             If lg_Edition = 8 Then
                 lg_ID = 1
             End If

@@ -18,6 +18,11 @@ Module modLogin
         Premium = 5
         Online_Standard = 7
         Lite = 8
+        ' Editions frmLogin names that no data holds: numbers of their own, none of them 8 (Lite).
+        ChannelPartner = 9
+        Evaluation = 10
+        Higher = 11
+        Education = 12
     End Enum
     ''' <summary>
     ''' Values start at 0, so a Long left at its default reads as FreeTrial.
@@ -29,6 +34,9 @@ Module modLogin
         Online = 3
         Buy = 4
         DealerCopy = 5
+        ' Licence types frmLogin names that gp_SetLicenseObject never sets: numbers of their own.
+        RegisteredTrial = 6
+        Subscription = 7
     End Enum
     ''' <summary>
     ''' Each value is the modID key in ProfileRights and the Case number in gp_CheckViewRights.
@@ -105,6 +113,13 @@ Module modLogin
         Rejected = 5
         Approved = 6
         HalfDay = 7
+        ' Other names the forms use for the same sysChild rows.
+        Waiting = 4
+        WaitForApprove = 4
+        Reject = 5
+        RejectlbySupervisor = 5
+        Holiday = 7
+        Hour = 7
     End Enum
     Public Enum eSysParent
         TimeSlot = 1
