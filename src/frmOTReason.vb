@@ -267,7 +267,7 @@ Public Class frmOTReason
 #Region "Combo"   ' Click refresh will refresh the cbo 
     Private Sub wp_FillcboRsn()
         Try
-            Dim ds As DataSet
+            Dim ds As DataTable
             Dim ls_SQL As String
 
             ls_SQL = "SELECT usrcID,usrcName FROM usrChild WHERE usrpID = " & 5

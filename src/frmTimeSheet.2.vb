@@ -4,7 +4,7 @@ Imports ZipHelper
 Imports Infragistics.Win
 Imports Microsoft.Office.Interop
 Imports clsDataStore.DataStore
-Imports clsDataStore.Access
+Imports TimeTracker.clsDataStore.Access
 
 
 Partial Public Class frmTimeSheet

@@ -143,4 +143,24 @@ Partial Public Class frmTimeSheet
         MyBase.Dispose(disposing)
     End Sub
 
+    ''' <summary>
+    ''' Shows in lblTrialCount how many Timesheet days of the free trial's gl_DataLock are used: the
+    ''' same count the add checks stop at while there is no licence type (0). With a licence type the
+    ''' label stays hidden. Called after a day's entries are added or deleted.
+    ''' </summary>
+    Friend Sub wp_TrialCount()
+        Dim ll_Count As Long
+        Try
+            If lg_LicenseType = 0 Then
+                ll_Count = CLng(clsDataStore.Access.GetSingleValue("SELECT COUNT(tmDate) FROM Timesheet"))
+                lblTrialCount.Text = "Trial: " & ll_Count & " of " & gl_DataLock & " days used"
+                lblTrialCount.Visible = True
+            Else
+                lblTrialCount.Visible = False
+            End If
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
+        End Try
+    End Sub
+
 End Class

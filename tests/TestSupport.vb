@@ -1,0 +1,86 @@
+Imports System.IO
+Imports System.Reflection
+
+''' <summary>
+''' Test helpers: a fresh database and INI file for each test, the login the program starts with,
+''' and a catcher that closes the message boxes and dialogs the program opens and keeps their text.
+''' </summary>
+Public Module TestSupport
+    Public ReadOnly Messages As New List(Of String)
+    ''' <summary>What a Yes/No message box is answered.</summary>
+    Public Answer As DialogResult = DialogResult.Yes
+    ''' <summary>Called once for each other form that is open while the catcher runs (a dialog the test fills in).</summary>
+    Public OnForm As Action(Of Form)
+    Private WithEvents wt_Catcher As Timer
+    Private ReadOnly wo_Seen As New List(Of Form)
+
+    ''' <summary>Makes a fresh database from src/DB/TimeTracker.sql and points the program's INI at it.</summary>
+    Public Function NewDatabase() As String
+        Dim ls_Dir As String = Path.Combine(Path.GetTempPath(), "tt_" & Guid.NewGuid.ToString("N"))
+        Directory.CreateDirectory(Path.Combine(ls_Dir, "DB"))
+        Using lo_Cn As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & Path.Combine(ls_Dir, "DB", "TimeTracker.mdb"))
+            lo_Cn.Open()
+            Using lo_Cmd As Mono.Data.Sqlite.SqliteCommand = lo_Cn.CreateCommand()
+                lo_Cmd.CommandText = File.ReadAllText(Path.Combine(Path.GetDirectoryName(GetType(TestSupport).Assembly.Location), "TimeTracker.sql"))
+                lo_Cmd.ExecuteNonQuery()
+            End Using
+        End Using
+        sl_ApplicationPath = ls_Dir
+        sl_INIPath = Path.Combine(ls_Dir, "TimeTracker.ini")
+        INIReadWrite.INIWrite(sl_INIPath, "App", "Path", ls_Dir)
+        Return ls_Dir
+    End Function
+
+    ''' <summary>Logs in through frmLogin as its users do, on a fresh database; returns the login form.</summary>
+    Public Function Login(Optional ByVal user As String = "galbetia", Optional ByVal password As String = "demo") As frmLogin
+        NewDatabase()
+        StartCatcher()
+        Dim lo_Login As New frmLogin
+        lo_Login.Show()
+        lo_Login.txtLogin.Text = user
+        lo_Login.txtPassword.Text = password
+        lo_Login.btnlogin.PerformClick()
+        Pump()
+        Return lo_Login
+    End Function
+
+    Public Sub StartCatcher()
+        Messages.Clear()
+        wo_Seen.Clear()
+        Answer = DialogResult.Yes
+        OnForm = Nothing
+        If wt_Catcher Is Nothing Then wt_Catcher = New Timer With {.Interval = 30}
+        wt_Catcher.Start()
+    End Sub
+
+    ''' <summary>Lets the forms process their pending messages (loads, paints, the catcher's ticks).</summary>
+    Public Sub Pump()
+        For li_I As Integer = 1 To 5
+            Application.DoEvents()
+            Threading.Thread.Sleep(40)
+        Next
+        Application.DoEvents()
+    End Sub
+
+    Private Sub wt_Catcher_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles wt_Catcher.Tick
+        For Each lo_Form As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If lo_Form.GetType().Name = "MessageBoxForm" Then
+                Dim lo_Flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
+                Messages.Add(CStr(lo_Form.GetType().GetField("msgbox_text", lo_Flags).GetValue(lo_Form)))
+                Select Case CType(lo_Form.GetType().GetField("msgbox_buttons", lo_Flags).GetValue(lo_Form), MessageBoxButtons)
+                    Case MessageBoxButtons.YesNo, MessageBoxButtons.YesNoCancel : lo_Form.DialogResult = Answer
+                    Case MessageBoxButtons.RetryCancel : lo_Form.DialogResult = DialogResult.Cancel
+                    Case Else : lo_Form.DialogResult = DialogResult.OK
+                End Select
+            ElseIf OnForm IsNot Nothing AndAlso lo_Form.Modal AndAlso Not wo_Seen.Contains(lo_Form) Then
+                wo_Seen.Add(lo_Form)
+                OnForm(lo_Form)
+            End If
+        Next
+    End Sub
+
+    ''' <summary>Text of every message shown so far, one per line.</summary>
+    Public Function AllMessages() As String
+        Return String.Join(vbCrLf, Messages)
+    End Function
+End Module
