@@ -71,9 +71,9 @@ Public Class ClsFieldParser
         Try
             ' Only editions 1 to 6 are handled in this overload, so 7 and 8 return Nothing.
             Select Case lg_Edition
-                Case 1 To 6
+                Case 1 To 8
                     Select Case lg_Edition
-                        Case 1, 2, 4, 6
+                        Case 1, 2, 4, 6, 8
                             strFunctionCall = "IIf(isnull(" & Fieldname & ") = True," & TrueCond & "," & Fieldname & ")"
                         Case 3
                             strFunctionCall = "ISNULL(" & Fieldname & "," & TrueCond & ")"
@@ -89,9 +89,9 @@ Public Class ClsFieldParser
 
         Try
             Select Case lg_Edition
-                Case 1 To 6
+                Case 1 To 8
                     Select Case lg_Edition
-                        Case 1, 2, 4, 6
+                        Case 1, 2, 4, 6, 8
                             If TrueCond = 0 Then TrueCond = False Else TrueCond = True
                             ' A Boolean concatenates as True or False, which the Access-style
                             ' dialect reads as keywords.
@@ -245,9 +245,9 @@ Public Class ClsFieldParser
 
         Try
             Select Case lg_Edition
-                Case 1 To 7
+                Case 1 To 8
                     Select Case lg_Edition
-                        Case 1, 2, 4, 6
+                        Case 1, 2, 4, 6, 8
                             ' Access-style codes use 'n' for minutes because 'm' already means
                             ' month. Both dialects return dateField2 minus dateField1, counted in
                             ' interval boundaries crossed. For example, day with "dtIn" and
@@ -370,9 +370,9 @@ Public Class ClsFieldParser
 
         Try
             Select Case lg_Edition
-                Case 1 To 7
+                Case 1 To 8
                     Select Case lg_Edition
-                        Case 1, 2, 4, 6
+                        Case 1, 2, 4, 6, 8
                             ' Cdbl ignores precision and scale, which only the SQL Server cast
                             ' uses.
                             strFunctionCall = "Cdbl(" & Fieldname & ")"

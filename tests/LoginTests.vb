@@ -16,3 +16,14 @@ Public Class LoginTests
         Assert.True(lo_Login.Visible)
     End Sub
 End Class
+
+Public Class MainWindowTests
+    <Fact>
+    Public Sub ContinueOpensTheMainWindowAndItsMenusOpenScreens()
+        Dim lo_Main As Form = OpenMain()
+        Assert.IsType(Of frmMainEnterprise)(lo_Main)
+        Assert.True(lo_Main.Visible, AllMessages())
+        Dim lo_Form As Form = ClickMenu("tsmiMyProfile")
+        Assert.IsType(Of frmMyProfile)(lo_Form)
+    End Sub
+End Class

@@ -44,6 +44,50 @@ Public Module TestSupport
         Return lo_Login
     End Function
 
+    ''' <summary>
+    ''' Logs in on a fresh database holding one project of the seed employee (so the setup wizard is not
+    ''' shown), clicks Continue on the expired splash and returns the main window.
+    ''' </summary>
+    Public Function OpenMain() As Form
+        Login()
+        clsDataStore.Access.InsertStatement("INSERT INTO Project (PMName, empID, PMStartDate, PMIsActive) VALUES (?, ?, ?, ?)",
+                                            New Object() {"Test project", gl_EmpID, Date.Today, True})
+        Application.OpenForms.OfType(Of frmliteexpiredSplash).Single().btncontinue.PerformClick()
+        Pump()
+        Return ow_Main
+    End Function
+
+    ''' <summary>Clicks the menu item of that name in the main window's menus, as a user does; returns the form it opened.</summary>
+    Public Function ClickMenu(ByVal name As String) As Form
+        Dim lo_Before As List(Of Form) = Application.OpenForms.Cast(Of Form).ToList()
+        Dim lo_Item As ToolStripItem = FindItem(ow_Main.Controls, name)
+        Assert.True(lo_Item IsNot Nothing, "no menu item " & name)
+        lo_Item.PerformClick()
+        Pump()
+        Return Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) Not lo_Before.Contains(f))
+    End Function
+
+    Private Function FindItem(ByVal controls As Control.ControlCollection, ByVal name As String) As ToolStripItem
+        For Each lo_Control As Control In controls
+            Dim lo_Found As ToolStripItem = Nothing
+            If TypeOf lo_Control Is ToolStrip Then lo_Found = FindItem(CType(lo_Control, ToolStrip).Items, name)
+            If lo_Found Is Nothing Then lo_Found = FindItem(lo_Control.Controls, name)
+            If lo_Found IsNot Nothing Then Return lo_Found
+        Next
+        Return Nothing
+    End Function
+
+    Private Function FindItem(ByVal items As ToolStripItemCollection, ByVal name As String) As ToolStripItem
+        For Each lo_Item As ToolStripItem In items
+            If lo_Item.Name = name Then Return lo_Item
+            If TypeOf lo_Item Is ToolStripDropDownItem Then
+                Dim lo_Found As ToolStripItem = FindItem(CType(lo_Item, ToolStripDropDownItem).DropDownItems, name)
+                If lo_Found IsNot Nothing Then Return lo_Found
+            End If
+        Next
+        Return Nothing
+    End Function
+
     Public Sub StartCatcher()
         Messages.Clear()
         wo_Seen.Clear()

@@ -168,7 +168,7 @@ Namespace Global.System.Data.OleDb
         Public Shared Sub RegisterFunctions()
             If wb_Registered Then Return
             For Each lo_Type As Type In New Type() {GetType(JetFormat), GetType(JetDateAdd), GetType(JetDateDiff), GetType(JetDatePart),
-                                                    GetType(JetMonth), GetType(JetYear), GetType(JetDate), GetType(JetIsNull)}
+                                                    GetType(JetMonth), GetType(JetYear), GetType(JetDate), GetType(JetIsNull), GetType(JetCDbl)}
                 SqliteFunction.RegisterFunction(lo_Type)
             Next
             wb_Registered = True
@@ -322,6 +322,14 @@ Namespace Global.System.Data.OleDb
         Inherits SqliteFunction
         Public Overrides Function Invoke(ByVal args() As Object) As Object
             Return If(IsDBNull(args(0)), 1L, 0L)
+        End Function
+    End Class
+
+    <SqliteFunction(Name:="CDbl", Arguments:=1, FuncType:=FunctionType.Scalar)>
+    Friend Class JetCDbl
+        Inherits SqliteFunction
+        Public Overrides Function Invoke(ByVal args() As Object) As Object
+            Return If(IsDBNull(args(0)), DBNull.Value, CObj(CDbl(args(0))))
         End Function
     End Class
 #End Region
