@@ -113,7 +113,7 @@ Public Enum eLicense_Type
 End Enum
 
 Public Enum eLogin
-    Trial = eLicenseType.Trial
+    Trial = eLicenseType.FreeTrial
 End Enum
 
 ' frmAMCExpired compares lg_LicenseType with it; gp_SetLicenseObject never sets this value.

@@ -50,7 +50,8 @@ Namespace Global.System.Data.OleDb
         Friend ReadOnly Sqlite As SqliteTransaction
 
         Friend Sub New(ByVal connection As OleDbConnection)
-            Sqlite = connection.Sqlite.BeginTransaction()
+            ' Deferred, as Jet: nothing is locked until the transaction first writes.
+            Sqlite = connection.Sqlite.BeginTransaction(True)
         End Sub
 
         Public Sub Commit()
