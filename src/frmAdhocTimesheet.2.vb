@@ -213,6 +213,7 @@ Partial Public Class frmAdhocTimesheet
             lday_newActiveDay = Me.umvmMonth.CalendarInfo.GetDay(ld_SQLDate, True)
             ' change the Active day
             Me.umvmMonth.CalendarInfo.ActiveDay = lday_newActiveDay
+            wi_Month = lday_newActiveDay.Date.Month : wl_Year = lday_newActiveDay.Date.Year : wl_Count = Date.DaysInMonth(wl_Year, wi_Month)
             Me.umvmMonth.CalendarLook.ActiveDayAppearance.BackColor = Color.Wheat
 
             Call wp_CheckRightsOnLoad() ' check rights on load

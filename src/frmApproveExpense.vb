@@ -455,6 +455,8 @@ Public Class frmApproveExpense
             odt_Approve.Columns.Add.ColumnName = "seLastRejectReason"
             odt_Approve.Columns("seLastRejectReason").DataType = GetType(System.String)
             odt_Approve.Columns("seLastRejectReason").DefaultValue = ""
+            ' The query's last column, hidden as column 13, is in the grid even when no row comes.
+            odt_Approve.Columns.Add.ColumnName = "empReportingMngr_empID"
 
             wp_FillGrdApp()
         Catch ex As Exception

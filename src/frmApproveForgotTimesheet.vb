@@ -37,7 +37,7 @@ Public Class frmApproveForgotTimesheet
                     Exit For
                 End If
                 If dtrow("Reject") = True Then
-                    If dtrow("ftrStatusReason") = "" Then
+                    If IsDBNull(dtrow("ftrStatusReason")) OrElse dtrow("ftrStatusReason") = "" Then
                         wf_Isvalid = False
                         epFrgtTms.SetError(grdAppFrgtTms, "Please give the reject reason to the timesheet")
                     Else

@@ -89,7 +89,7 @@ Public Class frmApproveTimesheet
                 ' A missing reason on a rejected row blocks the save but does not stop the loop.
                 ' The error text is cleared only when a rejected row has a reason.
                 If dr("Reject") = True Then
-                    If dr("stmStatusReason") = "" Then
+                    If IsDBNull(dr("stmStatusReason")) OrElse dr("stmStatusReason") = "" Then
                         lb_Valid = False
                         epAppTimesheet.SetError(grdApp, "Please give the reject reason to the timesheet")
                     Else
@@ -679,6 +679,8 @@ Public Class frmApproveTimesheet
             odt_Approve.Columns.Add().ColumnName = "stmNotes"
             odt_Approve.Columns("stmNotes").DataType = Type.GetType("System.String")
             odt_Approve.Columns("stmNotes").DefaultValue = ""
+            ' wp_Fill's query adds this column too; made here so the grid, bound before the fill, shows it as column 19.
+            odt_Approve.Columns.Add("empReportingMngr_empID", GetType(Long))
 
             wp_FillGrdApp()
 

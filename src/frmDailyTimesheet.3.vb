@@ -301,7 +301,7 @@ Partial Public Class frmDailyTimesheet
         ' This is outside the Try, so the cursor is restored even after an error has been shown.
         Me.Cursor = Cursors.Arrow
     End Sub
-    Private Sub btnView_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnView_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnView.Click
         Try
             If Me.grdLink.Rows.Count > 0 Then
                 wp_ViewLinkFile()
@@ -310,7 +310,7 @@ Partial Public Class frmDailyTimesheet
             MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
         End Try
     End Sub
-    Private Sub btnViewAtt_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnViewAtt_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnViewAtt.Click
         Me.Cursor = Cursors.WaitCursor
         Try
             If Me.grdAttachment.RowCount > 0 Then

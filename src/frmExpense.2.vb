@@ -205,7 +205,7 @@ Partial Public Class frmExpense
                     '----------------------------------------------------------------------------------------------------------
                     '//Uploading a File to ftp server
                     '----------------------------------------------------------------------------------------------------------
-                    wp_Upload_File_On_FTP(ls_ModID)
+                    wp_Upload_File_On_FTP(ldr_FTP("fexFilePath"))
                 End If
             Next
 

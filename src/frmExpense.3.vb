@@ -195,7 +195,7 @@ Partial Public Class frmExpense
                                   & "" & ldr_data3("fexFilesize") & ")"
 
                         Tran.InsertStatement(ws_SQL)
-                        wp_Upload_File_On_FTP(ws_Ftp_name)
+                        wp_Upload_File_On_FTP(ldr_data3("fexFilePath"))
 
                     End If
                 End If

@@ -346,7 +346,9 @@ Partial Public Class frmExpense
                 ls_FTPServerInputPath = ls_FtpURL + "/TimeTracker_DMS/Expense/" + CStr(wl_ExpID)
                 ' wl_ExpID names the server folder, so it must hold the expense's ID before this
                 ' is called. Example: ID 12 gives <FTPURL>/TimeTracker_DMS/Expense/12.
-                If wf_CheckDirectoryOnFTP(ls_FTPServerInputPath) = False Then
+                ' The folder is looked for by listing it (a print-working-directory request does
+                ' not enter it, so it never reports the folder missing).
+                If wf_CheckDirectoryOnFTPDel(ls_FTPServerInputPath + "/") = False Then
                     'create directory
                     clientRequest = CType(WebRequest.Create(ls_FTPServerInputPath), System.Net.FtpWebRequest)
                     clientRequest.Method = System.Net.WebRequestMethods.Ftp.MakeDirectory

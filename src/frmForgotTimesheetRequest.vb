@@ -6,6 +6,7 @@ Imports System.Data.OleDb
 ''' manager; frmApproveForgotTimesheet sets it to Approved (6) or Rejected (5) with a reason. The
 ''' grid lists the user's own requests; one can be changed or deleted until it is approved, and a
 ''' changed request goes back as Submitted.
+''' ftrModifiedDate stays empty: the timesheet screen stamps it when the forgotten day is entered.
 ''' </summary>
 Public Class frmForgotTimesheetRequest
     Implements ITransaction
@@ -45,9 +46,9 @@ Public Class frmForgotTimesheetRequest
     Private Sub wp_Add() Implements ITransaction.wp_Add
         Try
             Dim lo_Mngr As Object = wf_GetValue("SELECT empReportingMngr_empID FROM Employee WHERE empID = ?", gl_EmpID)
-            wp_Execute("INSERT INTO ForgotTimesheetRequest(empID,ftrDate,ftrTimesheetDate,ftrModifiedDate,ftrReportingMngr_empID,ftrReason,ftrStatus_syscID)" & _
-                       " VALUES(?,?,?,?,?,?,?)", _
-                       gl_EmpID, Today, dtpTimesheetDate.Value.Date, Today, _
+            wp_Execute("INSERT INTO ForgotTimesheetRequest(empID,ftrDate,ftrTimesheetDate,ftrReportingMngr_empID,ftrReason,ftrStatus_syscID)" & _
+                       " VALUES(?,?,?,?,?,?)", _
+                       gl_EmpID, Today, dtpTimesheetDate.Value.Date, _
                        lo_Mngr, Trim(txtReason.Text), CLng(eSysChild.Submitted))
             MsgBox("Record Saved!", MsgBoxStyle.Information, "TimeTracker")
         Catch ex As Exception
@@ -78,8 +79,8 @@ Public Class frmForgotTimesheetRequest
 
     Private Sub wp_Edit() Implements ITransaction.wp_Edit
         Try
-            wp_Execute("UPDATE ForgotTimesheetRequest SET ftrTimesheetDate = ?, ftrModifiedDate = ?, ftrReason = ?, ftrStatus_syscID = ? WHERE ftrID = ?", _
-                       dtpTimesheetDate.Value.Date, Today, Trim(txtReason.Text), _
+            wp_Execute("UPDATE ForgotTimesheetRequest SET ftrTimesheetDate = ?, ftrReason = ?, ftrStatus_syscID = ? WHERE ftrID = ?", _
+                       dtpTimesheetDate.Value.Date, Trim(txtReason.Text), _
                        CLng(eSysChild.Submitted), wl_FtrID)
             MsgBox("Record Saved!", MsgBoxStyle.Information, "TimeTracker")
         Catch ex As Exception

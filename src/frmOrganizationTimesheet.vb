@@ -231,6 +231,7 @@ Partial Public Class frmOrganizationTimesheet
             ' created it yet, so the start date can always become active.
             Dim day As Infragistics.Win.UltraWinSchedule.Day = umvmMonth.CalendarInfo.GetDay(ldt_SQLDATE, True)
             umvmMonth.CalendarInfo.ActiveDay = day
+            wi_Month = day.Date.Month : wl_Year = day.Date.Year : wl_Count = Date.DaysInMonth(wl_Year, wi_Month)
 
             Me.umvmMonth.CalendarLook.ActiveDayAppearance.BackColor = Color.Wheat
 

@@ -240,6 +240,7 @@ Partial Public Class frmPMTimesheetDetails
             Dim ld_SelectDate As DateTime = ObjectForm.gdt_SQLDate
             Dim lo_day As Day = umvmMonth.CalendarInfo.GetDay(ld_SelectDate, True)
             umvmMonth.CalendarInfo.ActiveDay = lo_day
+            wi_Month = lo_day.Date.Month : wl_Year = lo_day.Date.Year : wl_Count = Date.DaysInMonth(wl_Year, wi_Month)
 
             umvmMonth.CalendarLook.ActiveDayAppearance.BackColor = Color.Wheat
 

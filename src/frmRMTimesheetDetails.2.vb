@@ -193,6 +193,7 @@ Partial Public Class frmRMTimesheetDetails
             Dim dt As Date = ObjectForm.gdt_SQLDate
             Dim ACDate As Infragistics.Win.UltraWinSchedule.Day = umvmMonth.CalendarInfo.GetDay(dt, True)
             umvmMonth.CalendarInfo.ActiveDay = ACDate
+            wi_Month = ACDate.Date.Month : wl_Year = ACDate.Date.Year : wl_Count = Date.DaysInMonth(wl_Year, wi_Month)
 
             umvmMonth.CalendarLook.ActiveDayAppearance.BackColor = Color.Wheat
             wp_CheckRightsOnLoad()

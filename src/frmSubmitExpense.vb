@@ -76,9 +76,8 @@ Public Class frmSubmitExpense
                     MsgBox("Expense already submitted from " & ws_FromDate & " To " & ws_ToDate, MsgBoxStyle.Critical, "TimeTracker")
                     wf_Isvalid = False
                 End If
-                ' This compares full DateTime values, time of day included, while the overlap
-                ' query uses only the date part.
-                If dtpFromDate.Value > dtpToDate.Value Then
+                ' Only the date part is compared, as in the overlap query.
+                If dtpFromDate.Value.Date > dtpToDate.Value.Date Then
                     wf_Isvalid = False
                     ' The error icon goes on the From picker but focus moves to the To picker.
                     epSubExpense.SetError(dtpFromDate, "From date cannot be greater than To date")

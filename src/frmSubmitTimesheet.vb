@@ -17,8 +17,8 @@ Public Class frmSubmitTimesheet
     Private ws_StatusReason As String
     Private wl_NoofDays As Long
     ''' <summary>
-    ''' A single form-level transaction shared by wp_Add, wp_AddExpense and wp_EditExpense, so their
-    ''' writes commit or roll back together.
+    ''' A single form-level transaction shared by wp_Add, wp_Edit, wp_AddExpense and wp_EditExpense, so
+    ''' their writes commit or roll back together.
     ''' </summary>
     Private OAccessTrans As New clsDataStore.Access.Transaction
 
@@ -322,6 +322,8 @@ Public Class frmSubmitTimesheet
             ls_Query = "SELECT hllID,hllDate FROM HolidayList "
             lo_HoliListCond.BaseQuery = ls_Query
             lo_HoliListCond.Add("hllDate", ClsConditionBuilder.ComparisionOperator.Between, ClsConditionBuilder.DataType.DateType, dtpFromDate.Value, dtpToDate.Value, True)
+            ll_HLID = Val(clsDataStore.Access.GetSingleValue("SELECT hlID FROM Employee WHERE empID = ?", New Object() {gl_EmpID}) & "")
+            lo_HoliListCond.Add("hlID", ClsConditionBuilder.ComparisionOperator.Equals, ClsConditionBuilder.DataType.NumericType, ll_HLID, Nothing, True)
 
 
             ls_Query = lo_HoliListCond.GetQuery
@@ -417,9 +419,9 @@ Public Class frmSubmitTimesheet
 
             ls_Query = "SELECT " & ClsFieldParser.datediffformat(ClsFieldParser.DateInterval.day, "rlFromDate", "rlToDate") & " FROM RequestLeave WHERE rlID = " & wl_RLID
             wl_NoofDays = OAccessTrans.GetSingleValue(ls_Query)
-            ' A zero span commits here and leaves before the leave step and before the "Record
-            ' Saved!" message.
-            If wl_NoofDays = 0 Then
+            ' With no approved leave in the range the save commits here, before the leave step
+            ' and the "Record Saved!" message. A one-day leave (span 0) goes on to the leave step.
+            If wl_RLID = 0 Then
                 OAccessTrans.CommitTransaction()
                 Exit Sub
             End If
@@ -559,7 +561,6 @@ Public Class frmSubmitTimesheet
         Dim ls_sysID As String
         Dim ls_SubDate, ls_fromdate, ls_todate, ll_Days_Not_In_Holiday, ls_Name, ls_Notes, ls_Query, ls_RjRsn As String
         Dim ls_Table_row As DataRow
-        Dim OAccessTrans As New clsDataStore.Access.Transaction
 
         Dim ll_TmDaysTable As DataTable
         Dim ll_TmDaysCondition As New ClsConditionBuilder
@@ -604,6 +605,8 @@ Public Class frmSubmitTimesheet
             ls_Query = "SELECT hllID,hllDate FROM HolidayList "
             ll_HoliListCondition.BaseQuery = ls_Query
             ll_HoliListCondition.Add("hllDate", ClsConditionBuilder.ComparisionOperator.Between, ClsConditionBuilder.DataType.DateType, dtpFromDate.Value, dtpToDate.Value, True)
+            ll_HLID = Val(clsDataStore.Access.GetSingleValue("SELECT hlID FROM Employee WHERE empID = ?", New Object() {gl_EmpID}) & "")
+            ll_HoliListCondition.Add("hlID", ClsConditionBuilder.ComparisionOperator.Equals, ClsConditionBuilder.DataType.NumericType, ll_HLID, Nothing, True)
 
 
             ls_Query = ll_HoliListCondition.GetQuery
@@ -675,9 +678,9 @@ Public Class frmSubmitTimesheet
 
             ls_Query = "SELECT " & ClsFieldParser.datediffformat(ClsFieldParser.DateInterval.day, "rlFromDate", "rlToDate") & " FROM RequestLeave WHERE rlID = " & wl_RLID
             wl_NoofDays = OAccessTrans.GetSingleValue(ls_Query)
-            ' As in wp_Add, a zero span commits here and skips the leave step and the success
-            ' message.
-            If wl_NoofDays = 0 Then
+            ' As in wp_Add, no approved leave commits here and skips the leave step and the
+            ' success message.
+            If wl_RLID = 0 Then
                 OAccessTrans.CommitTransaction()
                 Exit Sub
             Else
@@ -1190,6 +1193,7 @@ Public Class frmSubmitTimesheet
 
             lo_selectCondition.BaseQuery = ls_Query
             lo_selectCondition.Add("expDate", ClsConditionBuilder.ComparisionOperator.Between, ClsConditionBuilder.DataType.DateType, dtpFromDate.Value.Date, dtpToDate.Value.Date, True)
+            lo_selectCondition.Add("empID", ClsConditionBuilder.ComparisionOperator.Equals, ClsConditionBuilder.DataType.NumericType, gl_EmpID, Nothing, True)
 
             ls_Query = lo_selectCondition.GetQuery
             clsDataStore.Access.FillStatement(ls_Query, ldt_ExpList)
@@ -1207,6 +1211,7 @@ Public Class frmSubmitTimesheet
 
                 lo_selectCondition.BaseQuery = ls_Query
                 lo_selectCondition.Add("expDate", ClsConditionBuilder.ComparisionOperator.Equals, ClsConditionBuilder.DataType.DateType, ldr_Day.Item("expDate"), Nothing, True)
+                lo_selectCondition.Add("empID", ClsConditionBuilder.ComparisionOperator.Equals, ClsConditionBuilder.DataType.NumericType, gl_EmpID, Nothing, True)
 
                 ls_Query = lo_selectCondition.GetQuery
                 OAccessTrans.UpdateStatement(ls_Query)
@@ -1238,6 +1243,7 @@ Public Class frmSubmitTimesheet
 
             lo_selectCondition.BaseQuery = ls_Query
             lo_selectCondition.Add("expDate", ClsConditionBuilder.ComparisionOperator.Between, ClsConditionBuilder.DataType.DateType, dtpFromDate.Value, dtpToDate.Value, True)
+            lo_selectCondition.Add("empID", ClsConditionBuilder.ComparisionOperator.Equals, ClsConditionBuilder.DataType.NumericType, gl_EmpID, Nothing, True)
 
             ls_Query = lo_selectCondition.GetQuery
             clsDataStore.Access.FillStatement(ls_Query, ldt_ExpList)
@@ -1259,6 +1265,7 @@ Public Class frmSubmitTimesheet
 
                 lo_selectCondition.BaseQuery = ls_Query
                 lo_selectCondition.Add("expDate", ClsConditionBuilder.ComparisionOperator.Equals, ClsConditionBuilder.DataType.DateType, ldr_Day.Item("expDate"), Nothing, True)
+                lo_selectCondition.Add("empID", ClsConditionBuilder.ComparisionOperator.Equals, ClsConditionBuilder.DataType.NumericType, gl_EmpID, Nothing, True)
 
                 ls_Query = lo_selectCondition.GetQuery
                 OAccessTrans.UpdateStatement(ls_Query)

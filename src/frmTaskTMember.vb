@@ -224,7 +224,7 @@ Public Class frmTaskTMember
 
                 If IsNothing(objfrmEmployee) Then
                     objfrmEmployee = New frmEmployee
-                    objfrmEmployee.MdiParent = My.Forms.frmMain
+                    objfrmEmployee.MdiParent = ow_Main
                     objfrmEmployee.Show()
                 Else
                     objfrmEmployee.Focus()

@@ -279,7 +279,7 @@ Partial Public Class frmTimeSheet
         End Try
     End Sub
 
-    Private Sub tsbAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbAdd.Click
+    Private Sub tsbAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbAdd.Click, btnAdd.Click, tsmAdd.Click
         Me.Cursor = Cursors.WaitCursor
 
         Using ofrmTime As New frmTimeDetails
@@ -338,7 +338,7 @@ Partial Public Class frmTimeSheet
         Me.Cursor = Cursors.Arrow
 
     End Sub
-    Private Sub tsbEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbEdit.Click
+    Private Sub tsbEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbEdit.Click, btnEdit.Click, tsmEdit.Click
 
         Me.Cursor = Cursors.WaitCursor
 
@@ -418,7 +418,7 @@ Partial Public Class frmTimeSheet
 
     End Sub
 
-    Private Sub tsbDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbDelete.Click
+    Private Sub tsbDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbDelete.Click, btnDelete.Click, tsmDelete.Click
         Me.Cursor = Cursors.WaitCursor
         Try
             Dim ls_Date As String
@@ -436,7 +436,7 @@ Partial Public Class frmTimeSheet
         Me.Cursor = Cursors.Arrow
     End Sub
 
-    Private Sub tsmiQlSubmit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiQlSubmit.Click
+    Private Sub tsmiQlSubmit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiQlSubmit.Click, tsmiSubmit.Click
 
         Me.Cursor = Cursors.WaitCursor
 
@@ -461,7 +461,7 @@ Partial Public Class frmTimeSheet
 
     End Sub
 
-    Private Sub tsmiQlCheckStatus_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiQlCheckStatus.Click
+    Private Sub tsmiQlCheckStatus_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiQlCheckStatus.Click, tsmiChekcStatus.Click
         Try
             ' Any status other than 4, 5 or 6 is reported as pending.
             If wl_StatusID = 6 Then
@@ -478,7 +478,7 @@ Partial Public Class frmTimeSheet
         End Try
     End Sub
 
-    Private Sub ExpenseDetailToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiQlExpDet.Click
+    Private Sub ExpenseDetailToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiQlExpDet.Click, tsmiExpenseDetail.Click, lblimgExpense.Click
 
         Me.Cursor = Cursors.WaitCursor
 
@@ -501,7 +501,7 @@ Partial Public Class frmTimeSheet
 
     End Sub
 
-    Private Sub tsmiRequestQl_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiRequestQl.Click
+    Private Sub tsmiRequestQl_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiRequestQl.Click, tsmiRequest.Click, lblLeave.Click
 
         Me.Cursor = Cursors.WaitCursor
 
@@ -593,6 +593,315 @@ Partial Public Class frmTimeSheet
 
     Private Sub udvDay_BeforeTimeSlotSelectionChanged(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinSchedule.BeforeTimeSlotSelectionChangedEventArgs) Handles udvDay.BeforeTimeSlotSelectionChanged
 
+    End Sub
+
+    ''' <summary>
+    ''' Opens the screen on today, or on the day picked in the month view, and shows that day: its
+    ''' entries, notes, attachments, status, leave and holiday, and the month's marks. The back-date
+    ''' limit is the employee's empBackdtEntryDays before today (none while it is not set).
+    ''' </summary>
+    Private Sub frmTimeSheet_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Me.Cursor = Cursors.WaitCursor
+        Try
+            Dim lo_Days As Object = clsDataStore.Access.GetSingleValue("SELECT empBackdtEntryDays FROM Employee WHERE empID = ?", New Object() {gl_EmpID})
+            If lo_Days IsNot Nothing AndAlso Not IsDBNull(lo_Days) Then wdt_BackDate = Today.AddDays(-CLng(lo_Days))
+            Dim ld_Day As Date = Today
+            If _LoadForm = eLoadType.FromMonthView Then
+                With objfrmMonthview.UmvsMonthview.CalendarInfo
+                    ld_Day = If(.SelectedAppointments.Count > 0, .SelectedAppointments.Item(0).Day.Date, .ActiveDay.Date)
+                End With
+            End If
+            umvmMonth.CalendarInfo.ActiveDay = umvmMonth.CalendarInfo.GetDay(ld_Day, True)
+            wi_Month = ld_Day.Month
+            wl_Year = ld_Day.Year
+            wp_IsFTPEnabled()
+            wp_SetControlEdition()
+            wp_CheckRightsOnLoad()
+            wp_DayTable()
+            wp_Datatable()
+            wp_ProSummary()
+            wp_GetOTHours()
+            wp_GetTmID()
+            wp_GetReqLeaveID()
+            wp_GetHolID()
+            wp_GetLeaveType()
+            wp_RetrieveToday()
+            wp_ActiveTable(wi_Month, wl_Year)
+            wp_ActiveHoliday(wi_Month, wl_Year)
+            wp_ActiveLeave(wi_Month, wl_Year)
+            wp_ActiveRejectedDates(wi_Month, wl_Year)
+            wp_GetHolidaysInMonth()
+            wp_FillRecentTask()
+            wp_TrialCount()
+            wp_ShowDay()
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "TimeTracker")
+        End Try
+        Me.Cursor = Cursors.Arrow
+    End Sub
+
+    ''' <summary>
+    ''' Shows the calendar's active day: its header, entries, attachments, links, FTP files, OT
+    ''' reasons, expenses, leave, holiday and submission status.
+    ''' </summary>
+    Private Sub wp_ShowDay()
+        lblDate.Text = Format(umvmMonth.CalendarInfo.ActiveDay.Date, "dd")
+        lblMonth.Text = MonthName(umvmMonth.CalendarInfo.ActiveDay.Date.Month, True) & " " & umvmMonth.CalendarInfo.ActiveDay.Date.Year
+        wl_StaticID = 0
+        btnEdit.Enabled = False
+        btnDelete.Enabled = False
+        tsmEdit.Enabled = False
+        tsmDelete.Enabled = False
+        tsmOpenAtt.Visible = False
+        wp_GetTmID()
+        wp_GetReqLeaveID()
+        wp_GetHolID()
+        wp_GetLeaveType()
+        wp_GetStatusID()
+        wp_GetStmID()
+        wp_ForgotTmsDate()
+        udvDay.CalendarInfo.Appointments.Clear()
+        odt_DayTable.Clear()
+        wp_Retrieve()
+        wp_FillOTReason()
+        wp_CountAtt()
+        wp_GetExpenseStatus()
+        wp_ExpStsID()
+        wp_GetOTReason()
+        wp_GetRejectReason()
+        wp_AddTableStyles()
+    End Sub
+
+    Private Sub frmTimeSheet_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
+        ObjectForm.objfrmTimeSheet = Nothing
+    End Sub
+
+    Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
+        Me.Close()
+    End Sub
+
+    Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
+        Me.Cursor = Cursors.WaitCursor
+        wp_Save()
+        Me.Cursor = Cursors.Arrow
+    End Sub
+
+    ''' <summary>A day picked in the month calendar, or the previous/next day, is shown.</summary>
+    Private Sub umvmMonth_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles umvmMonth.Click
+        Me.Cursor = Cursors.WaitCursor
+        Try
+            wp_ShowDay()
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "TimeTracker")
+        End Try
+        Me.Cursor = Cursors.Arrow
+    End Sub
+
+    Private Sub btnPrev_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrev.Click
+        umvmMonth.PerformAction(Infragistics.Win.UltraWinSchedule.MonthViewMulti.MonthViewMultiAction.PreviousDay)
+        umvmMonth_Click(sender, e)
+    End Sub
+
+    Private Sub btnNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNext.Click
+        umvmMonth.PerformAction(Infragistics.Win.UltraWinSchedule.MonthViewMulti.MonthViewMultiAction.NextDay)
+        umvmMonth_Click(sender, e)
+    End Sub
+
+    ''' <summary>Marks the entry, holiday, leave and rejected days of the month about to be shown.</summary>
+    Private Sub umvmMonth_BeforeMonthScroll(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinSchedule.BeforeMonthScrollEventArgs) Handles umvmMonth.BeforeMonthScroll
+        Try
+            wl_Year = e.NewFirstMonth.Year.YearNumber
+            wi_Month = e.NewFirstMonth.MonthNumber
+            wp_ActiveTable(wi_Month, wl_Year)
+            wp_ActiveHoliday(wi_Month, wl_Year)
+            wp_ActiveLeave(wi_Month, wl_Year)
+            wp_ActiveRejectedDates(wi_Month, wl_Year)
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "TimeTracker")
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The selected entry becomes the one Edit, Delete and Open Attachment work on (wl_StaticID,
+    ''' its detail row wl_TmdID and the hours it adds to the day's total, which counts only tasks
+    ''' included in working hours); with none selected they are switched off.
+    ''' </summary>
+    Private Sub udvDay_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles udvDay.Click
+        Try
+            wl_StaticID = 0
+            For Each OAppointment In udvDay.CalendarInfo.SelectedAppointments.All
+                wl_StaticID = CLng(OAppointment.DataKey)
+                Exit For
+            Next
+            If wl_StaticID > 0 Then
+                Dim lr_Row As DataRow = odt_DayTable.Rows.Find(wl_StaticID)
+                wl_TmdID = lr_Row("TmdID")
+                wd_NoofHrs = If(True.Equals(lr_Row("tsIncludeInWrkHrs")), lr_Row("TmdNoOfHours"), 0)
+                wp_CheckRightsOnClick()
+                tsmOpenAtt.Visible = True
+            Else
+                btnEdit.Enabled = False
+                btnDelete.Enabled = False
+                tsmEdit.Enabled = False
+                tsmDelete.Enabled = False
+                tsmOpenAtt.Visible = False
+            End If
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "TimeTracker")
+        End Try
+    End Sub
+
+    ''' <summary>A double click edits the selected entry, or adds one in the selected time slots.</summary>
+    Private Sub udvDay_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles udvDay.DoubleClick
+        If udvDay.CalendarInfo.SelectedAppointments.Count > 0 Then
+            tsbEdit_Click(sender, e)
+        Else
+            tsbAdd_Click(sender, e)
+        End If
+    End Sub
+
+    ''' <summary>Opens the selected entry's single attachment, or the entry itself when it has several.</summary>
+    Private Sub tsmOpenAtt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmOpenAtt.Click
+        wp_OpenAttachment()
+        If wb_OpenForm Then tsbEdit_Click(sender, e)
+    End Sub
+
+    Private Sub btnNotes_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNotes.Click
+        Try
+            Using lo_Notes As New frmTimesheetNotes
+                lo_Notes.TimesheetID = wl_TmID
+                lo_Notes.ShowDialog()
+            End Using
+            wp_RetrieveNotes()
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "TimeTracker")
+        End Try
+    End Sub
+
+    Private Sub btnAddAtt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddAtt.Click
+        Try
+            Using lo_Att As New frmAttachmentTimesheet
+                lo_Att.TimesheetID = wl_TmID
+                lo_Att.ShowDialog()
+            End Using
+            wp_FillAttachment()
+            wp_CountAtt()
+            wp_AddTableStyles()
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "TimeTracker")
+        End Try
+    End Sub
+
+    Private Sub btnViewAtt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnViewAtt.Click
+        wp_ViewAttFile()
+    End Sub
+
+    Private Sub btnDelAtt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelAtt.Click
+        wp_DeleteAttFile()
+        wp_CountAtt()
+    End Sub
+
+    Private Sub btnView_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnView.Click
+        wp_ViewLinkFile()
+    End Sub
+
+    Private Sub btnDeleteLink_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDeleteLink.Click
+        wp_DeleteLinkFile()
+        wp_CountAtt()
+    End Sub
+
+    Private Sub btnViewFTP_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnViewFTP.Click
+        wp_ViewFTP()
+    End Sub
+
+    Private Sub btnDeleteFTP_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDeleteFTP.Click
+        wp_DeleteFTPFile()
+        wp_FillFTP()
+        wp_CountAtt()
+    End Sub
+
+    ''' <summary>A row clicked in the OT reason grid is the one Edit and Delete work on.</summary>
+    Private Sub grdOTReason_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grdOTReason.CellClick
+        If e.RowIndex >= 0 Then wl_OTID = grdOTReason.Rows(e.RowIndex).Cells("ortID").Value
+    End Sub
+
+    ''' <summary>Adds (from the OT hours link) or edits (the picked row) the day's OT reason.</summary>
+    Private Sub btnEditOTRsn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEditOTRsn.Click
+        Try
+            Using lo_OT As New frmOTReason
+                lo_OT.TmID = wl_TmID
+                lo_OT.OTID = wl_OTID
+                lo_OT.OTHrs = wd_OThrs
+                If wl_OTID > 0 Then
+                    Dim lr_Row As DataGridViewRow = grdOTReason.CurrentRow
+                    lo_OT.OTReason = lr_Row.Cells("ortReason_usrcID").Value
+                    lo_OT.Description = lr_Row.Cells("ortDescription").Value.ToString
+                    lo_OT.HrsSpent = lr_Row.Cells("ortHours").Value
+                End If
+                lo_OT.ShowDialog()
+            End Using
+            wp_FillOTReason()
+            wp_GetOTReason()
+            wp_AddTableStyles()
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "TimeTracker")
+        End Try
+    End Sub
+
+    Private Sub llOtHrs_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles llOtHrs.LinkClicked
+        wl_OTID = 0
+        btnEditOTRsn_Click(sender, e)
+    End Sub
+
+    Private Sub btnDeleteOTRsn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDeleteOTRsn.Click
+        Try
+            If wl_OTID = 0 Then
+                MsgBox("Please select a record to delete", MsgBoxStyle.Exclamation, "TimeTracker")
+                Exit Sub
+            End If
+            clsDataStore.Access.DeleteStatement("DELETE FROM OTReasonTimesheet WHERE ortID = ?", New Object() {wl_OTID})
+            wl_OTID = 0
+            wp_FillOTReason()
+            wp_GetOTReason()
+            wp_AddTableStyles()
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "TimeTracker")
+        End Try
+    End Sub
+
+    ''' <summary>Removes the leave booked on the day (right click on the leave or holiday label).</summary>
+    Private Sub tsmiLvDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiLvDelete.Click
+        wp_DeleteLeave()
+        wp_ShowDay()
+    End Sub
+
+    Private Sub lblAtt_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblAtt.Click
+        uebMyTimesheet.SelectedGroup = uebMyTimesheet.Groups(If(wb_FTP_Enable, 3, 1))
+    End Sub
+
+    Private Sub btnSeeMore_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSeeMore.Click
+        cmsSeeMore.Show(btnSeeMore, New Point(2, 2))
+    End Sub
+
+    Private Sub tsmiApprove_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiApprove.Click
+        If IsNothing(ObjectForm.objfrmApproveTimesheet) Then
+            ObjectForm.objfrmApproveTimesheet = New frmApproveTimesheet
+            ObjectForm.objfrmApproveTimesheet.MdiParent = BasCommon.ow_Main
+            ObjectForm.objfrmApproveTimesheet.Show()
+        Else
+            ObjectForm.objfrmApproveTimesheet.Focus()
+        End If
+    End Sub
+
+    Private Sub tsmiLeaveApprove_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmiLeaveApprove.Click
+        If IsNothing(ObjectForm.objfrmApproveLeave) Then
+            ObjectForm.objfrmApproveLeave = New frmApproveLeave
+            ObjectForm.objfrmApproveLeave.MdiParent = BasCommon.ow_Main
+            ObjectForm.objfrmApproveLeave.LoadAppLeave = 7
+            ObjectForm.objfrmApproveLeave.Show()
+        Else
+            ObjectForm.objfrmApproveLeave.Focus()
+        End If
     End Sub
 
 #End Region

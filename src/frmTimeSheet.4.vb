@@ -36,7 +36,7 @@ Partial Public Class frmTimeSheet
     ''' <summary>
     ''' Opens the same screen with the same settings as the Rejected label.
     ''' </summary>
-    Private Sub lblStatusApproved_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblStatusApproved.Click
+    Private Sub lblStatusApproved_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblStatusApproved.Click, lblStatus.Click
         Try
             If tsmiSubmit.Enabled = True Then
                 Me.Cursor = Cursors.WaitCursor

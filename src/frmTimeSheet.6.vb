@@ -670,8 +670,9 @@ Partial Public Class frmTimeSheet
         ' base "D:\DMS\Timesheet\12\", the path "D:\DMS\Timesheet\123\a.pdf" is rejected.
         ' GetFullPath resolves ".." segments first, so a file name such as "..\x.doc" is judged by
         ' where it really lands.
-        Dim ls_Base As String = Path.GetFullPath(as_Folder).TrimEnd(Path.DirectorySeparatorChar, Path.AltDirectorySeparatorChar) & Path.DirectorySeparatorChar
-        Dim ls_Full As String = Path.GetFullPath(as_Path)
+        ' The code's backslashes are read as separators where they are not (Mono), as Windows does.
+        Dim ls_Base As String = Path.GetFullPath(as_Folder.Replace("\"c, Path.DirectorySeparatorChar)).TrimEnd(Path.DirectorySeparatorChar, Path.AltDirectorySeparatorChar) & Path.DirectorySeparatorChar
+        Dim ls_Full As String = Path.GetFullPath(as_Path.Replace("\"c, Path.DirectorySeparatorChar))
         ' Case is ignored because Windows file paths are case-insensitive.
         Return ls_Full.StartsWith(ls_Base, StringComparison.OrdinalIgnoreCase)
     End Function

@@ -9,10 +9,10 @@ Public Module TestSupport
     Public ReadOnly Messages As New List(Of String)
     ''' <summary>What a Yes/No message box is answered.</summary>
     Public Answer As DialogResult = DialogResult.Yes
-    ''' <summary>Called once for each other form that is open while the catcher runs (a dialog the test fills in).</summary>
+    ''' <summary>Called once for each other modal dialog that opens while the catcher runs (a dialog the test fills in); without it the dialog is closed.</summary>
     Public OnForm As Action(Of Form)
     Private WithEvents wt_Catcher As Timer
-    Private ReadOnly wo_Seen As New List(Of Form)
+    Private ReadOnly wo_Seen As New Dictionary(Of Form, Date)
 
     ''' <summary>Makes a fresh database from src/DB/TimeTracker.sql and points the program's INI at it.</summary>
     Public Function NewDatabase() As String
@@ -33,8 +33,16 @@ Public Module TestSupport
 
     ''' <summary>Logs in through frmLogin as its users do, on a fresh database; returns the login form.</summary>
     Public Function Login(Optional ByVal user As String = "galbetia", Optional ByVal password As String = "demo") As frmLogin
-        NewDatabase()
+        ' The windows an earlier test left open go, so the menus open fresh screens; the main window
+        ' is disposed without closing, as closing it offers a backup and exits the application.
         StartCatcher()
+        Answer = DialogResult.No
+        For Each lo_Form As Form In Application.OpenForms.Cast(Of Form).Reverse().ToList()
+            If Not TypeOf lo_Form Is frmMainEnterprise Then lo_Form.Close()
+            lo_Form.Dispose()
+        Next
+        Answer = DialogResult.Yes
+        NewDatabase()
         Dim lo_Login As New frmLogin
         lo_Login.Show()
         lo_Login.txtLogin.Text = user
@@ -116,9 +124,21 @@ Public Module TestSupport
                     Case MessageBoxButtons.RetryCancel : lo_Form.DialogResult = DialogResult.Cancel
                     Case Else : lo_Form.DialogResult = DialogResult.OK
                 End Select
-            ElseIf OnForm IsNot Nothing AndAlso lo_Form.Modal AndAlso Not wo_Seen.Contains(lo_Form) Then
-                wo_Seen.Add(lo_Form)
-                OnForm(lo_Form)
+            ElseIf lo_Form.Modal AndAlso wo_Seen.ContainsKey(lo_Form) Then
+                ' A dialog still open 10 s after its answer would block the run: it is closed and noted.
+                If Date.Now > wo_Seen(lo_Form).AddSeconds(10) Then
+                    Messages.Add("Dialog left open: " & lo_Form.Name)
+                    lo_Form.Close()
+                End If
+            ElseIf lo_Form.Modal Then
+                wo_Seen.Add(lo_Form, Date.Now)
+                If OnForm IsNot Nothing Then
+                    OnForm(lo_Form)
+                Else
+                    ' A dialog no test answers would block the run: it is closed and noted.
+                    Messages.Add("Dialog: " & lo_Form.Name)
+                    lo_Form.Close()
+                End If
             End If
         Next
     End Sub

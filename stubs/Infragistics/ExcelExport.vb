@@ -68,6 +68,10 @@ Namespace Infragistics.Win.UltraWinGrid.ExcelExport
             Dim settings As New XmlWriterSettings()
             settings.Indent = True
             settings.Encoding = New System.Text.UTF8Encoding(False)
+            ' Mono (MONO_IOMAP) reads the backslashes of a file name as folders, but Directory.CreateDirectory makes one
+            ' folder of the caller's whole "C:\Temp\TimeTracker": the file's folder is made as the file stream will read it.
+            Dim folder As String = IO.Path.GetDirectoryName(fileName.Replace("\"c, IO.Path.DirectorySeparatorChar))
+            If folder <> "" Then IO.Directory.CreateDirectory(folder)
             Using w As XmlWriter = XmlWriter.Create(fileName, settings)
                 w.WriteStartDocument()
                 w.WriteProcessingInstruction("mso-application", "progid=""Excel.Sheet""")

@@ -135,6 +135,35 @@ Namespace Global.System.Data.OleDb
         End Function
 
         ''' <summary>
+        ''' A column the fill added as Object (an expression SQLite types by its first row, such as a SUM that
+        ''' is null there) gets the type Jet gives the expression: that of its values, Double for numbers of
+        ''' both kinds or for no value at all (an empty SUM).
+        ''' </summary>
+        Public Shared Sub TypeObjectColumns(ByVal table As DataTable, ByVal firstColumn As Integer)
+            For li_Column As Integer = firstColumn To table.Columns.Count - 1
+                Dim lo_Column As DataColumn = table.Columns(li_Column)
+                If lo_Column.DataType IsNot GetType(Object) Then Continue For
+                Dim lo_Types As List(Of Type) = table.Rows.Cast(Of DataRow).Where(Function(r) Not r.IsNull(lo_Column)).Select(Function(r) r(lo_Column).GetType()).Distinct().ToList()
+                Dim lo_Type As Type = GetType(Double)
+                If lo_Types.Count = 1 Then
+                    lo_Type = lo_Types(0)
+                ElseIf lo_Types.Any(Function(t) Not (t Is GetType(Long) OrElse t Is GetType(Double))) Then
+                    Continue For
+                End If
+                Dim lo_Typed As DataColumn = table.Columns.Add(Guid.NewGuid().ToString(), lo_Type)
+                For Each lo_Row As DataRow In table.Rows
+                    Dim lb_Unchanged As Boolean = lo_Row.RowState = DataRowState.Unchanged
+                    If Not lo_Row.IsNull(lo_Column) Then lo_Row(lo_Typed) = Convert.ChangeType(lo_Row(lo_Column), lo_Type)
+                    If lb_Unchanged Then lo_Row.AcceptChanges()
+                Next
+                Dim ls_Name As String = lo_Column.ColumnName
+                table.Columns.Remove(lo_Column)
+                lo_Typed.ColumnName = ls_Name
+                lo_Typed.SetOrdinal(li_Column)
+            Next
+        End Sub
+
+        ''' <summary>
         ''' A text column the fill added whose every value is stored date text (an expression such as
         ''' MAX(tmDate), which SQLite types by its value) becomes a Date column.
         ''' </summary>

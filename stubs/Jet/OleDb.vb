@@ -158,6 +158,7 @@ Namespace Global.System.Data.OleDb
                 Using lo_Command As SqliteCommand = SelectCommand.ToSqlite(), lo_Adapter As New SqliteDataAdapter(lo_Command)
                     Fill = lo_Adapter.Fill(dataTable)
                 End Using
+                JetSql.TypeObjectColumns(dataTable, li_Columns)
                 JetSql.TypeDateColumns(dataTable, li_Columns)
             Finally
                 If lb_Opened Then lo_Connection.Close()

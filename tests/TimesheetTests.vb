@@ -1,0 +1,267 @@
+Imports System.Reflection
+
+''' <summary>My > Timesheet > Details: frmTimeSheet and its entry dialog frmTimeDetails.</summary>
+Public Class TimesheetTests
+    ''' <summary>Opens My > Timesheet > Details from a fresh main window (closing what the last test left open).</summary>
+    Friend Shared Function OpenTimesheet(Optional ByVal sql As String = Nothing) As frmTimeSheet
+        If ow_Main IsNot Nothing Then
+            For Each lo_Child As Form In ow_Main.MdiChildren
+                lo_Child.Close()
+            Next
+        End If
+        OpenMain()
+        If sql IsNot Nothing Then clsDataStore.Access.UpdateStatement(sql)
+        Messages.Clear()
+        Return Assert.IsType(Of frmTimeSheet)(ClickMenu("tsmiDTimesheet"))
+    End Function
+
+    ''' <summary>The last frmTimeDetails filled by EnterDetails, and the error text it showed on its To time.</summary>
+    Friend Shared Details As frmTimeDetails
+    Friend Shared ToTimeError As String
+
+    ''' <summary>The next frmTimeDetails that opens gets this project, from/to time and description, and is saved (closed if it stays open).</summary>
+    Friend Shared Sub EnterDetails(ByVal project As String, ByVal fromTime As Date, ByVal toTime As Date, ByVal notes As String)
+        OnForm = Sub(f)
+                     Dim lo_Details As frmTimeDetails = TryCast(f, frmTimeDetails)
+                     If lo_Details Is Nothing Then Exit Sub
+                     Details = lo_Details
+                     lo_Details.cboProject.SelectedIndex = lo_Details.cboProject.FindStringExact(project)
+                     lo_Details.dtpFromTime.Value = fromTime
+                     lo_Details.dtpToTime.Value = toTime
+                     lo_Details.txtDescription.Text = notes
+                     ' Saved from the dialog's own message loop, so a message box it opens is caught too.
+                     lo_Details.BeginInvoke(Sub()
+                                                lo_Details.btnSave.PerformClick()
+                                                ToTimeError = lo_Details.epTimeDetails.GetError(lo_Details.dtpToTime)
+                                                If lo_Details.Visible Then lo_Details.Close()
+                                            End Sub)
+                 End Sub
+    End Sub
+
+    ''' <summary>Opens the screen and adds one entry for today through frmTimeDetails.</summary>
+    Friend Shared Function OpenWithEntry(ByVal fromHour As Double, ByVal toHour As Double, ByVal notes As String) As frmTimeSheet
+        Dim lo_Form As frmTimeSheet = OpenTimesheet()
+        EnterDetails("Test project", Today.AddHours(fromHour), Today.AddHours(toHour), notes)
+        lo_Form.btnAdd.PerformClick()
+        Pump()
+        Return lo_Form
+    End Function
+
+    ''' <summary>Clicks an entry in the day view as a user does (selects it, then the view's Click).</summary>
+    Friend Shared Sub ClickEntry(ByVal form As frmTimeSheet, ByVal index As Integer)
+        Dim lo_Info As Object = form.udvDay.CalendarInfo
+        lo_Info.GetType().GetMethod("SelectAppointment", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(lo_Info, New Object() {form.udvDay.CalendarInfo.Appointments(index), False})
+        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form.udvDay, New Object() {EventArgs.Empty})
+    End Sub
+
+    Friend Shared Function Scalar(ByVal sql As String, ParamArray ByVal params As Object()) As Object
+        Return clsDataStore.Access.GetSingleValue(sql, params)
+    End Function
+
+    <Fact>
+    Public Sub AddingAnEntryStoresTheDayAndShowsIt()
+        Dim lo_Form As frmTimeSheet = OpenWithEntry(9, 10.5, "design review")
+        Assert.Equal(Format(Today, "dd"), lo_Form.lblDate.Text)
+        Assert.Equal(1L, CLng(Scalar("SELECT COUNT(*) FROM Timesheet WHERE empID = ?", gl_EmpID)))
+        Assert.Equal(1.5, CDbl(Scalar("SELECT TmdNoOfHours FROM TimesheetDetail")))
+        Assert.Equal("design review", CStr(Scalar("SELECT tmdtNotes FROM TimesheetDetail")))
+        Assert.Equal(1, lo_Form.udvDay.CalendarInfo.Appointments.Count)
+        Assert.Equal("Test project:design review", lo_Form.udvDay.CalendarInfo.Appointments(0).Subject)
+        Assert.Equal(1.5, CDbl(lo_Form.grdProjectSummary.Rows(0).Cells(2).Value))
+        Assert.Equal("", AllMessages())
+    End Sub
+
+    <Fact>
+    Public Sub EditingAnEntryChangesItsTimeAndNotes()
+        Dim lo_Form As frmTimeSheet = OpenWithEntry(9, 10.5, "draft")
+        ClickEntry(lo_Form, 0)
+        Assert.True(lo_Form.btnEdit.Enabled)
+        EnterDetails("Test project", Today.AddHours(13), Today.AddHours(14), "final")
+        lo_Form.btnEdit.PerformClick()
+        Pump()
+        Assert.Equal(1L, CLng(Scalar("SELECT COUNT(*) FROM TimesheetDetail")))
+        Assert.Equal(1.0, CDbl(Scalar("SELECT TmdNoOfHours FROM TimesheetDetail")))
+        Assert.Equal("final", CStr(Scalar("SELECT tmdtNotes FROM TimesheetDetail")))
+        Assert.Equal("Test project:final", lo_Form.udvDay.CalendarInfo.Appointments(0).Subject)
+        Assert.False(lo_Form.btnEdit.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub DeletingAnEntryRemovesItAfterTheQuestion()
+        Dim lo_Form As frmTimeSheet = OpenWithEntry(9, 10.5, "draft")
+        ClickEntry(lo_Form, 0)
+        lo_Form.btnDelete.PerformClick()
+        Pump()
+        Assert.Contains("Are you sure you want to delete this Task ?", AllMessages())
+        Assert.Equal(0L, CLng(Scalar("SELECT COUNT(*) FROM TimesheetDetail")))
+        Assert.Equal(0.0, CDbl(Scalar("SELECT tmNoOfHours FROM Timesheet")))
+        Assert.Equal(0, lo_Form.udvDay.CalendarInfo.Appointments.Count)
+    End Sub
+
+    <Fact>
+    Public Sub EditAndDeleteWithoutASelectedEntryAskForOne()
+        Dim lo_Form As frmTimeSheet = OpenWithEntry(9, 10.5, "draft")
+        lo_Form.tsbEdit.PerformClick()
+        lo_Form.tsbDelete.PerformClick()
+        Pump()
+        Assert.Contains("Please select a record to edit", AllMessages())
+        Assert.Contains("Please select a record to delete!", AllMessages())
+        Assert.Equal(1L, CLng(Scalar("SELECT COUNT(*) FROM TimesheetDetail")))
+    End Sub
+
+    <Fact>
+    Public Sub MovingBetweenDaysShowsEachDaysEntries()
+        Dim lo_Form As frmTimeSheet = OpenWithEntry(9, 10.5, "draft")
+        lo_Form.btnNext.PerformClick()
+        Pump()
+        Assert.Equal(Format(Today.AddDays(1), "dd"), lo_Form.lblDate.Text)
+        Assert.Equal(0, lo_Form.udvDay.CalendarInfo.Appointments.Count)
+        lo_Form.btnPrev.PerformClick()
+        Pump()
+        Assert.Equal(Format(Today, "dd"), lo_Form.lblDate.Text)
+        Assert.Equal(1, lo_Form.udvDay.CalendarInfo.Appointments.Count)
+        Assert.Equal(Infragistics.Win.DefaultableBoolean.True, lo_Form.UltraCalendarLook1.DaysOfYearLook(Today).Appearance.FontData.Bold)
+    End Sub
+
+    <Fact>
+    Public Sub TheNextMonthShowsItsEntryDaysInBold()
+        Dim ld_Day As Date = New Date(Today.Year, Today.Month, 1).AddMonths(1).AddDays(4)
+        Dim lo_Form As frmTimeSheet = OpenTimesheet()
+        clsDataStore.Access.InsertStatement("INSERT INTO Timesheet(tmDate, tmNoOfHours, empID) VALUES(?, 2, ?)", New Object() {Format(ld_Day, "yyyy-MM-dd"), gl_EmpID})
+        lo_Form.btnNxtMnth.PerformClick()
+        Pump()
+        Assert.Equal(Infragistics.Win.DefaultableBoolean.True, lo_Form.UltraCalendarLook1.DaysOfYearLook(ld_Day).Appearance.FontData.Bold)
+        Assert.Equal("", AllMessages())
+    End Sub
+
+    <Fact>
+    Public Sub AnAttachmentIsStoredInTheDMSFolderAndDeleted()
+        Dim lo_Form As frmTimeSheet = OpenWithEntry(9, 10.5, "draft")
+        BasCommon.DMSPath = IO.Path.Combine(sl_ApplicationPath, "DMS")
+        Dim ls_File As String = IO.Path.Combine(sl_ApplicationPath, "minutes.txt")
+        IO.File.WriteAllText(ls_File, "minutes")
+        OnForm = Sub(f)
+                     Dim lo_Att As frmAttachmentTimesheet = TryCast(f, frmAttachmentTimesheet)
+                     If lo_Att Is Nothing Then Exit Sub
+                     lo_Att.txtFileName.Text = ls_File
+                     lo_Att.txtNotes.Text = "weekly"
+                     lo_Att.btnSave.PerformClick()
+                 End Sub
+        lo_Form.uebMyTimesheet.SelectedGroup = lo_Form.uebMyTimesheet.Groups(1)
+        lo_Form.btnAddAtt.PerformClick()
+        Pump()
+        Dim ll_TmID As Long = CLng(Scalar("SELECT tmID FROM Timesheet"))
+        Dim ls_Stored As String = IO.Path.Combine(BasCommon.DMSPath, "TimeTracker_DMS", "Timesheet", CStr(ll_TmID), "minutes.txt")
+        Assert.Equal("", AllMessages())
+        Assert.Equal("weekly", CStr(Scalar("SELECT atmNotes FROM AttachmentTimesheet WHERE tmID = ?", ll_TmID)))
+        Assert.True(IO.File.Exists(ls_Stored))
+        Assert.Equal(1, lo_Form.grdAttachment.RowCount)
+        Assert.Equal("1", lo_Form.lblAtt.Text)
+        lo_Form.btnDelAtt.PerformClick()
+        Pump()
+        Assert.Equal(0L, CLng(Scalar("SELECT COUNT(*) FROM AttachmentTimesheet")))
+        Assert.False(IO.File.Exists(ls_Stored), AllMessages())
+        Assert.Equal("0", lo_Form.lblAtt.Text)
+        Assert.Equal("", AllMessages())
+    End Sub
+
+    <Fact>
+    Public Sub TheDaysOTReasonIsShownAndDeleted()
+        Dim lo_Form As frmTimeSheet = OpenWithEntry(9, 10.5, "draft")
+        Dim ll_TmID As Long = CLng(Scalar("SELECT tmID FROM Timesheet"))
+        clsDataStore.Access.InsertStatement("INSERT INTO usrChild(usrpID, usrcName, usrcIsActive) VALUES(5, 'Release', 1)")
+        clsDataStore.Access.InsertStatement("INSERT INTO OTReasonTimesheet(tmID, ortReason_usrcID, ortDescription, ortHours) VALUES(?, (SELECT MAX(usrcID) FROM usrChild), 'go live', 1)", New Object() {ll_TmID})
+        lo_Form.btnNext.PerformClick()
+        lo_Form.btnPrev.PerformClick()
+        Pump()
+        Assert.Equal("OT Reason : Release", lo_Form.lblOvertimeReason.Text)
+        lo_Form.uebMyTimesheet.SelectedGroup = lo_Form.uebMyTimesheet.Groups(4)
+        lo_Form.btnDeleteOTRsn.PerformClick()
+        Assert.Contains("Please select a record to delete", AllMessages())
+        lo_Form.grdOTReason.Rows(0).Cells(3).Selected = True
+        GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(lo_Form.grdOTReason, New Object() {New DataGridViewCellEventArgs(3, 0)})
+        lo_Form.btnDeleteOTRsn.PerformClick()
+        Pump()
+        Assert.Equal(0L, CLng(Scalar("SELECT COUNT(*) FROM OTReasonTimesheet")))
+        Assert.False(lo_Form.lblOvertimeReason.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub AToTimeBeforeTheFromTimeIsRefused()
+        OpenWithEntry(10, 9, "backwards")
+        Assert.Equal("To time must be greater than or equal to From Time", ToTimeError)
+        Assert.Equal(0L, CLng(Scalar("SELECT COUNT(*) FROM TimesheetDetail")))
+    End Sub
+
+    <Fact>
+    Public Sub AnOverlappingEntryIsRefused()
+        Dim lo_Form As frmTimeSheet = OpenWithEntry(9, 10.5, "first")
+        EnterDetails("Test project", Today.AddHours(9.5), Today.AddHours(10), "second")
+        lo_Form.btnAdd.PerformClick()
+        Pump()
+        Assert.Contains("Overlaps With", AllMessages())
+        Assert.Equal(1L, CLng(Scalar("SELECT COUNT(*) FROM TimesheetDetail")))
+        Assert.Equal(1, lo_Form.udvDay.CalendarInfo.Appointments.Count)
+    End Sub
+
+    <Fact>
+    Public Sub ASubmittedDayCannotBeChanged()
+        Dim lo_Form As frmTimeSheet = OpenWithEntry(9, 10.5, "done")
+        clsDataStore.Access.InsertStatement("INSERT INTO SubmitTimesheet(empID, stmFromDate, stmToDate, stmStatus_syscID) VALUES(?, ?, ?, 4)",
+                                            New Object() {gl_EmpID, Format(Today.AddDays(-3), "yyyy-MM-dd"), Format(Today.AddDays(3), "yyyy-MM-dd")})
+        clsDataStore.Access.UpdateStatement("UPDATE Timesheet SET tmStatus_syscID = 4, stmID = 1")
+        lo_Form.btnNext.PerformClick()
+        lo_Form.btnPrev.PerformClick()
+        Pump()
+        Assert.True(lo_Form.lblStatus.Visible)
+        lo_Form.btnAdd.PerformClick()
+        ClickEntry(lo_Form, 0)
+        lo_Form.btnDelete.PerformClick()
+        Pump()
+        Assert.Equal(2, Messages.FindAll(Function(m) m = "Timesheet is already Submitted/Approved, hence cannot be modified").Count)
+        Assert.Equal(1L, CLng(Scalar("SELECT COUNT(*) FROM TimesheetDetail")))
+    End Sub
+
+    <Fact>
+    Public Sub DaysBeforeTheBackdateLimitCannotBeAdded()
+        Dim lo_Form As frmTimeSheet = OpenTimesheet("UPDATE Employee SET empBackdtEntryDays = 1")
+        lo_Form.btnPrev.PerformClick()
+        lo_Form.btnPrev.PerformClick()
+        lo_Form.btnAdd.PerformClick()
+        Pump()
+        Assert.Equal("You cannot add backdated entry", AllMessages())
+        lo_Form.btnNext.PerformClick()
+        EnterDetails("Test project", Today.AddDays(-1).AddHours(9), Today.AddDays(-1).AddHours(10), "yesterday")
+        lo_Form.btnAdd.PerformClick()
+        Pump()
+        Assert.Equal(1L, CLng(Scalar("SELECT COUNT(*) FROM TimesheetDetail")))
+    End Sub
+
+    <Fact>
+    Public Sub TheTrialCountShowsTheDaysUsed()
+        OpenWithEntry(9, 10, "one")
+        ow_Main.MdiChildren(0).Close()
+        Dim lo_Form As frmTimeSheet = Assert.IsType(Of frmTimeSheet)(ClickMenu("tsmiDTimesheet"))
+        Assert.Equal("Trial: 1 of 10 days used", lo_Form.lblTrialCount.Text)
+    End Sub
+
+    <Fact>
+    Public Sub TheEmployeesHolidayIsNamedOnTheDay()
+        Dim lo_Form As frmTimeSheet = OpenTimesheet("INSERT INTO Holiday(hlName, hlIsActive) VALUES('Office', 1); UPDATE Employee SET hlID = 1; " &
+                                                    "INSERT INTO HolidayList(hlID, hllDate, hllName) VALUES(1, '" & Format(Today, "yyyy-MM-dd") & "', 'Founders Day')")
+        Assert.True(lo_Form.lblHoliday.Visible)
+        Assert.Equal("Founders Day", lo_Form.lblHoliday.Text)
+        Assert.Equal(Drawing.Color.Pink, lo_Form.UltraCalendarLook1.GetDayLook(Today, True).Appearance.BackColor)
+    End Sub
+
+    <Fact>
+    Public Sub TheExpenseAndLeaveLabelsOpenTheirScreens()
+        Dim lo_Form As frmTimeSheet = OpenTimesheet()
+        Dim lo_OnClick As MethodInfo = GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance)
+        lo_OnClick.Invoke(lo_Form.lblimgExpense, New Object() {EventArgs.Empty})
+        lo_OnClick.Invoke(lo_Form.lblLeave, New Object() {EventArgs.Empty})
+        Pump()
+        Assert.Contains(ObjectForm.objfrmExpense, ow_Main.MdiChildren)
+        Assert.Contains(ObjectForm.objfrmRequestLeave, ow_Main.MdiChildren)
+    End Sub
+End Class
