@@ -13,6 +13,12 @@ Public Module TestSupport
     Public OnForm As Action(Of Form)
     Private WithEvents wt_Catcher As Timer
     Private ReadOnly wo_Seen As New Dictionary(Of Form, Date)
+    Private ReadOnly wo_Answered As New HashSet(Of Form)
+    ''' <summary>
+    ''' Mono fires no timer tick while a tick is running, so a message box shown from inside one (a dialog
+    ''' answered in OnForm) is answered from this watchdog's thread instead, within a second.
+    ''' </summary>
+    Private wo_Watchdog As Threading.Timer
 
     ''' <summary>Makes a fresh database from src/DB/TimeTracker.sql and points the program's INI at it.</summary>
     Public Function NewDatabase() As String
@@ -42,6 +48,7 @@ Public Module TestSupport
             lo_Form.Dispose()
         Next
         Answer = DialogResult.Yes
+        Messages.Clear()
         NewDatabase()
         Dim lo_Login As New frmLogin
         lo_Login.Show()
@@ -103,6 +110,32 @@ Public Module TestSupport
         OnForm = Nothing
         If wt_Catcher Is Nothing Then wt_Catcher = New Timer With {.Interval = 30}
         wt_Catcher.Start()
+        If wo_Watchdog Is Nothing Then wo_Watchdog = New Threading.Timer(AddressOf wp_Watch, Nothing, 1000, 1000)
+    End Sub
+
+    Private Sub wp_Watch(ByVal state As Object)
+        Try
+            For Each lo_Form As Form In Application.OpenForms.Cast(Of Form).ToArray()
+                If lo_Form.GetType().Name = "MessageBoxForm" AndAlso lo_Form.IsHandleCreated Then
+                    lo_Form.BeginInvoke(New Action(Sub() wp_AnswerMessage(lo_Form)))
+                End If
+            Next
+        Catch ex As InvalidOperationException
+            ' The open forms changed while they were read: the next round looks again.
+        End Try
+    End Sub
+
+    Private Sub wp_AnswerMessage(ByVal lo_Form As Form)
+        SyncLock wo_Answered
+            If Not wo_Answered.Add(lo_Form) Then Return
+        End SyncLock
+        Dim lo_Flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
+        Messages.Add(CStr(lo_Form.GetType().GetField("msgbox_text", lo_Flags).GetValue(lo_Form)))
+        Select Case CType(lo_Form.GetType().GetField("msgbox_buttons", lo_Flags).GetValue(lo_Form), MessageBoxButtons)
+            Case MessageBoxButtons.YesNo, MessageBoxButtons.YesNoCancel : lo_Form.DialogResult = Answer
+            Case MessageBoxButtons.RetryCancel : lo_Form.DialogResult = DialogResult.Cancel
+            Case Else : lo_Form.DialogResult = DialogResult.OK
+        End Select
     End Sub
 
     ''' <summary>Lets the forms process their pending messages (loads, paints, the catcher's ticks).</summary>
@@ -117,13 +150,7 @@ Public Module TestSupport
     Private Sub wt_Catcher_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles wt_Catcher.Tick
         For Each lo_Form As Form In Application.OpenForms.Cast(Of Form).ToList()
             If lo_Form.GetType().Name = "MessageBoxForm" Then
-                Dim lo_Flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
-                Messages.Add(CStr(lo_Form.GetType().GetField("msgbox_text", lo_Flags).GetValue(lo_Form)))
-                Select Case CType(lo_Form.GetType().GetField("msgbox_buttons", lo_Flags).GetValue(lo_Form), MessageBoxButtons)
-                    Case MessageBoxButtons.YesNo, MessageBoxButtons.YesNoCancel : lo_Form.DialogResult = Answer
-                    Case MessageBoxButtons.RetryCancel : lo_Form.DialogResult = DialogResult.Cancel
-                    Case Else : lo_Form.DialogResult = DialogResult.OK
-                End Select
+                wp_AnswerMessage(lo_Form)
             ElseIf lo_Form.Modal AndAlso wo_Seen.ContainsKey(lo_Form) Then
                 ' A dialog still open 10 s after its answer would block the run: it is closed and noted.
                 If Date.Now > wo_Seen(lo_Form).AddSeconds(10) Then
