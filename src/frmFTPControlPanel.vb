@@ -91,33 +91,12 @@ Public Class frmFTPControlPanel
 
 #Region "Parameterised SQL"
 
-    Private Shared Sub wp_AddParameters(ByVal ao_Cmd As OleDbCommand, ByVal ao_Values() As Object)
-        For Each lo_Value As Object In ao_Values
-            ao_Cmd.Parameters.AddWithValue("?", lo_Value)
-        Next
-    End Sub
-
     Private Shared Function wf_Fill(ByVal as_SQL As String, ByVal ParamArray ao_Values() As Object) As DataTable
-        Dim ldt_Data As New DataTable
-        Using lo_Con As New OleDbConnection(wf_connection())
-            Using lo_Cmd As New OleDbCommand(as_SQL, lo_Con)
-                wp_AddParameters(lo_Cmd, ao_Values)
-                Using lo_Adapter As New OleDbDataAdapter(lo_Cmd)
-                    lo_Adapter.Fill(ldt_Data)
-                End Using
-            End Using
-        End Using
-        Return ldt_Data
+        Return clsDataStore.Access.FillStatement(as_SQL, Nothing, ao_Values)
     End Function
 
     Private Shared Sub wp_Execute(ByVal as_SQL As String, ByVal ParamArray ao_Values() As Object)
-        Using lo_Con As New OleDbConnection(wf_connection())
-            Using lo_Cmd As New OleDbCommand(as_SQL, lo_Con)
-                wp_AddParameters(lo_Cmd, ao_Values)
-                lo_Con.Open()
-                lo_Cmd.ExecuteNonQuery()
-            End Using
-        End Using
+        clsDataStore.Access.UpdateStatement(as_SQL, ao_Values)
     End Sub
 
 #End Region

@@ -45,7 +45,7 @@ Public Class frmForgotTimesheetRequest
 
     Private Sub wp_Add() Implements ITransaction.wp_Add
         Try
-            Dim lo_Mngr As Object = wf_GetValue("SELECT empReportingMngr_empID FROM Employee WHERE empID = ?", gl_EmpID)
+            Dim lo_Mngr As Object = clsDataStore.Access.GetSingleValue("SELECT empReportingMngr_empID FROM Employee WHERE empID = ?", New Object() {gl_EmpID})
             wp_Execute("INSERT INTO ForgotTimesheetRequest(empID,ftrDate,ftrTimesheetDate,ftrReportingMngr_empID,ftrReason,ftrStatus_syscID)" & _
                        " VALUES(?,?,?,?,?,?)", _
                        gl_EmpID, Today, dtpTimesheetDate.Value.Date, _
@@ -212,45 +212,12 @@ Public Class frmForgotTimesheetRequest
 
 #Region "Parameterised SQL"
 
-    Private Shared Sub wp_AddParameters(ByVal ao_Cmd As OleDbCommand, ByVal ao_Values() As Object)
-        For Each lo_Value As Object In ao_Values
-            If lo_Value Is Nothing Then lo_Value = DBNull.Value
-            If TypeOf lo_Value Is Long Then lo_Value = CInt(lo_Value)
-            ao_Cmd.Parameters.AddWithValue("?", lo_Value)
-        Next
-    End Sub
-
     Private Shared Function wf_Fill(ByVal as_SQL As String, ByVal ParamArray ao_Values() As Object) As DataTable
-        Dim ldt_Data As New DataTable
-        Using lo_Con As New OleDbConnection(wf_connection())
-            Using lo_Cmd As New OleDbCommand(as_SQL, lo_Con)
-                wp_AddParameters(lo_Cmd, ao_Values)
-                Using lo_Adapter As New OleDbDataAdapter(lo_Cmd)
-                    lo_Adapter.Fill(ldt_Data)
-                End Using
-            End Using
-        End Using
-        Return ldt_Data
-    End Function
-
-    Private Shared Function wf_GetValue(ByVal as_SQL As String, ByVal ParamArray ao_Values() As Object) As Object
-        Using lo_Con As New OleDbConnection(wf_connection())
-            Using lo_Cmd As New OleDbCommand(as_SQL, lo_Con)
-                wp_AddParameters(lo_Cmd, ao_Values)
-                lo_Con.Open()
-                Return lo_Cmd.ExecuteScalar()
-            End Using
-        End Using
+        Return clsDataStore.Access.FillStatement(as_SQL, Nothing, ao_Values)
     End Function
 
     Private Shared Sub wp_Execute(ByVal as_SQL As String, ByVal ParamArray ao_Values() As Object)
-        Using lo_Con As New OleDbConnection(wf_connection())
-            Using lo_Cmd As New OleDbCommand(as_SQL, lo_Con)
-                wp_AddParameters(lo_Cmd, ao_Values)
-                lo_Con.Open()
-                lo_Cmd.ExecuteNonQuery()
-            End Using
-        End Using
+        clsDataStore.Access.UpdateStatement(as_SQL, ao_Values)
     End Sub
 
 #End Region

@@ -71,17 +71,10 @@ Public Class frmLeaveDetails
     Private Sub wp_Retrieve()
         Dim ldt_Request As New DataTable
         Try
-            Using lo_Con As New OleDbConnection(wf_connection())
-                Using lo_Cmd As New OleDbCommand("SELECT RequestLeave.rlAppliedDate, RequestLeave.rlFromDate, RequestLeave.rlToDate, RequestLeave.rlNotes," & _
-                                                 " RequestLeave.rlStatusReason, RequestLeave.rlLastRejectReason, sysChild.syscName" & _
-                                                 " FROM RequestLeave LEFT JOIN sysChild ON RequestLeave.rlStatus_syscID = sysChild.syscID" & _
-                                                 " WHERE RequestLeave.rlID = ?", lo_Con)
-                    lo_Cmd.Parameters.AddWithValue("?", CInt(wl_RlID))
-                    Using lo_Adapter As New OleDbDataAdapter(lo_Cmd)
-                        lo_Adapter.Fill(ldt_Request)
-                    End Using
-                End Using
-            End Using
+            clsDataStore.Access.FillStatement("SELECT RequestLeave.rlAppliedDate, RequestLeave.rlFromDate, RequestLeave.rlToDate, RequestLeave.rlNotes," & _
+                                              " RequestLeave.rlStatusReason, RequestLeave.rlLastRejectReason, sysChild.syscName" & _
+                                              " FROM RequestLeave LEFT JOIN sysChild ON RequestLeave.rlStatus_syscID = sysChild.syscID" & _
+                                              " WHERE RequestLeave.rlID = ?", ldt_Request, New Object() {wl_RlID})
             If ldt_Request.Rows.Count = 0 Then Exit Sub
 
             With ldt_Request.Rows(0)

@@ -64,7 +64,7 @@ Public Class frmRequestLeave
 
     Private Sub wp_Add() Implements ITransaction.wp_Add
         Try
-            Dim lo_Mngr As Object = wf_GetValue("SELECT empReportingMngr_empID FROM Employee WHERE empID = ?", gl_EmpID)
+            Dim lo_Mngr As Object = clsDataStore.Access.GetSingleValue("SELECT empReportingMngr_empID FROM Employee WHERE empID = ?", New Object() {gl_EmpID})
             wp_Execute("INSERT INTO RequestLeave(empID,rlAppliedDate,rlType_usrcID,rlFromDate,rlToDate,rlStatus_syscID,rlNotes,rlReportingMngr_empid,rlStatusdate)" & _
                        " VALUES(?,?,?,?,?,?,?,?,?)", _
                        gl_EmpID, Today, CLng(cboLeaveType.SelectedValue), _
@@ -304,7 +304,7 @@ Public Class frmRequestLeave
         ldt_Days.Columns.Add("Holiday", GetType(String))
         ldt_Days.Columns.Add("Counted", GetType(Boolean))
 
-        Dim lo_Include As Object = wf_GetValue("SELECT lvIncludeHoliday FROM Leave WHERE lvID = ?", al_LvID)
+        Dim lo_Include As Object = clsDataStore.Access.GetSingleValue("SELECT lvIncludeHoliday FROM Leave WHERE lvID = ?", New Object() {al_LvID})
         Dim lb_Include As Boolean = False
         If lo_Include IsNot Nothing AndAlso Not IsDBNull(lo_Include) Then lb_Include = CBool(lo_Include)
 
@@ -359,45 +359,12 @@ Public Class frmRequestLeave
 
 #Region "Parameterised SQL"
 
-    Private Shared Sub wp_AddParameters(ByVal ao_Cmd As OleDbCommand, ByVal ao_Values() As Object)
-        For Each lo_Value As Object In ao_Values
-            If lo_Value Is Nothing Then lo_Value = DBNull.Value
-            If TypeOf lo_Value Is Long Then lo_Value = CInt(lo_Value)
-            ao_Cmd.Parameters.AddWithValue("?", lo_Value)
-        Next
-    End Sub
-
     Private Shared Function wf_Fill(ByVal as_SQL As String, ByVal ParamArray ao_Values() As Object) As DataTable
-        Dim ldt_Data As New DataTable
-        Using lo_Con As New OleDbConnection(wf_connection())
-            Using lo_Cmd As New OleDbCommand(as_SQL, lo_Con)
-                wp_AddParameters(lo_Cmd, ao_Values)
-                Using lo_Adapter As New OleDbDataAdapter(lo_Cmd)
-                    lo_Adapter.Fill(ldt_Data)
-                End Using
-            End Using
-        End Using
-        Return ldt_Data
-    End Function
-
-    Private Shared Function wf_GetValue(ByVal as_SQL As String, ByVal ParamArray ao_Values() As Object) As Object
-        Using lo_Con As New OleDbConnection(wf_connection())
-            Using lo_Cmd As New OleDbCommand(as_SQL, lo_Con)
-                wp_AddParameters(lo_Cmd, ao_Values)
-                lo_Con.Open()
-                Return lo_Cmd.ExecuteScalar()
-            End Using
-        End Using
+        Return clsDataStore.Access.FillStatement(as_SQL, Nothing, ao_Values)
     End Function
 
     Private Shared Sub wp_Execute(ByVal as_SQL As String, ByVal ParamArray ao_Values() As Object)
-        Using lo_Con As New OleDbConnection(wf_connection())
-            Using lo_Cmd As New OleDbCommand(as_SQL, lo_Con)
-                wp_AddParameters(lo_Cmd, ao_Values)
-                lo_Con.Open()
-                lo_Cmd.ExecuteNonQuery()
-            End Using
-        End Using
+        clsDataStore.Access.UpdateStatement(as_SQL, ao_Values)
     End Sub
 
 #End Region

@@ -122,6 +122,10 @@ Public Class frmLogin
                         txtLogin.Text = "Galbetia"
                         txtPassword.Text = "demo"
                         tsmLicenceRequest.Visible = False
+                    Case eEdition.Lite
+                        ' The Lite screen hides the login boxes and logs in as the seed employee.
+                        txtLogin.Text = "Galbetia"
+                        txtPassword.Text = "demo"
                 End Select
             End If
 

@@ -27,3 +27,13 @@ Public Class MainWindowTests
         Assert.IsType(Of frmMyProfile)(lo_Form)
     End Sub
 End Class
+
+Public Class LiteLoginTests
+    <Fact>
+    Public Sub TheLiteScreenLogsInWithItsHiddenBoxesAsTheSeedEmployee()
+        Dim lo_Login As frmLogin = Login(Nothing, Nothing)
+        Assert.False(lo_Login.txtLogin.Visible)
+        Assert.Equal(1L, gl_EmpID)
+        Assert.True(Application.OpenForms.OfType(Of frmliteexpiredSplash).Single().Visible)
+    End Sub
+End Class

@@ -96,11 +96,13 @@ Public Class StartTests
         OnForm = Sub(f)
                      Dim lo_Ini As frmINISettings = TryCast(f, frmINISettings)
                      If lo_Ini Is Nothing Then Exit Sub
-                     ls_Shown = lo_Ini.txtDBPath.Text
-                     lo_Ini.btnverify.PerformClick()
-                     lo_Ini.txtDBPath.Text = ls_Dir & "\Other"
-                     lo_Ini.btnverify.PerformClick()
-                     lo_Ini.tsbSave.PerformClick()
+                     lo_Ini.BeginInvoke(Sub()
+                                            ls_Shown = lo_Ini.txtDBPath.Text
+                                            lo_Ini.btnverify.PerformClick()
+                                            lo_Ini.txtDBPath.Text = ls_Dir & "\Other"
+                                            lo_Ini.btnverify.PerformClick()
+                                            lo_Ini.tsbSave.PerformClick()
+                                        End Sub)
                  End Sub
         lo_Login.tsmINISetting.PerformClick()
         Pump()

@@ -52,8 +52,9 @@ Public Module TestSupport
         NewDatabase()
         Dim lo_Login As New frmLogin
         lo_Login.Show()
-        lo_Login.txtLogin.Text = user
-        lo_Login.txtPassword.Text = password
+        ' Nothing keeps what the screen fills in itself.
+        If user IsNot Nothing Then lo_Login.txtLogin.Text = user
+        If password IsNot Nothing Then lo_Login.txtPassword.Text = password
         lo_Login.btnlogin.PerformClick()
         Pump()
         Return lo_Login
