@@ -159,32 +159,6 @@ Public Class ExpenseLeaveTests
         End Try
     End Sub
 
-    ''' <summary>Starts Debian's vsftpd on a free port of this machine, anonymous uploads into a folder of the test; returns its URL.</summary>
-    Private Function StartFtp(ByVal as_Root As String, ByRef ao_Server As Process) As String
-        Directory.CreateDirectory(Path.Combine(as_Root, "TimeTracker_DMS", "Expense"))
-        Directory.CreateDirectory(as_Root & ".empty")
-        Process.Start("chown", "-R ftp " & Path.Combine(as_Root, "TimeTracker_DMS")).WaitForExit()
-        Dim lo_Free As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
-        lo_Free.Start()
-        Dim li_Port As Integer = CType(lo_Free.LocalEndpoint, Net.IPEndPoint).Port
-        lo_Free.Stop()
-        File.WriteAllText(as_Root & ".conf", String.Join(vbLf, "listen=YES", "listen_address=127.0.0.1", "listen_port=" & li_Port, "background=NO",
-            "anonymous_enable=YES", "local_enable=NO", "write_enable=YES", "anon_upload_enable=YES", "anon_mkdir_write_enable=YES",
-            "anon_other_write_enable=YES", "no_anon_password=YES", "anon_root=" & as_Root, "secure_chroot_dir=" & as_Root & ".empty",
-            "seccomp_sandbox=NO", "xferlog_enable=NO") & vbLf)
-        ao_Server = Process.Start("/usr/sbin/vsftpd", as_Root & ".conf")
-        For li_Try As Integer = 1 To 50
-            Try
-                Using lo_Client As New Net.Sockets.TcpClient("127.0.0.1", li_Port)
-                End Using
-                Exit For
-            Catch ex As Net.Sockets.SocketException
-                Threading.Thread.Sleep(100)
-            End Try
-        Next
-        Return "ftp://127.0.0.1:" & li_Port
-    End Function
-
     <Fact>
     Public Sub AnExpenseFtpFileIsUploadedToTheServer()
         Start()
@@ -193,6 +167,7 @@ Public Class ExpenseLeaveTests
         Dim ls_Root As String = Path.Combine(sl_ApplicationPath, "ftp")
         Dim lo_Server As Process = Nothing
         Dim ls_Settings() As String = {FTPURL, FTPUserID, FTPPassword}
+        Directory.CreateDirectory(Path.Combine(ls_Root, "TimeTracker_DMS", "Expense"))
         FTPURL = StartFtp(ls_Root, lo_Server)
         FTPUserID = "anonymous"
         FTPPassword = "guest"

@@ -296,29 +296,4 @@ Public Class TimesheetTests
             BasCommon.FTPURL = ls_Settings(0) : BasCommon.FTPUserID = ls_Settings(1) : BasCommon.FTPPassword = ls_Settings(2)
         End Try
     End Sub
-
-    ''' <summary>Starts Debian's vsftpd on a free port of this machine, anonymous and writable in the folder; returns its URL.</summary>
-    Private Shared Function StartFtp(ByVal root As String, ByRef server As Process) As String
-        IO.Directory.CreateDirectory(root & ".empty")
-        Process.Start("chown", "-R ftp " & IO.Path.Combine(root, "TimeTracker_DMS")).WaitForExit()
-        Dim lo_Free As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
-        lo_Free.Start()
-        Dim li_Port As Integer = CType(lo_Free.LocalEndpoint, Net.IPEndPoint).Port
-        lo_Free.Stop()
-        IO.File.WriteAllText(root & ".conf", String.Join(vbLf, "listen=YES", "listen_address=127.0.0.1", "listen_port=" & li_Port, "background=NO",
-            "anonymous_enable=YES", "local_enable=NO", "write_enable=YES", "anon_upload_enable=YES", "anon_mkdir_write_enable=YES",
-            "anon_other_write_enable=YES", "no_anon_password=YES", "anon_root=" & root, "secure_chroot_dir=" & root & ".empty",
-            "seccomp_sandbox=NO", "xferlog_enable=NO") & vbLf)
-        server = Process.Start("/usr/sbin/vsftpd", root & ".conf")
-        For li_Try As Integer = 1 To 50
-            Try
-                Using lo_Client As New Net.Sockets.TcpClient("127.0.0.1", li_Port)
-                End Using
-                Exit For
-            Catch ex As Net.Sockets.SocketException
-                Threading.Thread.Sleep(100)
-            End Try
-        Next
-        Return "ftp://127.0.0.1:" & li_Port
-    End Function
 End Class
