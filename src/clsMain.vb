@@ -52,7 +52,8 @@ Public Class clsLkey
         Dim n = "Win32_LogicalDisk=""" & DriveToCheck & """"
         ddisk = New Management.ManagementObject(n)
 
-        Return eKey & ddisk.Item("VolumeSerialNumber")
+        ' getPKey and GetLicenceKey read three letters before the 8-digit serial: "x" for an edition or client type not named above (Lite).
+        Return eKey.PadRight(3, "x"c) & ddisk.Item("VolumeSerialNumber")
 
     End Function
     Function GetPrifix(ByVal EditionType As eEdition, ByVal ClientType As eClientType) As String

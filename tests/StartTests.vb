@@ -120,12 +120,17 @@ Public Class StartTests
         lo_Login.tsmLicenceRequest.PerformClick()
         Pump()
         Dim lo_Licence As frmLicence = Application.OpenForms.OfType(Of frmLicence).Single()
+        ' The product key: the Lite prefix, then "Exx" and this machine's volume serial (8 hex digits) in the key's coding.
+        Dim ls_Key As String = lo_Licence.txtProductKey.Text
+        Assert.Matches("^T-[0-9.]+/", ls_Key)
+        Assert.Matches("^Exx[0-9A-F]{8}$", New clsPKey().GetHDDNo(ls_Key.Substring(ls_Key.IndexOf("/") + 1)))
         lo_Licence.tsmiMail.PerformClick()
         Pump()
         Assert.Equal("", AllMessages())
         Dim ls_Mail As String = IO.Directory.GetFiles(ls_Outbox, "*.eml").OrderBy(Function(f) IO.File.GetLastWriteTime(f)).Last()
         Assert.Equal(li_Before + 1, IO.Directory.GetFiles(ls_Outbox, "*.eml").Length)
         Assert.Contains("Subject: License request for Time Tracker", IO.File.ReadAllText(ls_Mail))
+        Assert.Contains("Product Key :" & vbCrLf & ls_Key & vbCrLf, IO.File.ReadAllText(ls_Mail))
         Assert.Contains("Version : " & gs_MajorVer & " R " & gs_MinorVer & "." & gs_BuildVer, IO.File.ReadAllText(ls_Mail))
         Assert.True(lo_Licence.IsDisposed)
     End Sub
