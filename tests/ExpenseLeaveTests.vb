@@ -54,12 +54,16 @@ Public Class ExpenseLeaveTests
         Return lo_Form
     End Function
 
-    ''' <summary>A click on a grid cell as the user makes it: the cell becomes current, then the click events run.</summary>
-    Private Sub ClickCell(ByVal grid As DataGridView, ByVal row As Integer, ByVal column As String, Optional ByVal tick As Boolean = False)
-        grid.CurrentCell = grid.Rows(row).Cells(column)
-        If tick Then grid.CurrentCell.Value = True
-        Dim lo_Args As New DataGridViewCellEventArgs(grid.Columns(column).Index, row)
-        For Each ls_Event As String In New String() {"OnCellClick", "OnCellContentClick"}
+    ''' <summary>A left mouse click in the middle of a grid cell, as the user gives it: a check box ticks only where the grid lets it.</summary>
+    Private Sub ClickCell(ByVal grid As DataGridView, ByVal row As Integer, ByVal column As String)
+        grid.FindForm().Activate()
+        grid.Focus()
+        Dim li_Column As Integer = grid.Columns(column).Index
+        ' A cell out of view is first brought into it, as the arrow keys do.
+        If grid.GetCellDisplayRectangle(li_Column, row, False).Right > grid.ClientSize.Width Then grid.CurrentCell = grid.Rows(row).Cells(li_Column)
+        Dim lo_Box As Drawing.Rectangle = grid.GetCellDisplayRectangle(li_Column, row, False)
+        Dim lo_Args As New MouseEventArgs(MouseButtons.Left, 1, lo_Box.X + lo_Box.Width \ 2, lo_Box.Y + lo_Box.Height \ 2, 0)
+        For Each ls_Event As String In New String() {"OnMouseDown", "OnMouseUp", "OnMouseClick"}
             GetType(DataGridView).GetMethod(ls_Event, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, New Object() {lo_Args})
         Next
         Pump()
@@ -258,7 +262,7 @@ Public Class ExpenseLeaveTests
         Dim lo_Submit As frmSubmitExpense = SubmitToday()
         Dim lo_Form As frmApproveExpense = Assert.IsType(Of frmApproveExpense)(ClickMenu("tsmiRMExpApprove"))
         RejectWith("No receipt")
-        ClickCell(lo_Form.grdAppExpense, 0, "Reject", True)
+        ClickCell(lo_Form.grdAppExpense, 0, "Reject")
         OnForm = Nothing
         lo_Form.btnSave.PerformClick()
         Pump()
@@ -308,7 +312,8 @@ Public Class ExpenseLeaveTests
         RequestLeave(New Date(2026, 3, 2), New Date(2026, 3, 2))
         Dim lo_Form As frmApproveLeave = Assert.IsType(Of frmApproveLeave)(ClickMenu("tsmiRMLvApprove"))
         RejectWith("Busy week")
-        ClickCell(lo_Form.grdAppLeave, 0, "Reject", True)
+        ClickCell(lo_Form.grdAppLeave, 0, "Reject")
+        ClickCell(lo_Form.grdAppLeave, 0, "Reject")
         OnForm = Nothing
         lo_Form.btnSave.PerformClick()
         Pump()
@@ -318,6 +323,29 @@ Public Class ExpenseLeaveTests
         Dim lo_Mine As frmRequestLeave = Assert.IsType(Of frmRequestLeave)(ClickMenu("tsmiLeaveRequest"))
         Assert.Equal("Rejected", CStr(lo_Mine.grdLeave.Rows(0).Cells("Status").Value))
         Assert.Equal("Busy week", CStr(lo_Mine.grdLeave.Rows(0).Cells("Status Reason").Value))
+    End Sub
+
+    <Fact>
+    Public Sub ReportingManagerTicksOneLeaveApprovedAndAnotherRejected()
+        Start()
+        AddLeaveType("Casual", False)
+        Dim lo_Request As frmRequestLeave = RequestLeave(New Date(2026, 3, 2), New Date(2026, 3, 3))
+        lo_Request.dtpStartDate.Value = New Date(2026, 3, 9)
+        lo_Request.dtpEndDate.Value = New Date(2026, 3, 9)
+        lo_Request.btnSave.PerformClick()
+        Dim lo_Form As frmApproveLeave = Assert.IsType(Of frmApproveLeave)(ClickMenu("tsmiRMLvApprove"))
+        ' The columns are read-only: a first click unlocks the row's cells, a second ticks.
+        ClickCell(lo_Form.grdAppLeave, 0, "Approve")
+        ClickCell(lo_Form.grdAppLeave, 0, "Approve")
+        RejectWith("Busy week")
+        ClickCell(lo_Form.grdAppLeave, 1, "Reject")
+        ClickCell(lo_Form.grdAppLeave, 1, "Reject")
+        OnForm = Nothing
+        lo_Form.btnSave.PerformClick()
+        Pump()
+        Assert.Equal(6L, CLng(Value("SELECT rlStatus_syscID FROM RequestLeave ORDER BY rlID")))
+        Assert.Equal(5L, CLng(Value("SELECT rlStatus_syscID FROM RequestLeave ORDER BY rlID DESC")))
+        Assert.Equal("Busy week", Value("SELECT rlStatusReason FROM RequestLeave ORDER BY rlID DESC"))
     End Sub
 
     <Fact>
