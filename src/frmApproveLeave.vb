@@ -305,8 +305,8 @@ Public Class frmApproveLeave
                 Button1.Focus()
                 ' Under Mono the grid takes no cell of a read-only column into edit, even one unlocked below, so
                 ' leaving it does not commit the tick the click toggled there: it is committed here.
-                Dim wo_Tick As IDataGridViewEditingCell = TryCast(grdAppLeave.CurrentCell, IDataGridViewEditingCell)
-                If wo_Tick IsNot Nothing AndAlso wo_Tick.EditingCellValueChanged Then grdAppLeave.CurrentCell.Value = wo_Tick.EditingCellFormattedValue
+                Dim lo_Tick As IDataGridViewEditingCell = TryCast(grdAppLeave.CurrentCell, IDataGridViewEditingCell)
+                If lo_Tick IsNot Nothing AndAlso lo_Tick.EditingCellValueChanged Then grdAppLeave.CurrentCell.Value = lo_Tick.EditingCellFormattedValue
                 wl_StaticID = CLng(grdAppLeave.Item("AppStaticID", grdAppLeave.CurrentRow.Index).Value)
                 Dim wdr_row As DataRow = odt_Approve.Rows.Find(wl_StaticID)
                 Dim wl_rowIndex As Long = odt_Approve.Rows.IndexOf(wdr_row)
