@@ -288,12 +288,17 @@ Namespace Infragistics.Win.UltraWinDock
                 TextRenderer.DrawText(e.Graphics, pane.Text, f, New Rectangle(4, 0, Width - 4, CaptionHeight), fore,
                                       TextFormatFlags.VerticalCenter Or TextFormatFlags.Left Or TextFormatFlags.EndEllipsis)
             End If
+            If f IsNot Font Then f.Dispose()
         End Sub
     End Class
 
-    ''' <summary>Where an unpinned pane would fly out; panes stay pinned here, so it stays empty.</summary>
+    ''' <summary>Where an unpinned pane would fly out; panes stay pinned here, so it stays hidden and takes no room.</summary>
     Public Class AutoHideControl
         Inherits DockManagerControl
+
+        Public Sub New()
+            Visible = False
+        End Sub
     End Class
 
     ''' <summary>The strip on a side of the host that would list unpinned panes; panes stay pinned, so it stays empty.</summary>

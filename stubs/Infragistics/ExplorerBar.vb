@@ -230,6 +230,7 @@ Namespace Infragistics.Win.UltraWinExplorerBar
                 Dim r As Rectangle = kv.Value
                 TextRenderer.DrawText(e.Graphics, kv.Key.Text, f, New Rectangle(r.X + 6, r.Y, r.Width - 6, r.Height), fore,
                                       TextFormatFlags.VerticalCenter Or TextFormatFlags.Left Or TextFormatFlags.EndEllipsis)
+                If f IsNot Font Then f.Dispose()
                 e.Graphics.DrawRectangle(SystemPens.ControlDark, r.X, r.Y, r.Width - 1, r.Height - 1)
             Next
             e.Graphics.DrawRectangle(SystemPens.ControlDark, 0, 0, Width - 1, Height - 1)

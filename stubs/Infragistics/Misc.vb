@@ -243,6 +243,7 @@ Namespace Infragistics.Win.Misc
             Dim f As Font = If(look IsNot Nothing, look.FontData.CreateFont(Font), Font)
             TextRenderer.DrawText(g, Text, f, New Rectangle(x, 0, Width - x, HeaderHeight), fore,
                                   TextFormatFlags.VerticalCenter Or TextFormatFlags.Left Or TextFormatFlags.EndEllipsis)
+            If f IsNot Font Then f.Dispose()
             ControlPaint.DrawBorder(g, ClientRectangle, SystemColors.ControlDark, ButtonBorderStyle.Solid)
             If mExpanded Then g.DrawLine(SystemPens.ControlDark, 0, HeaderHeight - 1, Width, HeaderHeight - 1)
         End Sub

@@ -291,6 +291,7 @@ Namespace Infragistics.Win.UltraWinTabControl
                 Dim fore As Color = If(look IsNot Nothing AndAlso Not look.ForeColor.IsEmpty, look.ForeColor, ForeColor)
                 Dim f As Font = If(look IsNot Nothing, look.FontData.CreateFont(Font), Font)
                 TextRenderer.DrawText(g, kv.Key.Text, f, r, fore, TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter)
+                If f IsNot Font Then f.Dispose()
                 g.DrawRectangle(SystemPens.ControlDark, r.X, r.Y, r.Width - 1, r.Height - 1)
             Next
             g.DrawRectangle(SystemPens.ControlDark, 0, h - 1, Width - 1, Height - h)
