@@ -820,6 +820,69 @@ Partial Public Class frmTimeSheet
         wp_CountAtt()
     End Sub
 
+    ''' <summary>Links a file (picked in frmLinkTimesheetDetail) to the day's timesheet; with no timesheet for the day nothing is saved, as for attachments.</summary>
+    Private Sub btnAddLink_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddLink.Click
+        Try
+            Dim lo_Links As DataTable = wf_DetailTable("ltmdFilePath", "ltmdFileName", "ltmdNotes")
+            Using lo_Link As New frmLinkTimesheetDetail
+                lo_Link.LinkDetail = lo_Links
+                lo_Link.ShowDialog()
+            End Using
+            For Each ldr_Row As DataRow In lo_Links.Rows
+                If wl_TmID > 0 Then clsDataStore.Access.InsertStatement("INSERT INTO LinkTimesheet(tmID, ltmFilePath, ltmFileName, ltmNotes) VALUES(?, ?, ?, ?)", New Object() {wl_TmID, ldr_Row(0), ldr_Row(1), ldr_Row(2)})
+            Next
+            wp_FillLink()
+            wp_CountAtt()
+            wp_AddTableStyles()
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "TimeTracker")
+        End Try
+    End Sub
+
+    ''' <summary>Sends a file (picked in frmFTPTimesheetDetail) to the day's folder on the FTP server and lists it; with no timesheet for the day nothing is saved, as for attachments.</summary>
+    Private Sub btnAddFTP_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddFTP.Click
+        Try
+            Dim lo_Files As DataTable = wf_DetailTable("ftmdFilePath", "ftmdFileName", "ftmdNotes", "ftmdFilesize")
+            Using lo_FTP As New frmFTPTimesheetDetail
+                lo_FTP.FTPDetail = lo_Files
+                lo_FTP.ShowDialog()
+            End Using
+            For Each ldr_Row As DataRow In lo_Files.Rows
+                If wl_TmID > 0 AndAlso wf_Upload_File_On_FTP(ldr_Row(0)) Then
+                    clsDataStore.Access.InsertStatement("INSERT INTO FtpTimesheet(tmID, ftmFileName, ftmNotes, ftmFilesize) VALUES(?, ?, ?, ?)", New Object() {wl_TmID, ldr_Row(1), ldr_Row(2), ldr_Row(3)})
+                End If
+            Next
+            wp_FillFTP()
+            wp_CountAtt()
+            wp_AddTableStyles()
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "TimeTracker")
+        End Try
+    End Sub
+
+    ''' <summary>The table a detail dialog adds its row to; the dialogs double quotes for SQL text, which parameters don't need, so they are undone.</summary>
+    Private Function wf_DetailTable(ByVal ParamArray Columns() As String) As DataTable
+        Dim lo_Table As New DataTable
+        For Each ls_Column As String In Columns
+            lo_Table.Columns.Add(ls_Column)
+        Next
+        AddHandler lo_Table.RowChanged, Sub(s, a) If a.Action = DataRowAction.Add Then a.Row.ItemArray = Array.ConvertAll(a.Row.ItemArray, Function(o) CObj(CStr(o).Replace("''", "'")))
+        Return lo_Table
+    End Function
+
+    ''' <summary>A row clicked in the link, attachment or FTP grid is the one View and Delete work on.</summary>
+    Private Sub grdLink_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grdLink.CellClick
+        If e.RowIndex >= 0 Then wl_LinkID = grdLink.Rows(e.RowIndex).Cells("ltmID").Value
+    End Sub
+
+    Private Sub grdAttachment_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grdAttachment.CellClick
+        If e.RowIndex >= 0 Then wl_AttID = grdAttachment.Rows(e.RowIndex).Cells("atmID").Value
+    End Sub
+
+    Private Sub grdFTP_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grdFTP.CellClick
+        If e.RowIndex >= 0 Then wl_FtmID = grdFTP.Rows(e.RowIndex).Cells("ftmID").Value
+    End Sub
+
     ''' <summary>A row clicked in the OT reason grid is the one Edit and Delete work on.</summary>
     Private Sub grdOTReason_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grdOTReason.CellClick
         If e.RowIndex >= 0 Then wl_OTID = grdOTReason.Rows(e.RowIndex).Cells("ortID").Value

@@ -41,6 +41,30 @@ Partial Public Class frmTimeSheet
             ls_Sql = Nothing
         End Try
     End Sub
+    'FUNCTION TO SEND A FILE TO THE TIMESHEET'S FOLDER ON THE FTP SERVER (MADE WHEN MISSING); FALSE WHEN THE SETTINGS ARE NOT DEFINED
+    Private Function wf_Upload_File_On_FTP(ByVal FileName As String) As Boolean
+        Dim ls_Path As String = FTPURL & "/TimeTracker_DMS/Timesheet/" & wl_TmID
+        Dim ftpReq As FtpWebRequest
+        If FTPUserID = "Not Defined" Or FTPPassword = "Not Defined" Or FTPURL = "Not Defined" Then
+            MsgBox("Please verify the settings for" & vbNewLine & " - UserID" & vbNewLine & " - Password" & vbNewLine & " - Upload Path", MsgBoxStyle.Information, "TimeTracker")
+            Return False
+        End If
+        If Not wf_CheckDirectoryOnFTP(ls_Path & "/") Then
+            ftpReq = CType(WebRequest.Create(ls_Path), FtpWebRequest)
+            ftpReq.Method = WebRequestMethods.Ftp.MakeDirectory
+            ftpReq.Credentials = New Net.NetworkCredential(FTPUserID, FTPPassword)
+            ftpReq.GetResponse().Close()
+        End If
+        ftpReq = CType(WebRequest.Create(ls_Path & "/" & Path.GetFileName(FileName)), FtpWebRequest)
+        ftpReq.Method = WebRequestMethods.Ftp.UploadFile
+        ftpReq.Credentials = New Net.NetworkCredential(FTPUserID, FTPPassword)
+        ftpReq.Proxy = Nothing
+        Using ftpStream As Stream = ftpReq.GetRequestStream(), fs As FileStream = File.OpenRead(FileName)
+            fs.CopyTo(ftpStream)
+        End Using
+        ftpReq.GetResponse().Close()
+        Return True
+    End Function
     'FUNCTION TO DELETE A FILE FROM FTP SEVER 
     Private Sub wp_DeleteFileFrom_FTP(ByVal FileName As String)
         Dim ls_Password, ls_FTPPath, ls_FtpUser, Path As String
@@ -277,17 +301,15 @@ Partial Public Class frmTimeSheet
             End If
         End Try
     End Sub
-    'FUNCTION TO BUILD THE LOCAL PATH OF A DOWNLOADED FILE INSIDE THE DMS FOLDER
+    'FUNCTION TO BUILD THE LOCAL PATH OF A DOWNLOADED FILE INSIDE THE DMS FOLDER (THE FOLDER IS MADE WHEN MISSING)
     Private Function wf_LocalDmsPath(ByVal ls_FileName As String) As String
-        Dim ls_Base As String = System.IO.Path.GetFullPath("C:\Temp\TimeTracker_DMS\")
-        Dim ls_Full As String = System.IO.Path.GetFullPath(System.IO.Path.Combine(ls_Base, ls_FileName))
-        ' GetFullPath resolves ".." and rooted names first, so a name such as "..\a.txt" becomes
-        ' C:\Temp\a.txt and fails the prefix test. The trailing backslash on the base keeps a
-        ' sibling folder like C:\Temp\TimeTracker_DMS2 from passing. An empty name resolves to the
-        ' folder itself and fails the length test.
-        If Not ls_Full.StartsWith(ls_Base, StringComparison.OrdinalIgnoreCase) OrElse ls_Full.Length = ls_Base.Length Then
+        ' The code's backslashes are read as separators where they are not (Mono), as Windows does.
+        Dim ls_Full As String = Path.GetFullPath(("C:\Temp\TimeTracker_DMS\" & ls_FileName).Replace("\"c, Path.DirectorySeparatorChar))
+        ' A name such as "..\a.txt" lands in C:\Temp and is refused, as is an empty name (the folder itself).
+        If ls_FileName = "" OrElse Not wf_IsInFolder("C:\Temp\TimeTracker_DMS", ls_Full) Then
             Throw New IO.IOException("Invalid file name: " & ls_FileName)
         End If
+        Directory.CreateDirectory(Path.GetDirectoryName(ls_Full))
         Return ls_Full
     End Function
     'FUNCTION TO DELETE A LEAVE IF THE TIMESHEET IS FOR A LEAVE 
