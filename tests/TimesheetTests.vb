@@ -266,59 +266,7 @@ Public Class TimesheetTests
     End Sub
 
     <Fact>
-    Public Sub AnFtpFileOfTheDayIsDeletedFromTheServer()
-        Dim lo_Form As frmTimeSheet = OpenWithEntry(9, 10, "ftp")
-        Dim ll_TmID As Long = CLng(Scalar("SELECT tmID FROM Timesheet"))
-        Dim ls_Root As String = IO.Path.Combine(sl_ApplicationPath, "ftp")
-        Dim ls_Stored As String = IO.Path.Combine(ls_Root, "TimeTracker_DMS", "Timesheet", CStr(ll_TmID), "plan.txt")
-        IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(ls_Stored))
-        IO.File.WriteAllText(ls_Stored, "plan")
-        clsDataStore.Access.InsertStatement("INSERT INTO FtpTimesheet(tmID, ftmFileName, ftmNotes, ftmFilesize) VALUES(?, 'plan.txt', 'site plan', 4)", New Object() {ll_TmID})
-        Dim lo_Server As Process = Nothing
-        Dim ls_Settings() As String = {BasCommon.FTPURL, BasCommon.FTPUserID, BasCommon.FTPPassword}
-        Try
-            BasCommon.FTPURL = StartFtp(ls_Root, lo_Server)
-            BasCommon.FTPUserID = "anonymous"
-            BasCommon.FTPPassword = "guest"
-            lo_Form.btnNext.PerformClick()
-            lo_Form.btnPrev.PerformClick()
-            lo_Form.uebMyTimesheet.SelectedGroup = lo_Form.uebMyTimesheet.Groups(3)
-            Pump()
-            Assert.Equal(1, lo_Form.grdFTP.RowCount)
-            lo_Form.btnDeleteFTP.PerformClick()
-            Pump()
-            Assert.Equal("", AllMessages())
-            Assert.False(IO.File.Exists(ls_Stored))
-            Assert.Equal(0L, CLng(Scalar("SELECT COUNT(*) FROM FtpTimesheet")))
-            Assert.Equal(0, lo_Form.grdFTP.RowCount)
-        Finally
-            If lo_Server IsNot Nothing AndAlso Not lo_Server.HasExited Then lo_Server.Kill()
-            BasCommon.FTPURL = ls_Settings(0) : BasCommon.FTPUserID = ls_Settings(1) : BasCommon.FTPPassword = ls_Settings(2)
-        End Try
-    End Sub
-    <Fact>
-    Public Sub ALinkAddedForTheDayIsListedAndStored()
-        Dim lo_Form As frmTimeSheet = OpenWithEntry(9, 10, "link")
-        Dim ls_File As String = IO.Path.Combine(sl_ApplicationPath, "o'brien.txt")
-        OnForm = Sub(f)
-                     Dim lo_Link As frmLinkTimesheetDetail = TryCast(f, frmLinkTimesheetDetail)
-                     If lo_Link Is Nothing Then Exit Sub
-                     lo_Link.txtFileName.Text = ls_File
-                     lo_Link.txtNotes.Text = "specs"
-                     lo_Link.btnOK.PerformClick()
-                 End Sub
-        lo_Form.uebMyTimesheet.SelectedGroup = lo_Form.uebMyTimesheet.Groups(2)
-        lo_Form.btnAddLink.PerformClick()
-        Pump()
-        Assert.Equal("", AllMessages())
-        Assert.Equal(ls_File, CStr(Scalar("SELECT ltmFilePath FROM LinkTimesheet WHERE tmID = (SELECT tmID FROM Timesheet) AND ltmNotes = 'specs'")))
-        Assert.Equal(1, lo_Form.grdLink.RowCount)
-        Assert.Equal("o'brien.txt", lo_Form.grdLink.Rows(0).Cells("ltmFileName").Value)
-        Assert.Equal("1", lo_Form.lblAtt.Text)
-    End Sub
-
-    <Fact>
-    Public Sub AnFtpFileAddedForTheDayIsListedAndOnTheServer()
+    Public Sub AnFtpFileAddedForTheDayIsListedOnTheServerAndDeleted()
         Dim lo_Form As frmTimeSheet = OpenWithEntry(9, 10, "ftp")
         Dim ls_Root As String = IO.Path.Combine(sl_ApplicationPath, "ftp")
         Dim ls_File As String = IO.Path.Combine(sl_ApplicationPath, "plan.txt")
@@ -340,13 +288,41 @@ Public Class TimesheetTests
             lo_Form.btnAddFTP.PerformClick()
             Pump()
             Dim ll_TmID As Long = CLng(Scalar("SELECT tmID FROM Timesheet"))
+            Dim ls_Stored As String = IO.Path.Combine(ls_Root, "TimeTracker_DMS", "Timesheet", CStr(ll_TmID), "plan.txt")
             Assert.Equal("", AllMessages())
-            Assert.Equal("plan", IO.File.ReadAllText(IO.Path.Combine(ls_Root, "TimeTracker_DMS", "Timesheet", CStr(ll_TmID), "plan.txt")))
+            Assert.Equal("plan", IO.File.ReadAllText(ls_Stored))
             Assert.Equal("plan.txt", CStr(Scalar("SELECT ftmFileName FROM FtpTimesheet WHERE tmID = ?", ll_TmID)))
             Assert.Equal(1, lo_Form.grdFTP.RowCount)
+            lo_Form.btnDeleteFTP.PerformClick()
+            Pump()
+            Assert.Equal("", AllMessages())
+            Assert.False(IO.File.Exists(ls_Stored))
+            Assert.Equal(0L, CLng(Scalar("SELECT COUNT(*) FROM FtpTimesheet")))
+            Assert.Equal(0, lo_Form.grdFTP.RowCount)
         Finally
             If lo_Server IsNot Nothing AndAlso Not lo_Server.HasExited Then lo_Server.Kill()
             BasCommon.FTPURL = ls_Settings(0) : BasCommon.FTPUserID = ls_Settings(1) : BasCommon.FTPPassword = ls_Settings(2)
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub ALinkAddedForTheDayIsListedAndStored()
+        Dim lo_Form As frmTimeSheet = OpenWithEntry(9, 10, "link")
+        Dim ls_File As String = IO.Path.Combine(sl_ApplicationPath, "o'brien.txt")
+        OnForm = Sub(f)
+                     Dim lo_Link As frmLinkTimesheetDetail = TryCast(f, frmLinkTimesheetDetail)
+                     If lo_Link Is Nothing Then Exit Sub
+                     lo_Link.txtFileName.Text = ls_File
+                     lo_Link.txtNotes.Text = "specs"
+                     lo_Link.btnOK.PerformClick()
+                 End Sub
+        lo_Form.uebMyTimesheet.SelectedGroup = lo_Form.uebMyTimesheet.Groups(2)
+        lo_Form.btnAddLink.PerformClick()
+        Pump()
+        Assert.Equal("", AllMessages())
+        Assert.Equal(ls_File, CStr(Scalar("SELECT ltmFilePath FROM LinkTimesheet WHERE tmID = (SELECT tmID FROM Timesheet) AND ltmNotes = 'specs'")))
+        Assert.Equal(1, lo_Form.grdLink.RowCount)
+        Assert.Equal("o'brien.txt", lo_Form.grdLink.Rows(0).Cells("ltmFileName").Value)
+        Assert.Equal("1", lo_Form.lblAtt.Text)
     End Sub
 End Class
