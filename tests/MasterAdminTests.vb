@@ -507,21 +507,52 @@ Public Class MasterAdminTests
         Assert.StartsWith("Record Saved !", AllMessages())
     End Sub
 
+    ''' <summary>Fills Create Database with server localhost (a server folder of the SQL Server stand-in) and that catalog; returns the catalog's file.</summary>
+    Private Shared Function CatalogFile(ByVal form As frmCreateDatabase, ByVal catalog As String) As String
+        Dim ls_Server As String = IO.Path.Combine(IO.Path.GetDirectoryName(GetType(frmCreateDatabase).Assembly.Location), "SqlServer", "localhost")
+        IO.Directory.CreateDirectory(ls_Server)
+        form.txtServer.Text = "localhost"
+        form.txtdbname.Text = catalog
+        form.txtuserid.Text = "sa"
+        form.txtpwd.Text = "pw"
+        Return IO.Path.Combine(ls_Server, catalog & ".mdf")
+    End Function
+
     <Fact>
-    Public Sub CreateDatabaseNeedsItsFieldsAndRefusesAnUnreachableServer()
+    Public Sub CreateDatabaseNeedsItsFieldsAndACatalogThatIsThere()
         OpenMain()
         Messages.Clear()
         Dim lo_Form As frmCreateDatabase = CType(ClickMenu("tsmCreateDatabase"), frmCreateDatabase)
         lo_Form.btnCreateDatabase.PerformClick()
         Assert.Equal("Please enter server name", lo_Form.epCdb.GetError(lo_Form.txtServer))
         Assert.Equal("Please enter password", lo_Form.epCdb.GetError(lo_Form.txtpwd))
-        lo_Form.txtServer.Text = "nohost.invalid"
-        lo_Form.txtdbname.Text = "TimeTracker"
-        lo_Form.txtuserid.Text = "sa"
-        lo_Form.txtpwd.Text = "pw"
+        CatalogFile(lo_Form, "NoSuchCatalog")
+        lo_Form.btnVerify.PerformClick()
         lo_Form.btnCreateDatabase.PerformClick()
-        Assert.Equal("Please check database setting.", AllMessages())
+        Assert.Equal(" SQL Connection ...   Not OK" & vbCrLf & vbCrLf & "Please check database setting.", AllMessages())
         Assert.Equal("", INIReadWrite.INIRead(sl_INIPath, "SqlServer", "Server"))
         lo_Form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub CreateDatabaseFillsAnEmptyCatalog()
+        OpenMain()
+        Messages.Clear()
+        Dim lo_Form As frmCreateDatabase = CType(ClickMenu("tsmCreateDatabase"), frmCreateDatabase)
+        Dim ls_Catalog As String = "tt_" & Guid.NewGuid.ToString("N")
+        Dim ls_File As String = CatalogFile(lo_Form, ls_Catalog)
+        IO.File.Create(ls_File).Dispose()
+        lo_Form.btnVerify.PerformClick()
+        lo_Form.btnCreateDatabase.PerformClick()
+        Pump() ' the quit message of the program's Application.Exit goes here, not into the next test
+        Assert.StartsWith(" SQL Connection ...  OK " & vbCrLf & vbCrLf & "Database created successfully!", AllMessages())
+        Assert.Equal(ls_Catalog, INIReadWrite.INIRead(sl_INIPath, "SqlServer", "DatabaseName"))
+        Using lo_Cn As New Mono.Data.Sqlite.SqliteConnection("Data Source=" & ls_File), lo_Cmd As New Mono.Data.Sqlite.SqliteCommand(
+            "SELECT (SELECT COUNT(1) FROM sqlite_master WHERE type = 'table' AND name <> 'sqlite_sequence') || ' ' || (SELECT MAX(davID) FROM DataVersion) || ' ' ||" &
+            " (SELECT empLoginID FROM Employee WHERE profID = 1) || ' ' || (SELECT COUNT(1) FROM ProfileRights) || ' ' || (SELECT MAX(modID) FROM Modules)", lo_Cn)
+            lo_Cn.Open()
+            Assert.Equal("44 1 galbetia 220 58", lo_Cmd.ExecuteScalar())
+        End Using
+        IO.File.Delete(ls_File)
     End Sub
 End Class
