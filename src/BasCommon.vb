@@ -395,7 +395,8 @@ Module BasCommon
     ''' restored. Errors go to the menu handler that called it.
     ''' </summary>
     Public Sub wp_Restore()
-        Dim ls_TempFolder As String = "C:\Temp\TimeTracker"
+        ' The separators are the system's, so that Exists, Delete and CreateDirectory name the same folder (Mono).
+        Dim ls_TempFolder As String = "C:\Temp\TimeTracker".Replace("\"c, IO.Path.DirectorySeparatorChar)
         Dim odt_Check As New DataTable
         Dim ofDialog As New OpenFileDialog
         ofDialog.RestoreDirectory = True

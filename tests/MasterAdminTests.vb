@@ -461,7 +461,7 @@ Public Class MasterAdminTests
         clsDataStore.Access.InsertStatement("INSERT INTO Task (tsName) VALUES (?)", New Object() {"Later"})
         OnForm = Sub(f) OpenFile(f, ls_File)
         ClickMenu("tsmiRestore")
-        Assert.Contains("Data restoration successful.", AllMessages())
+        Assert.EndsWith("Data restoration successful. ", AllMessages())
         Assert.Equal({"Kept"}, clsDataStore.Access.FillStatement("SELECT tsName FROM Task").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToArray())
     End Sub
 
