@@ -46,6 +46,8 @@ Module BasCommon
     Public gs_FTPPassword As String
     Public gs_BackupPath As String
     Public gs_DMSPath As String
+    ' The temporary folder of viewed DMS files: a full path with the system's separators, so that Directory, File and Process.Start calls name one folder (Mono).
+    Public ReadOnly gs_TempDMSFolder As String = IO.Path.GetFullPath("C:\Temp\TimeTracker_DMS".Replace("\"c, IO.Path.DirectorySeparatorChar))
 
 
     '===============================================================================================

@@ -259,15 +259,15 @@ Partial Public Class frmExpense
             ' "Not Defined" marks an unset setting. If any one of the three is unset, the user
             ' gets a message and nothing is downloaded.
             If ls_FtpUserID <> "Not Defined" And ls_FtpPassword <> "Not Defined" And ls_FtpURL <> "Not Defined" Then
-                If Directory.Exists("C:\Temp\TimeTracker_DMS") = False Then
-                    Directory.CreateDirectory("C:\Temp\TimeTracker_DMS")
+                If Directory.Exists(gs_TempDMSFolder) = False Then
+                    Directory.CreateDirectory(gs_TempDMSFolder)
                 End If
 
                 ' A copy already in the local folder is opened as is and the server is not
                 ' contacted, so a changed server file is not picked up while the local copy
                 ' exists.
-                If (File.Exists("C:\Temp\TimeTracker_DMS\" + ls_ViewFileName)) Then
-                    System.Diagnostics.Process.Start("C:\Temp\TimeTracker_DMS\" + ls_ViewFileName)
+                If (File.Exists(gs_TempDMSFolder + "\" + ls_ViewFileName)) Then
+                    System.Diagnostics.Process.Start(gs_TempDMSFolder + "\" + ls_ViewFileName)
                 Else
                     ' download file
                     request = DirectCast(WebRequest.Create(ls_FtpURL + "/TimeTracker_DMS/Expense/" + CStr(wl_ExpID) + "/" + ls_ViewFileName), FtpWebRequest)
@@ -276,7 +276,7 @@ Partial Public Class frmExpense
                     ftpStream = response.GetResponseStream
 
                     ' Get the FTP Server's Response Stream 
-                    fs = File.Create("C:\Temp\TimeTracker_DMS\" + ls_ViewFileName)
+                    fs = File.Create(gs_TempDMSFolder + "\" + ls_ViewFileName)
                     ' Open a File Stream to Write the Downloaded File 
 
                     ' Read bytes from the FTP Stream, write them to the File Stream 
@@ -295,7 +295,7 @@ Partial Public Class frmExpense
                     ' not held open for writing. The second Close in Finally does no harm.
                     fs.Close()
 
-                    System.Diagnostics.Process.Start("C:\Temp\TimeTracker_DMS\" + ls_ViewFileName)
+                    System.Diagnostics.Process.Start(gs_TempDMSFolder + "\" + ls_ViewFileName)
 
                 End If
             Else

@@ -143,8 +143,8 @@ Public Class frmLogin
                 End If
 
                 'clearing data from previous version
-                If System.IO.Directory.Exists("C:\Temp\TimeTracker_DMS") Then
-                    System.IO.Directory.Delete("C:\Temp\TimeTracker_DMS", True)
+                If System.IO.Directory.Exists(gs_TempDMSFolder) Then
+                    System.IO.Directory.Delete(gs_TempDMSFolder, True)
                 End If
             End If
 

@@ -97,12 +97,12 @@ Partial Public Class frmMainEnterprise
                 ''''''''''''''''''''''''''''''''''''''''''''
                 'Clear the Temporary Files stored while Using the DMS
 
-                If (IO.Directory.Exists("C:\Temp\TimeTracker_DMS")) Then
+                If (IO.Directory.Exists(gs_TempDMSFolder)) Then
                     ' The True argument makes the delete recursive, so files and subfolders are
                     ' removed with the folder. If a file is still locked the call throws, the
                     ' Catch shows the message, and the licence check and Application.Exit below
                     ' are not reached.
-                    IO.Directory.Delete("C:\Temp\TimeTracker_DMS", True)
+                    IO.Directory.Delete(gs_TempDMSFolder, True)
                 End If
 
                 If og_License.IsRegistered = True Then

@@ -509,7 +509,7 @@ Partial Public Class frmMainEnterprise
             ' missing folder from raising an error. If the delete throws, for instance because
             ' a file in the folder is still open, Application.Exit below is never reached and
             ' the program stays open after the message.
-            If Directory.Exists("C:\Temp\TimeTracker_DMS") Then Directory.Delete("C:\Temp\TimeTracker_DMS", True)
+            If Directory.Exists(gs_TempDMSFolder) Then Directory.Delete(gs_TempDMSFolder, True)
             Application.Exit()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")

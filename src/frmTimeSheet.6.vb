@@ -502,12 +502,12 @@ Partial Public Class frmTimeSheet
             If wl_TmID > 0 Then
 
                 ls_NewFile = ls_DMSPath & "\TimeTracker_DMS\Timesheet\" & wl_TmID & "\" & grdAttachment.CurrentRow.Cells("atmFileName").Value
-                ls_TempFile = "C:\Temp\TimeTracker_DMS\" & grdAttachment.CurrentRow.Cells("atmFileName").Value
+                ls_TempFile = gs_TempDMSFolder & "\" & grdAttachment.CurrentRow.Cells("atmFileName").Value
 
                 ' Both the stored file and its temp copy are checked before any folder is created
                 ' or any file is copied. A file name that escapes either folder therefore stops
                 ' here with no side effect.
-                If Not wf_IsInFolder(ls_DMSPath & "\TimeTracker_DMS\Timesheet\" & wl_TmID, ls_NewFile) OrElse Not wf_IsInFolder("C:\Temp\TimeTracker_DMS", ls_TempFile) Then
+                If Not wf_IsInFolder(ls_DMSPath & "\TimeTracker_DMS\Timesheet\" & wl_TmID, ls_NewFile) OrElse Not wf_IsInFolder(gs_TempDMSFolder, ls_TempFile) Then
 
                     MsgBox("Please check the file path. File is moved or deleted.", MsgBoxStyle.Information, "TimeTracker")
                     Exit Sub
@@ -516,9 +516,9 @@ Partial Public Class frmTimeSheet
 
                 ' File.Copy does not create missing folders, so the temp folder must exist before
                 ' the copy below.
-                If Not Directory.Exists("C:\Temp\TimeTracker_DMS") Then
+                If Not Directory.Exists(gs_TempDMSFolder) Then
 
-                    Directory.CreateDirectory("C:\Temp\TimeTracker_DMS")
+                    Directory.CreateDirectory(gs_TempDMSFolder)
 
                 End If
 

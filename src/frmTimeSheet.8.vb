@@ -180,8 +180,8 @@ Partial Public Class frmTimeSheet
             ' "Not Defined" in any of the three settings means it was never configured, and the
             ' download is refused with a settings message.
             If ls_FtpUser <> "Not Defined" And ls_Password <> "Not Defined" And ls_FtpUrl <> "Not Defined" Then
-                If System.IO.Directory.Exists("C:\Temp\TimeTracker_DMS") = False Then
-                    System.IO.Directory.CreateDirectory("C:\Temp\TimeTracker_DMS")
+                If System.IO.Directory.Exists(gs_TempDMSFolder) = False Then
+                    System.IO.Directory.CreateDirectory(gs_TempDMSFolder)
                 End If
                 Dim ls_LocalFile As String = wf_LocalDmsPath(ls_ViewFileName)
                 'To check whether file exists or not
@@ -249,8 +249,8 @@ Partial Public Class frmTimeSheet
             ls_FtpUser = FTPUserID
             ls_Password = FTPPassword
             If ls_FtpUser <> "Not Defined" And ls_Password <> "Not Defined" And ls_FtpUrl <> "Not Defined" Then
-                If System.IO.Directory.Exists("C:\Temp\TimeTracker_DMS") = False Then
-                    System.IO.Directory.CreateDirectory("C:\Temp\TimeTracker_DMS")
+                If System.IO.Directory.Exists(gs_TempDMSFolder) = False Then
+                    System.IO.Directory.CreateDirectory(gs_TempDMSFolder)
                 End If
                 Dim ls_LocalFile As String = wf_LocalDmsPath(ls_ViewFileName)
                 'To check whether file exists or not

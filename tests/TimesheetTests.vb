@@ -135,7 +135,7 @@ Public Class TimesheetTests
     End Sub
 
     <Fact>
-    Public Sub AnAttachmentIsStoredInTheDMSFolderAndDeleted()
+    Public Sub AnAttachmentIsStoredInTheDMSFolderViewedAndDeleted()
         Dim lo_Form As frmTimeSheet = OpenWithEntry(9, 10.5, "draft")
         BasCommon.DMSPath = IO.Path.Combine(sl_ApplicationPath, "DMS")
         Dim ls_File As String = IO.Path.Combine(sl_ApplicationPath, "minutes.txt")
@@ -157,6 +157,12 @@ Public Class TimesheetTests
         Assert.True(IO.File.Exists(ls_Stored))
         Assert.Equal(1, lo_Form.grdAttachment.RowCount)
         Assert.Equal("1", lo_Form.lblAtt.Text)
+        ' View copies the file into the temporary folder and hands the copy to Process.Start.
+        lo_Form.btnViewAtt.PerformClick()
+        Pump()
+        Assert.Equal("minutes", IO.File.ReadAllText(IO.Path.Combine(gs_TempDMSFolder, "minutes.txt")))
+        Assert.Equal("Access denied", AllMessages())
+        Messages.Clear()
         lo_Form.btnDelAtt.PerformClick()
         Pump()
         Assert.Equal(0L, CLng(Scalar("SELECT COUNT(*) FROM AttachmentTimesheet")))
