@@ -304,9 +304,9 @@ Partial Public Class frmTimeSheet
     'FUNCTION TO BUILD THE LOCAL PATH OF A DOWNLOADED FILE INSIDE THE DMS FOLDER (THE FOLDER IS MADE WHEN MISSING)
     Private Function wf_LocalDmsPath(ByVal ls_FileName As String) As String
         ' The code's backslashes are read as separators where they are not (Mono), as Windows does.
-        Dim ls_Full As String = Path.GetFullPath(("C:\Temp\TimeTracker_DMS\" & ls_FileName).Replace("\"c, Path.DirectorySeparatorChar))
+        Dim ls_Full As String = Path.GetFullPath((gs_TempDMSFolder & "\" & ls_FileName).Replace("\"c, Path.DirectorySeparatorChar))
         ' A name such as "..\a.txt" lands in C:\Temp and is refused, as is an empty name (the folder itself).
-        If ls_FileName = "" OrElse Not wf_IsInFolder("C:\Temp\TimeTracker_DMS", ls_Full) Then
+        If ls_FileName = "" OrElse Not wf_IsInFolder(gs_TempDMSFolder, ls_Full) Then
             Throw New IO.IOException("Invalid file name: " & ls_FileName)
         End If
         Directory.CreateDirectory(Path.GetDirectoryName(ls_Full))
