@@ -473,17 +473,19 @@ Friend Class FilteredFileNameEditor
     Public Overrides Function EditValue(ByVal context As ITypeDescriptorContext, ByVal provider As IServiceProvider, ByVal value As Object) As Object
         Select Case ObjectForm.gs_Dialog
             Case "DMS"
-                Dim fd As New FolderBrowserDialog
-                If Not value Is Nothing Then fd.ShowDialog()
-                If fd.SelectedPath <> "" Then
-                    Return fd.SelectedPath
-                End If
+                Using fd As New FolderBrowserDialog
+                    fd.ShowDialog()
+                    If fd.SelectedPath <> "" Then
+                        Return fd.SelectedPath
+                    End If
+                End Using
             Case "Backup"
-                Dim fd As New FolderBrowserDialog
-                If Not value Is Nothing Then fd.ShowDialog()
-                If fd.SelectedPath <> "" Then
-                    Return fd.SelectedPath
-                End If
+                Using fd As New FolderBrowserDialog
+                    fd.ShowDialog()
+                    If fd.SelectedPath <> "" Then
+                        Return fd.SelectedPath
+                    End If
+                End Using
         End Select
         Return MyBase.EditValue(context, provider, value)
     End Function
