@@ -110,7 +110,9 @@ Partial Public Class frmAdhocTimesheet
 
             ' show the information of the day in the calendar
             For Each lsr_Row In Me.odt_DayTable.Rows
-                Dim lap_ant1 As Infragistics.Win.UltraWinSchedule.Appointment = New Infragistics.Win.UltraWinSchedule.Appointment(CDate(lsr_Row("FromTime")), CDate(lsr_Row("ToTime")))
+                If lsr_Row.IsNull("FromTime") OrElse lsr_Row.IsNull("ToTime") Then Continue For
+                Dim lap_ant1 As Infragistics.Win.UltraWinSchedule.Appointment = New Infragistics.Win.UltraWinSchedule.Appointment(Me.umvmMonth.CalendarInfo.ActiveDay.Date.Add(CDate(lsr_Row("FromTime")).TimeOfDay), _
+                                                                                                                                   Me.umvmMonth.CalendarInfo.ActiveDay.Date.Add(CDate(lsr_Row("ToTime")).TimeOfDay))
                 If IsDBNull(lsr_Row("ProjectName")) Then
                     ' Subject lines are task, subtask and work. The project name is added in
                     ' brackets only when one is present.
@@ -306,10 +308,9 @@ Partial Public Class frmAdhocTimesheet
                 ' Base hours must be loaded before wp_Retrieve works out overtime against them.
                 Me.wp_GetBaseHours() ' get the employee timesheet working hours
 
-                ' wp_GetTmID runs before the retrieve and the status, leave, holiday and
-                ' attachment lookups that follow.
+                ' wp_GetTmID runs before the status, leave and holiday lookups, the retrieve and
+                ' the attachment lookups that follow.
                 Me.wp_GetTmID()
-                Me.wp_Retrieve() ' gets the appointment for the employeeID without project id
                 ls_Date = CType(Me.umvmMonth.CalendarInfo.ActiveDay.Date, String)
 
                 'code added for getstatusid and getting leave type
@@ -318,6 +319,7 @@ Partial Public Class frmAdhocTimesheet
                 Me.wp_GetHolID()
                 Me.wp_FillOTReason() 'Added for OT Reason
                 Me.wp_GetLeaveType()
+                Me.wp_Retrieve() ' gets the appointment for the employeeID without project id
                 Me.wp_CountAtt()
                 Me.wp_GetStmID()    ' set values for attachment and ftp enable
                 Me.wp_GetExpenseStatus()
@@ -377,9 +379,9 @@ Partial Public Class frmAdhocTimesheet
             Me.wp_GetStatusID()
             Me.wp_GetReqLeaveID() 'for Requester Leave ID
             Me.wp_GetHolID()
+            Me.wp_GetLeaveType()
             Me.wp_Retrieve() ' gets the appointment for the employeeID without project id
             Me.wp_FillOTReason() 'Added for OT Reason
-            Me.wp_GetLeaveType()
             Me.wp_CountAtt()
             Me.wp_GetStmID()    ' set values for attachment and ftp enable
             Me.wp_GetExpenseStatus()
@@ -410,9 +412,9 @@ Partial Public Class frmAdhocTimesheet
             Me.wp_GetStatusID()
             Me.wp_GetReqLeaveID() 'for Requester Leave ID
             Me.wp_GetHolID()
+            Me.wp_GetLeaveType()
             Me.wp_Retrieve() ' gets the appointment for the employeeID without project id
             Me.wp_FillOTReason() 'Added for OT Reason
-            Me.wp_GetLeaveType()
             Me.wp_CountAtt()
             Me.wp_GetStmID()    ' set values for attachment and ftp enable
             Me.wp_GetExpenseStatus()
