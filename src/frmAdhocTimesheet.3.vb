@@ -32,9 +32,9 @@ Partial Public Class frmAdhocTimesheet
             Call wp_GetStatusID()
             Call wp_GetReqLeaveID()
             Call wp_GetHolID()
+            Call wp_GetLeaveType()
             Call wp_Retrieve()
             Call wp_FillOTReason()
-            Call wp_GetLeaveType()
             Call wp_CountAtt()
             Call wp_GetStmID()
             Call wp_GetExpenseStatus()
@@ -236,8 +236,8 @@ Partial Public Class frmAdhocTimesheet
         Dim ls_SQL As String
         Dim lrowtmDate As DataRow
         Dim ldtm As DateTime
-        ' A single Appearance object is given to every matching day, so a change to it affects all
-        ' of those days together.
+        ' Each matching date is bolded through its own day look, so only that date in that year
+        ' is affected.
         Dim lapp_active As New Infragistics.Win.Appearance
 
         Try
@@ -252,7 +252,7 @@ Partial Public Class frmAdhocTimesheet
                 'while looping the row values in table change the color code
                 lapp_active.FontData.Bold = Infragistics.Win.DefaultableBoolean.True
                 ldtm = CDate(lrowtmDate!TmDate)
-                Me.UltraCalendarLook1.DaysOfYearLook(ldtm).Appearance = lapp_active
+                Me.UltraCalendarLook1.GetDayLook(ldtm, True).Appearance.FontData.Bold = Infragistics.Win.DefaultableBoolean.True
 
             Next
 
@@ -302,8 +302,8 @@ Partial Public Class frmAdhocTimesheet
     End Sub
 
     ''' <summary>
-    ''' Marks leave in green in two ways. First it takes requests with rlStatus_syscID 6 that start
-    ''' in the month. Then it takes timesheet days that carry a lvID.
+    ''' Marks leave in green in two ways. First it takes requests with rlStatus_syscID 6 that overlap
+    ''' the month. Then it takes timesheet days that carry a lvID.
     ''' </summary>
     Private Sub wp_ActiveLeave(ByVal Mnth As Integer, ByVal year As Long)
 
@@ -318,7 +318,8 @@ Partial Public Class frmAdhocTimesheet
         Try
 
             ls_SQL = "SELECT rlID,rlFromDate,rlToDate FROM RequestLeave " & _
-            " WHERE MONTH(rlFromDate) = " & Mnth & " AND YEAR(rlFromDate) = " & year & _
+            " WHERE (YEAR(rlFromDate) * 12 + MONTH(rlFromDate)) <= " & (year * 12 + Mnth) & _
+            " AND (YEAR(rlToDate) * 12 + MONTH(rlToDate)) >= " & (year * 12 + Mnth) & _
             " AND rlStatus_syscID = " & 6 & " AND empID = " & wl_EmpID
 
             clsDataStore.Access.FillStatement(ls_SQL, ldt_Leave)
@@ -366,8 +367,8 @@ Partial Public Class frmAdhocTimesheet
             ls_SQL = "SELECT " & ClsFieldParser.datediffformat(ClsFieldParser.DateInterval.day, "rlFromDate", "rlToDate") & _
             " FROM RequestLeave WHERE rlID = " & wl_ReqLeave
             wl_NoOfDays = clsDataStore.Access.GetSingleValue(ls_SQL)
-            ' A request whose from and to dates are the same day gives 0 and is skipped here.
-            If wl_NoOfDays = 0 Then
+            ' A request whose to date is before its from date gives a negative count and is skipped here.
+            If wl_NoOfDays < 0 Then
                 Exit Sub
             End If
             ' Adds 1 because both end dates count. For example, from day 3 to day 5 the difference
