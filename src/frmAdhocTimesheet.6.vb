@@ -148,6 +148,8 @@ Partial Public Class frmAdhocTimesheet
             End With
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
+        Finally
+            ofrmTimeDetails.Dispose()
         End Try
 
 
@@ -181,10 +183,9 @@ Partial Public Class frmAdhocTimesheet
             orow = odt_DayTable.Rows.Find(wl_StaticID)
             l_Index = odt_DayTable.Rows.IndexOf(orow)
 
-            ' Exit Try leaves wl_TmdID holding the previously clicked entry's value. The cursor is
+            ' An index of -1 leaves wl_TmdID holding the previously clicked entry's value. The cursor is
             ' still restored, because that line sits after End Try.
-            If l_Index = -1 Then Exit Try
-            wl_TmdID = odt_DayTable.Rows(l_Index).Item("tmdID")
+            If l_Index <> -1 Then wl_TmdID = odt_DayTable.Rows(l_Index).Item("tmdID")
 
 
             If odt_DayTable.Rows.Count = 0 Then
