@@ -13,6 +13,7 @@ Public Class frmApproveExpense
     Dim ws_FromDate As String
     Dim ws_ToDate As String
     Dim wl_ModID As Long
+    Dim wb_EditFailed As Boolean
 
     Property LoadAppExp() As Long
         Get
@@ -88,9 +89,7 @@ Public Class frmApproveExpense
     End Sub
 
     ''' <summary>
-    ''' Writes every listed row, not only the ticked ones. A row with neither box ticked is written
-    ''' back with status 4, so it stays pending, but it still gets this manager and the status date
-    ''' stamped on it.
+    ''' Writes only the ticked rows. A row with neither box ticked is left as it is, pending.
     ''' </summary>
     Private Sub wp_Edit() Implements IMaster.wp_Edit
         Dim AESQL As String
@@ -99,6 +98,7 @@ Public Class frmApproveExpense
         Dim trx As New clsDataStore.Access.Transaction
         Dim ls_SDESQL As String
         Dim ls_SRE As String
+        wb_EditFailed = False
         Try
             ls_Date = "'" & Format(Today, "yyyy-MM-dd") & "'"
             ' All submissions and their Expense lines are updated in one transaction. If any
@@ -114,6 +114,7 @@ Public Class frmApproveExpense
                 Else
                     AErowStatus = 4
                 End If
+                If AErowStatus = 4 Then Continue For
 
                 If IsDBNull(_DataRow.Item("seStatusReason")) Then
                     ls_SRE = ""
@@ -142,6 +143,7 @@ Public Class frmApproveExpense
             MsgBox("Record Saved!", MsgBoxStyle.Information, "TimeTracker")
         Catch ex As Exception
             trx.RollbackTransaction()
+            wb_EditFailed = True
             MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
         End Try
     End Sub
@@ -217,6 +219,7 @@ Public Class frmApproveExpense
         Try
             wp_Clear()
             wp_Fill()
+            wp_RowCount()
             grdAppExpense.ClearSelection()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
@@ -233,6 +236,7 @@ Public Class frmApproveExpense
             If grdAppExpense.Rows.Count > 0 Then
                 If wf_Isvalid() = True Then
                     wp_Edit()
+                    If wb_EditFailed Then Exit Sub
                     wp_Clear()
                     wp_Fill()
                     wp_RowCount()
@@ -297,19 +301,19 @@ Public Class frmApproveExpense
                 Button1.Focus()
                 wl_StaticID = CType(grdAppExpense.Item("AppStaticID", grdAppExpense.CurrentRow.Index).Value, Long)
                 ' AppStaticID is the local key from wp_DataTable. The row's index in the table is
-                ' then used as the grid row index, which assumes the grid shows rows in table
-                ' order.
+                ' used to read the table; the locks go on the grid's current row, whatever the
+                ' grid's sort order.
                 _Datarow = odt_Approve.Rows.Find(wl_StaticID)
                 rowAppNo = odt_Approve.Rows.IndexOf(_Datarow)
                 If odt_Approve.Rows(rowAppNo)("Approve") = True Then
-                    grdAppExpense.Rows(rowAppNo).Cells("Reject").ReadOnly = True
+                    grdAppExpense.CurrentRow.Cells("Reject").ReadOnly = True
                 ElseIf odt_Approve.Rows(rowAppNo)("Approve") = False Then
-                    grdAppExpense.Rows(rowAppNo).Cells("Reject").ReadOnly = False
+                    grdAppExpense.CurrentRow.Cells("Reject").ReadOnly = False
                 End If
                 If odt_Approve.Rows(rowAppNo)("Reject") = True Then
-                    grdAppExpense.Rows(rowAppNo).Cells("Approve").ReadOnly = True
+                    grdAppExpense.CurrentRow.Cells("Approve").ReadOnly = True
                 ElseIf odt_Approve.Rows(rowAppNo)("Reject") = False Then
-                    grdAppExpense.Rows(rowAppNo).Cells("Approve").ReadOnly = False
+                    grdAppExpense.CurrentRow.Cells("Approve").ReadOnly = False
                 End If
                 ' The reason dialog opens only when Reject is ticked in the Reject column. It gets
                 ' the whole table plus this row's key.
@@ -558,8 +562,8 @@ Public Class frmApproveExpense
                                      "SubmitExpense.seStatus_syscID," & _
                                      " Employee.empID,submitExpense.seStatusReason," & _
                                      " submitExpense.seLastRejectReason " & _
-                                     "FROM SubmitExpense LEFT JOIN Expense ON Expense.seID = SubmitExpense.seID" & _
-                                     " LEFT JOIN Employee ON SubmitExpense.empID = Employee.empID" & _
+                                     "FROM ((SubmitExpense LEFT JOIN Expense ON Expense.seID = SubmitExpense.seID)" & _
+                                     " LEFT JOIN Employee ON SubmitExpense.empID = Employee.empID)" & _
                                      " LEFT JOIN sysChild ON submitExpense.seStatus_syscID = sysChild.syscID" & _
                                      " GROUP BY SubmitExpense.seID,SubmitExpense.seDate," & _
                                      " submitExpense.seFromDate,submitExpense.seToDate,Employee.EmpName," & _
