@@ -96,6 +96,7 @@ Public Class frmApproveLeave
                 Else
                     wl_status = 4
                 End If
+                If wl_status = 4 Then Continue For
                 If IsDBNull(wdr_Rows.Item("rlStatusReason")) Then
                     wl_reason = ""
                 Else
@@ -311,14 +312,14 @@ Public Class frmApproveLeave
                 Dim wdr_row As DataRow = odt_Approve.Rows.Find(wl_StaticID)
                 Dim wl_rowIndex As Long = odt_Approve.Rows.IndexOf(wdr_row)
                 If odt_Approve.Rows(CInt(wl_rowIndex)).Item("Approve") = True Then
-                    grdAppLeave.Rows(CInt(wl_rowIndex)).Cells("Reject").ReadOnly = True
+                    grdAppLeave.CurrentRow.Cells("Reject").ReadOnly = True
                 ElseIf odt_Approve.Rows(CInt(wl_rowIndex)).Item("Approve") = False Then
-                    grdAppLeave.Rows(CInt(wl_rowIndex)).Cells("Reject").ReadOnly = False
+                    grdAppLeave.CurrentRow.Cells("Reject").ReadOnly = False
                 End If
                 If odt_Approve.Rows(CInt(wl_rowIndex)).Item("Reject") = True Then
-                    grdAppLeave.Rows(CInt(wl_rowIndex)).Cells("Approve").ReadOnly = True
+                    grdAppLeave.CurrentRow.Cells("Approve").ReadOnly = True
                 ElseIf odt_Approve.Rows(CInt(wl_rowIndex)).Item("Reject") = False Then
-                    grdAppLeave.Rows(CInt(wl_rowIndex)).Cells("Approve").ReadOnly = False
+                    grdAppLeave.CurrentRow.Cells("Approve").ReadOnly = False
                 End If
 
                 If odt_Approve.Rows(CInt(wl_rowIndex)).Item("Reject") = True And grdAppLeave.Columns.Item(grdAppLeave.CurrentCell.ColumnIndex).HeaderText = "Reject" Then
@@ -345,13 +346,13 @@ Public Class frmApproveLeave
                 Next
 
                 If chkAppAll.CheckState = CheckState.Checked Then
-                    For wl_RowIndex As Long = 0 To wl_RowCount - 1
+                    For wl_RowIndex As Long = 0 To odt_Approve.Rows.Count - 1
                         grdAppLeave.Rows(CInt(wl_RowIndex)).Cells("Approve").Value = "TRUE"
                         odt_Approve.Rows(CInt(wl_RowIndex)).Item("Approve") = "TRUE"
                         grdAppLeave.Rows(CInt(wl_RowIndex)).Cells("Reject").ReadOnly = True
                     Next
                 Else
-                    For wl_RowIndex As Long = 0 To wl_RowCount - 1
+                    For wl_RowIndex As Long = 0 To odt_Approve.Rows.Count - 1
                         grdAppLeave.Rows(CInt(wl_RowIndex)).Cells("Approve").Value = "FALSE"
                         odt_Approve.Rows(CInt(wl_RowIndex)).Item("Approve") = "FALSE"
                         grdAppLeave.Rows(CInt(wl_RowIndex)).Cells("Reject").ReadOnly = False
