@@ -18,9 +18,14 @@ Public Class frmApproveTimesheet
     ''' </summary>
     Private odt_Approve As DataTable
     ''' <summary>
-    ''' Holds the rejected days returned by frmRejectReason for the most recent rejection.
+    ''' Holds the rejected days returned by frmRejectReason for the most recent rejection, and in
+    ''' wp_Edit those of the row being saved.
     ''' </summary>
     Private odt_Date As New DataTable
+    ''' <summary>
+    ''' Rejected days returned by frmRejectReason, kept per stmID.
+    ''' </summary>
+    Private odt_Dates As New System.Collections.Generic.Dictionary(Of Long, DataTable)
 
     Private wl_StaticID As Long
     Private wl_StmID As Long
@@ -115,6 +120,7 @@ Public Class frmApproveTimesheet
             ' Clear empties the rows but keeps the columns and the grid binding, so wp_Fill can
             ' refill the same table.
             odt_Approve.Clear()
+            odt_Dates.Clear()
             epAppTimesheet.SetError(grdApp, "")
 
             'Call the Function to check the Rights of the Current User on Current Form
@@ -144,10 +150,10 @@ Public Class frmApproveTimesheet
                 ElseIf dr("Reject") = True Then
                     ll_Status = modLogin.eSysChild.Rejected
                 Else
-                    ' A row with neither box ticked is still written back as Submitted, with this
-                    ' manager and status date stamped on it.
+                    ' A row with neither box ticked is left as it is, pending.
                     ll_Status = modLogin.eSysChild.Submitted
                 End If
+                If ll_Status = modLogin.eSysChild.Submitted Then Continue For
                 If IsDBNull(dr("stmStatusReason")) Then
                     ls_Reason = ""
                 Else
@@ -168,6 +174,8 @@ Public Class frmApproveTimesheet
                 ' modLogin.eSysChild.Rejected and Approved, or no Timesheet rows are updated for
                 ' that timesheet.
                 If ll_Status = 5 Then   'Rejected
+                    odt_Date = New DataTable
+                    If odt_Dates.ContainsKey(CLng(dr("stmID"))) Then odt_Date = odt_Dates(CLng(dr("stmID")))
                     If odt_Date.Rows.Count > 0 Then
                         'This Code is to Update the Timesheet notes From the Reject alert
                         For Each drow As DataRow In odt_Date.Rows
@@ -260,7 +268,7 @@ Public Class frmApproveTimesheet
                           & " WHERE stmID = " & dr2("stmID") & "" _
                           & " AND lvID <> 0" _
                           & " AND empID = " & dr2("empID") & "" _
-                          & " AND lvType_syscID <> " & modLogin.eSysChild.HalfDay
+                          & " AND lvType_syscID = " & modLogin.eSysChild.HalfDay
                 ll_halfdayLeaves = clsDataStore.Access.GetSingleValue(ls_sql)
 
                 'LeaveDays
@@ -276,7 +284,7 @@ Public Class frmApproveTimesheet
                 ll_leaves = Math.Round(ll_leaves / 2, 2)
 
                 ll_presentdays += ll_halfdayLeaves
-                dr2("Leave") = ll_presentdays + ll_leaves
+                dr2("Leave") = ll_leaves
 
                 dr2("Total Days") = ll_Totaldays
 
@@ -356,6 +364,7 @@ Public Class frmApproveTimesheet
             wp_Clear()
             'Refill the Grid
             wp_Fill()
+            wp_RowCount()
             'Remove Grid Selection
             grdApp.ClearSelection()
         Catch ex As Exception
@@ -463,9 +472,10 @@ Public Class frmApproveTimesheet
                     lo_Reason.FromDate = CDate(ws_FromDate)
                     lo_Reason.ToDate = CDate(ws_ToDate)
                     lo_Reason.ShowDialog()
-                    ' The dialog's date table replaces any earlier one. wp_Edit applies this one
-                    ' table to every rejected row in the same save.
+                    ' The dialog's date table is kept for this row's stmID, replacing any earlier
+                    ' one for it. wp_Edit applies it to that rejected row only.
                     odt_Date = lo_Reason.DateTbl
+                    odt_Dates(CLng(odt_Approve.Rows(i)("stmID"))) = odt_Date
                 End If
             End If
         Catch ex As Exception
@@ -807,10 +817,10 @@ Public Class frmApproveTimesheet
             Dim ll_Totaldays, ll_Holidays As Double
             Dim ls_sql As String
 
-            ' Shows the chosen submission only while it is still Submitted and its employee is the
-            ' logged-in user.
+            ' Shows the chosen submission only while it is still Submitted and its employee reports
+            ' to the logged-in user.
             ls_sql = "SELECT SubmitTimesheet.stmID,SubmitTimesheet.stmFromDate, SubmitTimesheet.stmToDate,Employee.empName, SUM(tmNoOfHours) AS [Total Hrs]" _
-           & ",SUM(tmOTHours) AS [OT Hrs], SubmitTimesheet.stmDate, SubmitTimesheet.stmStatusReason, SubmitTimesheet.stmStatusDate,SubmitTimesheet.stmLastRejectReason, SubmitTimesheet.stmStatus_syscID,Employee.empID  FROM Timesheet LEFT JOIN SubmitTimesheet ON timesheet.stmid = SubmitTimesheet.stmid LEFT JOIN Employee ON SubmitTimesheet.empID = Employee.empID  GROUP BY timesheet.stmid, SubmitTimesheet.stmID,SubmitTimesheet.stmDate, SubmitTimesheet.stmFromDate,SubmitTimesheet.stmToDate, SubmitTimesheet.stmStatusReason, SubmitTimesheet.stmLastRejectReason, SubmitTimesheet.stmStatusDate,SubmitTimesheet.stmStatus_syscID, Employee.empName,Employee.empID HAVING SubmitTimesheet.stmStatus_syscID = " & modLogin.eSysChild.Submitted & " AND  SubmitTimesheet.stmID = " & wl_StmID & " AND Employee.empID = " & gl_EmpID
+           & ",SUM(tmOTHours) AS [OT Hrs], SubmitTimesheet.stmDate, SubmitTimesheet.stmStatusReason, SubmitTimesheet.stmStatusDate,SubmitTimesheet.stmLastRejectReason, SubmitTimesheet.stmStatus_syscID,Employee.empID  FROM Timesheet LEFT JOIN SubmitTimesheet ON timesheet.stmid = SubmitTimesheet.stmid LEFT JOIN Employee ON SubmitTimesheet.empID = Employee.empID  GROUP BY timesheet.stmid, SubmitTimesheet.stmID,SubmitTimesheet.stmDate, SubmitTimesheet.stmFromDate,SubmitTimesheet.stmToDate, SubmitTimesheet.stmStatusReason, SubmitTimesheet.stmLastRejectReason, SubmitTimesheet.stmStatusDate,SubmitTimesheet.stmStatus_syscID, Employee.empName,Employee.empID,Employee.empReportingMngr_empID HAVING SubmitTimesheet.stmStatus_syscID = " & modLogin.eSysChild.Submitted & " AND  SubmitTimesheet.stmID = " & wl_StmID & " AND Employee.empReportingMngr_empID = " & gl_EmpID
             clsDataStore.Access.FillStatement(ls_sql, odt_Approve)
 
             For Each dr2 As DataRow In odt_Approve.Rows
