@@ -66,8 +66,8 @@ Public Class frmAttachmentExpense
             Dim lStrfilename As String
             If odt_ExpAtt.Rows.Count > 0 Then
                 lStrfilename = Path.GetFileName(txtFileName.Text)
-                'Stored names have their quotes doubled; escape them again for the filter expression.
-                lDRows = odt_ExpAtt.Select("aexFileName = '" & lStrfilename.Replace("'", "''''") & "' AND IsDeleted = FALSE")
+                'Doubled quotes escape the literal for the filter expression.
+                lDRows = odt_ExpAtt.Select("aexFileName = '" & lStrfilename.Replace("'", "''") & "' AND IsDeleted = FALSE")
                 If lDRows.Length > 0 Then
                     MsgBox(txtFileName.Text & " is already added.", MsgBoxStyle.Information, "TimeTracker")
                     Exit Sub
@@ -75,11 +75,9 @@ Public Class frmAttachmentExpense
             End If
 
             lStrfilename = IO.Path.GetFileName(txtFileName.Text)
-            ' Quotes are doubled before storing, which the duplicate filter relies on; change both
-            ' places together.
-            orow("aexFilePath") = Trim(txtFileName.Text.Replace("'", "''"))
-            orow("aexFileName") = lStrfilename.Replace("'", "''")
-            orow("aexNotes") = Trim(txtNotes.Text.Replace("'", "''"))
+            orow("aexFilePath") = Trim(txtFileName.Text)
+            orow("aexFileName") = lStrfilename
+            orow("aexNotes") = Trim(txtNotes.Text)
             ' The row reaches the table only here; an early exit above leaves it detached and the
             ' table unchanged.
             odt_ExpAtt.Rows.Add(orow)
@@ -144,12 +142,13 @@ Public Class frmAttachmentExpense
         Me.Cursor = Cursors.WaitCursor
         Try
 
-            Dim obj As New OpenFileDialog()
+            Using obj As New OpenFileDialog()
             obj.Filter = "All files(*.*)|*.*"
             obj.ShowDialog()
 
             ' A cancelled dialog returns an empty FileName, so the previous selection is kept.
             If obj.FileName <> "" Then txtFileName.Text = obj.FileName.ToString()
+            End Using
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
