@@ -70,7 +70,7 @@ Partial Public Class frmAttachmentTimesheet
             End If
 
             ' The file is copied before the record is inserted; if the copy throws, the insert is
-            ' skipped and the message is shown by the Catch below.
+            ' skipped and the message is shown by the caller's Catch.
             wp_DMS()
 
             ls_sql = "INSERT INTO AttachmentTimesheet(tmID,atmFileName,atmNotes) " & _
@@ -79,7 +79,7 @@ Partial Public Class frmAttachmentTimesheet
             clsDataStore.Access.InsertStatement(ls_sql)
 
         Catch ex As Exception
-            MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
+            Throw
         Finally
         End Try
     End Sub
@@ -134,13 +134,14 @@ Partial Public Class frmAttachmentTimesheet
     Private Sub btnOpenDialogBox_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOpenDialogBox.Click
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
         Try
-            Dim loFileDialog As New System.Windows.Forms.OpenFileDialog()
+            Using loFileDialog As New System.Windows.Forms.OpenFileDialog()
             loFileDialog.Filter = "All files(*.*)|*.*"
             loFileDialog.ShowDialog()
             ' Cancelling leaves FileName empty, so the earlier selection is kept.
             If loFileDialog.FileName <> "" Then
                 Me.txtFileName.Text = loFileDialog.FileName.ToString()
             End If
+            End Using
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
