@@ -87,9 +87,9 @@ Public Class frmAttachmentTimesheetDetail
 
             ls_FileName = Path.GetFileName(txtFileName.Text)
 
-            If Trim(txtFileName.Text) = "" Then odr_Newrow("atmdFilePath") = "" Else odr_Newrow("atmdFilePath") = Trim(txtFileName.Text.Replace("'", "''"))
-            If Trim(ls_FileName) = "" Then odr_Newrow("atmdFileName") = "" Else odr_Newrow("atmdFileName") = ls_FileName.Replace("'", "''")
-            If Trim(txtNotes.Text) = "" Then odr_Newrow("atmdNotes") = "" Else odr_Newrow("atmdNotes") = Trim(txtNotes.Text.Replace("'", "''"))
+            If Trim(txtFileName.Text) = "" Then odr_Newrow("atmdFilePath") = "" Else odr_Newrow("atmdFilePath") = Trim(txtFileName.Text)
+            If Trim(ls_FileName) = "" Then odr_Newrow("atmdFileName") = "" Else odr_Newrow("atmdFileName") = ls_FileName
+            If Trim(txtNotes.Text) = "" Then odr_Newrow("atmdNotes") = "" Else odr_Newrow("atmdNotes") = Trim(txtNotes.Text)
 
             odt_AttDetail.Rows.Add(odr_Newrow)
 
