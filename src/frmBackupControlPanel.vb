@@ -115,11 +115,14 @@ Public Class frmBackupControlPanel
                 ' The test file lives in BkTemp under this path, so these run in order: create,
                 ' write and read back, then delete.
                 Call wp_CreateDirectory(objCB.Backup_Path)
-                Call wp_MkNotePadFile()
-                Call wp_DeleteDirectory(objCB.Backup_Path)
+                Try
+                    Call wp_MkNotePadFile()
+                Finally
+                    Call wp_DeleteDirectory(objCB.Backup_Path)
+                End Try
 
-                ' wp_MkNotePadFile shows its own errors and does not rethrow, so OK here only
-                ' means the folder exists.
+                ' wp_MkNotePadFile rethrows its errors, so OK here means the folder exists and
+                ' the test file could be written.
                 lb = True
                 sm = " Backup Path ...  OK " & vbNewLine
             Else
@@ -165,7 +168,7 @@ Public Class frmBackupControlPanel
 
 
         Catch ex As Exception
-            MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
+            Throw
         End Try
 
     End Sub
