@@ -50,14 +50,18 @@ Public Class frmControlPanel
 
             If wb_FTPEnabled = True Then
                 pcControlPanel.Visible = True
+                tsmiEnable.Text = "Disable"
             Else
                 pcControlPanel.Visible = False
+                tsmiEnable.Text = "Enable"
             End If
 
             If wb_DMSEnabled = True Then
                 pbDMS.Visible = True
+                cmsDMSEnabled.Text = "Disable"
             Else
                 pbDMS.Visible = False
+                cmsDMSEnabled.Text = "Enable"
             End If
 
             ' Sets the backup menu caption from the stored flag. This matters because the backup
