@@ -61,6 +61,7 @@ Public Class frmDMSControlPanel
             ObjectForm.gs_Dialog = "DMS"
 
         Catch ex As Exception
+            btnSave.Enabled = False
             MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
         End Try
     End Sub
