@@ -48,14 +48,15 @@ Partial Public Class frmDailyTimesheet
             clsDataStore.Access.FillStatement(ls_Sql, Me.odt_DayTable)
 
             ' The LEFT JOINs give one row with null detail columns for a timesheet that has no
-            ' detail lines. Leaving here skips the notes, appointments, totals, OT label and
-            ' summary grids for that day.
+            ' detail lines. Such a day adds no appointments, but the notes, totals, OT label and
+            ' summary grids are still filled.
+            Dim lb_NoDetail As Boolean = False
             If Me.odt_DayTable.Rows.Count > 0 Then
                 If Me.odt_DayTable.Rows(0).IsNull("FromTime") Then
-                    Exit Sub
+                    lb_NoDetail = True
                 End If
                 If Me.odt_DayTable.Rows(0).IsNull("TmdID") Then
-                    Exit Sub
+                    lb_NoDetail = True
                 End If
             End If
 
@@ -70,7 +71,9 @@ Partial Public Class frmDailyTimesheet
             End If
 
             For Each ldr_Row In Me.odt_DayTable.Rows
-                Dim ld_Ap As New Appointment(ldr_Row("FromTime"), ldr_Row("ToTime"))
+                If lb_NoDetail Then Exit For
+                Dim ld_Ap As New Appointment(CDate(Me.wdt_FromDate).Add(CDate(ldr_Row("FromTime")).TimeOfDay), _
+                                             CDate(Me.wdt_FromDate).Add(CDate(ldr_Row("ToTime")).TimeOfDay))
 
                 ' ProjectName is null when a detail line has no project, so the subject leaves out
                 ' the bracketed project name.
@@ -151,8 +154,7 @@ Partial Public Class frmDailyTimesheet
                     End If
                 End If
             End If
-            ' The summary grids are filled after the totals, so a day that left early above keeps
-            ' the grids from its earlier state.
+            ' The summary grids are filled after the totals.
             wp_FillGridProSummary()
             wp_FillGridTaskSummary()
 
@@ -209,22 +211,22 @@ Partial Public Class frmDailyTimesheet
             wp_DayTable()
             wp_ProSummary()
             wp_GetOTHours()
+            wp_GetTmID()
+            wp_GetReqLeaveID()
+            wp_GetHolID()
+            wp_GetLeaveType()
             ' wp_RetrieveToday reads wb_FTP_Enable, wl_LvType, wl_HllID, wl_LvID and wl_ReqLeave,
             ' so their values at this point decide the attachment icons and the OT figure.
             wp_RetrieveToday()
             ' Selects the same day that wp_RetrieveToday just loaded, so the calendar and the day
             ' view agree.
             Me.umvmMonth.CalendarInfo.GetDay(CDate(Me.wdt_FromDate), True).Selected = True
-            wp_GetTmID()
             wp_GetStatusID()
-            wp_GetReqLeaveID()
-            wp_GetHolID()
             wp_FillLink()
             wp_FillAttachment()
             wp_FillFTP()
             wp_FillOTReason()
             wp_FillGrdExp()
-            wp_GetLeaveType()
             wp_CountAtt()
             wp_GetStmID()
             wp_GetExpenseStatus()
@@ -427,9 +429,9 @@ Partial Public Class frmDailyTimesheet
             wp_GetStatusID()
             wp_GetReqLeaveID()
             wp_GetHolID()
+            wp_GetLeaveType()
             wp_Retrieve()
             wp_FillOTReason()
-            wp_GetLeaveType()
             wp_CountAtt()
             wp_GetStmID()
             wp_GetExpenseStatus()
@@ -463,9 +465,9 @@ Partial Public Class frmDailyTimesheet
             wp_GetStatusID()
             wp_GetReqLeaveID()
             wp_GetHolID()
+            wp_GetLeaveType()
             wp_Retrieve()
             wp_FillOTReason()
-            wp_GetLeaveType()
             wp_CountAtt()
             wp_GetStmID()
             wp_GetExpenseStatus()
