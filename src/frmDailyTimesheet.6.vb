@@ -60,6 +60,8 @@ Partial Public Class frmDailyTimesheet
                 Else
                     lblExpStatus.Visible = False
                 End If
+            Else
+                lblExpStatus.Visible = False
             End If
 
         Catch ex As Exception
