@@ -51,7 +51,7 @@ Public Class frmDesignation
             MsgBox("Record Saved!", MsgBoxStyle.Information, "TimeTracker")
 
         Catch ex As Exception
-            MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
+            Throw
         Finally
             ls_SQL = Nothing
             ls_DsgName = Nothing
@@ -105,7 +105,7 @@ Public Class frmDesignation
             MsgBox("Record Saved!", MsgBoxStyle.Information, "TimeTracker")
 
         Catch ex As Exception
-            MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
+            Throw
         Finally
             ls_SQL = Nothing
             ls_DsgName = Nothing
@@ -118,6 +118,7 @@ Public Class frmDesignation
         Try
             ls_SQL = "SELECT dsgID,dsgName,dsgDescription FROM Designation ORDER BY dsgName"
             grdDesignation.DataSource = clsDataStore.Access.FillStatement(ls_SQL)
+            wp_AddTableStyles()
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
@@ -344,6 +345,7 @@ Public Class frmDesignation
             Dim dt_Table As DataTable
             dt_Table = clsDataStore.Access.FillStatement(ls_SQL)
             grdDesignation.DataSource = dt_Table
+            wp_AddTableStyles()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
         End Try
