@@ -59,7 +59,7 @@ Public Class frmEmpProject
 #Region "Interface Implementation"
     ''' <summary>
     ''' Project must be set before saving because its rows are copied here. Only the ticked count
-    ''' decides the result.
+    ''' decides the result; an error makes it False.
     ''' </summary>
     Private Function wf_Isvalid() As Boolean Implements IMaster.wf_Isvalid
         Dim ldt_Temp As New DataTable
@@ -93,6 +93,7 @@ Public Class frmEmpProject
                 wf_Isvalid = True
             End If
         Catch ex As Exception
+            wf_Isvalid = False
             MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
         End Try
     End Function
