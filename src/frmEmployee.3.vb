@@ -195,7 +195,7 @@ Partial Public Class frmEmployee
                         ",hlID" & _
                         ",empLeaveEffectiveDate" & _
             ",empOTCostPerHr" & _
-                        ",empIsActive) VALUES ('" & oc_txtName & "','" & oc_txtAdd & "','" & oc_txtTelNo & "','" & oc_txtMblNo & "','" & oc_txtEMail & "'," & ol_EmpID & "," & oc_DtJoin & "," & oc_DtLev & "," & ol_ResID & ",'" & oc_txtRemarks & "','" & oc_LogIN & "','" & oc_Passwd & "'," & ol_ProfID & "," & od_CstPHR & ",'" & oc_LOB & "','" & oc_LOC & "','" & oc_CC & "'," & od_BsHr & "," & ol_BckDays & "," & ol_ResMngrID & "," & ol_HldID & "," & oc_DtEff & "," & od_OTCost & ",'" & chkIsActive.CheckState & "')")
+                        ",empIsActive) VALUES ('" & oc_txtName & "','" & oc_txtAdd & "','" & oc_txtTelNo & "','" & oc_txtMblNo & "','" & oc_txtEMail & "'," & ol_EmpID & "," & oc_DtJoin & "," & oc_DtLev & "," & ol_ResID & ",'" & oc_txtRemarks & "','" & oc_LogIN & "','" & oc_Passwd & "'," & ol_ProfID & "," & od_CstPHR.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",'" & oc_LOB & "','" & oc_LOC & "','" & oc_CC & "'," & od_BsHr.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & ol_BckDays & "," & ol_ResMngrID & "," & ol_HldID & "," & oc_DtEff & "," & od_OTCost.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",'" & chkIsActive.CheckState & "')")
 
             For Each ol_Row In odt_Project.Rows
                 If ol_Row("IsDeleted") = False Then
@@ -332,6 +332,7 @@ Partial Public Class frmEmployee
                                vbCrLf & "Timesheet " & _
                                vbCrLf & "Project " & _
                                vbCrLf & "Task ", MsgBoxStyle.Critical, "TimeTracker")
+                        clsTran.RollbackTransaction()
                         Exit Sub
                     End If
                 Catch ex As Exception
