@@ -207,16 +207,16 @@ Partial Public Class frmEmployee
                                                 "empLoginID = '" & ls_LoginId & "', " & _
                                                 "empPassword = '" & ls_Password & "', " & _
                                                 "profID = " & ll_ProfileID & ", " & _
-                                                "empCostPerHr = " & ll_Result & ", " & _
+                                                "empCostPerHr = " & ll_Result.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & _
                                                 "empLOB = '" & ls_EmpLob & "', " & _
                                                 "empLOC = '" & ls_EmpLoc & "', " & _
                                                 "empCC  = '" & ls_EmpCC & "', " & _
                                                 "empReportingMngr_empID = " & ll_ReportMngr_EmpID & ", " & _
-                                                "empBaseHrs = " & ll_Result3 & ", " & _
+                                                "empBaseHrs = " & ll_Result3.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & _
                                                 "empBackdtEntryDays = " & ll_RowsAffectedCount & ", " & _
                                                 "hlID = " & ll_LeavePolicyID & ", " & _
                                                 "empLeaveEffectiveDate = " & ls_EffectiveDate & ", " & _
-                                                "empOTCostPerHr = " & ll_Result2 & ", " & _
+                                                "empOTCostPerHr = " & ll_Result2.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & _
                                                 "empIsActive = '" & chkIsActive.CheckState & "' " & _
                                                 "WHERE empID = " & wl_EmpID)
 
