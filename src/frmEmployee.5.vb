@@ -20,7 +20,7 @@ Partial Public Class frmEmployee
                              "FROM (EmployeeProject  LEFT JOIN Employee ON Employee.empID = EmployeeProject.empID) " & _
                              "LEFT JOIN Project ON Project.PMID = EmployeeProject.PMID " & _
                              "WHERE Project.empID = " & gl_EmpID & _
-                             " UNION ALL " & _
+                             " UNION " & _
                              " SELECT Employee.empID,Employee.empName FROM Employee " & _
                              "WHERE empID = " & gl_EmpID & _
                              " ORDER BY empName"
@@ -455,6 +455,7 @@ Partial Public Class frmEmployee
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
         Finally
+            lfrm_EmpPro.Dispose()
             lfrm_EmpPro = Nothing
         End Try
 
@@ -479,6 +480,7 @@ Partial Public Class frmEmployee
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
         Finally
+            lfrm_EmpTask.Dispose()
             lfrm_EmpTask = Nothing
         End Try
 
@@ -503,6 +505,7 @@ Partial Public Class frmEmployee
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
         Finally
+            lfrm_AhcPro.Dispose()
             lfrm_AhcPro = Nothing
         End Try
 
@@ -525,6 +528,7 @@ Partial Public Class frmEmployee
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
         Finally
+            lfrm_AhcEmp.Dispose()
             lfrm_AhcEmp = Nothing
         End Try
     End Sub
