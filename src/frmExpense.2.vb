@@ -80,6 +80,7 @@ Partial Public Class frmExpense
             Return lb_Check
 
         Catch ex As Exception
+            lb_Check = False
             Call MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
         End Try
         Return lb_Check
@@ -139,7 +140,7 @@ Partial Public Class frmExpense
             '----------------------------------------------------------------------------------------------------------
             '//Insert Data into Expense
             '----------------------------------------------------------------------------------------------------------
-            ls_ExpID = "INSERT INTO Expense(expDate,expDescription,expTotalAmount,empID, pmID,wmID,tsID,stsID) VALUES('" & ls_ExpDate & "','" & ls_udi_code & "'," & wd_TotAmt & "," & gl_EmpID & "," & ll_ProjID & "," & ll_WorkID & "," & ll_TaskID & "," & ll_SubtaskID & ")"
+            ls_ExpID = "INSERT INTO Expense(expDate,expDescription,expTotalAmount,empID, pmID,wmID,tsID,stsID) VALUES('" & ls_ExpDate & "','" & ls_udi_code & "'," & wd_TotAmt.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & gl_EmpID & "," & ll_ProjID & "," & ll_WorkID & "," & ll_TaskID & "," & ll_SubtaskID & ")"
             wl_ExpID = la_Transaction.InsertStatement(ls_ExpID)
             '----------------------------------------------------------------------------------------------------------
             '//Update the expID in Timesheet table
@@ -147,6 +148,7 @@ Partial Public Class frmExpense
             ls_ExpID = "UPDATE Timesheet SET expID = " & wl_ExpID & ""
             la_Class.BaseQuery = ls_ExpID
             la_Class.Add("tmDate", ClsConditionBuilder.ComparisionOperator.Equals, ClsConditionBuilder.DataType.DateType, ls_ExpDate, Nothing, True)
+            la_Class.Add("empID", ClsConditionBuilder.ComparisionOperator.Equals, ClsConditionBuilder.DataType.NumericType, gl_EmpID, Nothing, True)
             ls_ExpID = la_Class.GetQuery
             la_Transaction.UpdateStatement(ls_ExpID)
 
@@ -158,7 +160,7 @@ Partial Public Class frmExpense
                     ls_ExseDet = ldr_ExpDetail("exdDescription")
                     ls_ExseDet = ls_ExseDet.Replace("'", "''")
                     ls_ExpID = "INSERT INTO ExpenseDetail(expID,exdType_usrcID,exdDescription,exdAmount) " & _
-                            " VALUES(" & wl_ExpID & "," & ldr_ExpDetail("exdType_usrcID") & "," & " '" & ls_ExseDet & "'," & "" & ldr_ExpDetail("exdAmount") & ")"
+                            " VALUES(" & wl_ExpID & "," & ldr_ExpDetail("exdType_usrcID") & "," & " '" & ls_ExseDet & "'," & "" & Convert.ToString(ldr_ExpDetail("exdAmount"), System.Globalization.CultureInfo.InvariantCulture) & ")"
                     la_Transaction.InsertStatement(ls_ExpID)
                 End If
             Next
@@ -200,7 +202,7 @@ Partial Public Class frmExpense
                     ls_ModID = ldr_FTP("fexFileName")
                     ls_ExpID = "INSERT INTO FtpExpense(expID,fexFileName,fexNotes,fexFilesize) " & _
                                " VALUES(" & wl_ExpID & ",'" & Convert.ToString(ldr_FTP("fexFileName")).Replace("'", "''") & "'," & "'" & _
-                               Convert.ToString(ldr_FTP("fexNotes")).Replace("'", "''") & "'," & ldr_FTP("fexFilesize") & ")"
+                               Convert.ToString(ldr_FTP("fexNotes")).Replace("'", "''") & "'," & Convert.ToString(ldr_FTP("fexFilesize"), System.Globalization.CultureInfo.InvariantCulture) & ")"
                     la_Transaction.InsertStatement(ls_ExpID)
                     '----------------------------------------------------------------------------------------------------------
                     '//Uploading a File to ftp server
@@ -300,6 +302,8 @@ Partial Public Class frmExpense
                         la_Transaction.DeleteStatement(ls_Query)
                         ls_Query = "DELETE FROM FTPExpense WHERE expID = " & wl_ExpID
                         la_Transaction.DeleteStatement(ls_Query)
+                        ls_Query = "UPDATE Timesheet SET expID = NULL WHERE expID = " & wl_ExpID
+                        la_Transaction.UpdateStatement(ls_Query)
 
                         la_Transaction.CommitTransaction()
 
