@@ -14,6 +14,7 @@ Partial Public Class frmExpense
         Dim ws_Ftp_name As String
         Dim Tran As New clsDataStore.Access.Transaction
         Dim SQLFilter As New ClsConditionBuilder
+        Dim lst_FtpDelete As New System.Collections.Generic.List(Of String)
         Try
 
             Dim ws_Notes As String
@@ -57,7 +58,7 @@ Partial Public Class frmExpense
             ws_SQL = "UPDATE Expense SET " _
                      & "expDate = '" & ldt_date & "', " _
                      & "expDescription = '" & ws_des & "'," _
-                     & "expTotalAmount = " & wd_TotAmt & ", " _
+                     & "expTotalAmount = " & wd_TotAmt.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " _
                      & "empID = " & gl_EmpID & "," _
                      & "pmID = " & wl_Proj & "," _
                      & "wmID = " & wl_Wrk & ", " _
@@ -74,7 +75,7 @@ Partial Public Class frmExpense
 
             SQLFilter.Add("tmDate", ClsConditionBuilder.ComparisionOperator.Equals,
                           ClsConditionBuilder.DataType.DateType, ldt_date, Nothing, True)
-            ws_SQL = SQLFilter.GetQuery
+            ws_SQL = SQLFilter.GetQuery & " AND empID = " & gl_EmpID
             Tran.UpdateStatement(ws_SQL)
 
 
@@ -93,7 +94,7 @@ Partial Public Class frmExpense
                                 & "(expID,exdType_usrcID,exdDescription,exdAmount) " _
                                 & " VALUES(" & wl_ExpID & ","
                         ws_SQL = ws_SQL & ldr_Data.Item("exdType_usrcID") & "," & " '" & ws_Notes & "',"
-                        ws_SQL = ws_SQL & "" & ldr_Data.Item("exdAmount") & ")"
+                        ws_SQL = ws_SQL & "" & Convert.ToString(ldr_Data.Item("exdAmount"), System.Globalization.CultureInfo.InvariantCulture) & ")"
                         Tran.InsertStatement(ws_SQL)
                     ElseIf ldr_Data.Item("exdID") > 0 Then
                         ws_Notes = ldr_Data.Item("exdDescription")
@@ -101,7 +102,7 @@ Partial Public Class frmExpense
                         ws_SQL = "UPDATE ExpenseDetail SET " _
                                  & " exdType_usrcID = " & ldr_Data.Item("exdType_usrcID") & "," _
                                  & " exdDescription = '" & ws_Notes & "'," _
-                                 & " exdAmount = " & ldr_Data.Item("exdAmount") & "" _
+                                 & " exdAmount = " & Convert.ToString(ldr_Data.Item("exdAmount"), System.Globalization.CultureInfo.InvariantCulture) & "" _
                                  & " WHERE exdID = " & ldr_Data.Item("exdID")
                         Tran.UpdateStatement(ws_SQL)
                     End If
@@ -181,7 +182,7 @@ Partial Public Class frmExpense
                         ws_Ftp_name = ldr_data3("fexFileName")
                         ws_SQL = "DELETE FROM FtpExpense WHERE fexID = " & ldr_data3("fexID")
                         Tran.DeleteStatement(ws_SQL)
-                        wp_DeleteFileFrom_FTP(ws_Ftp_name)
+                        lst_FtpDelete.Add(ws_Ftp_name)
                     End If
                 Else
 
@@ -192,7 +193,7 @@ Partial Public Class frmExpense
                                   & " VALUES(" & wl_ExpID & "," _
                                   & "'" & ldr_data3("fexFileName").ToString().Replace("'", "''") & "'," _
                                   & "'" & ldr_data3("fexNotes").ToString().Replace("'", "''") & "'," _
-                                  & "" & ldr_data3("fexFilesize") & ")"
+                                  & "" & Convert.ToString(ldr_data3("fexFilesize"), System.Globalization.CultureInfo.InvariantCulture) & ")"
 
                         Tran.InsertStatement(ws_SQL)
                         wp_Upload_File_On_FTP(ldr_data3("fexFilePath"))
@@ -201,6 +202,9 @@ Partial Public Class frmExpense
                 End If
             Next
             Tran.CommitTransaction()
+            For Each ws_DelName As String In lst_FtpDelete
+                wp_DeleteFileFrom_FTP(ws_DelName)
+            Next
             MsgBox("Record Saved!", MsgBoxStyle.Information, "TimeTracker")
         Catch ex As Exception
             Tran.RollbackTransaction()
@@ -245,7 +249,7 @@ Partial Public Class frmExpense
                      & " WHERE Expense.empID IN (SELECT DISTINCT(EmployeeProject.empID) FROM EmployeeProject " _
                      & " LEFT JOIN Project ON Project.PMID = EmployeeProject.PMID " _
                      & " WHERE Project.empID = " & gl_EmpID & ")" _
-                     & " UNION ALL " _
+                     & " UNION " _
                      & "SELECT Expense.expID,Expense.empID,Expense.expDate,Expense.expTotalAmount," _
                      & " Employee.empName, Expense.expDescription, syschild.syscName" _
                      & " FROM (Expense " _
