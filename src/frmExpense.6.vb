@@ -188,21 +188,21 @@ Partial Public Class frmExpense
     Private Sub wp_SetControlEdition()
         Try
             If LinkEnable = True Then
-                utcExpense.VisibleTabs.Item(1).Visible = True
+                utcExpense.Tabs.Item(1).Visible = True
             Else
-                utcExpense.VisibleTabs.Item(1).Visible = False
+                utcExpense.Tabs.Item(1).Visible = False
             End If
 
             If FTPEnable = True Then
-                utcExpense.VisibleTabs.Item(3).Visible = True
+                utcExpense.Tabs.Item(3).Visible = True
             Else
-                utcExpense.VisibleTabs.Item(3).Visible = False
+                utcExpense.Tabs.Item(3).Visible = False
             End If
 
             If DMSEnable = True Then
-                utcExpense.VisibleTabs.Item(2).Visible = True
+                utcExpense.Tabs.Item(2).Visible = True
             Else
-                utcExpense.VisibleTabs.Item(2).Visible = False
+                utcExpense.Tabs.Item(2).Visible = False
             End If
 
         Catch ex As Exception
@@ -235,8 +235,8 @@ Partial Public Class frmExpense
     End Sub
 
     ''' <summary>
-    ''' Downloads go to C:\Temp\TimeTracker_DMS, which is created on first use, and are then opened
-    ''' with the program associated with the file type.
+    ''' Downloads go to a folder named by the expense ID under C:\Temp\TimeTracker_DMS, which is
+    ''' created on first use, and are then opened with the program associated with the file type.
     ''' </summary>
     Private Sub wp_DwnldFileFrmFTP(ByVal ls_ViewFileName As String)
         Dim ls_FtpUserID As String
@@ -250,6 +250,7 @@ Partial Public Class frmExpense
         Dim response As FtpWebResponse
         Dim buf() As Byte
         Dim read As Integer
+        Dim ls_TempFolder As String = gs_TempDMSFolder + "\" + CStr(wl_ExpID)
 
         Try
             ls_FtpURL = BasCommon.FTPURL
@@ -259,15 +260,15 @@ Partial Public Class frmExpense
             ' "Not Defined" marks an unset setting. If any one of the three is unset, the user
             ' gets a message and nothing is downloaded.
             If ls_FtpUserID <> "Not Defined" And ls_FtpPassword <> "Not Defined" And ls_FtpURL <> "Not Defined" Then
-                If Directory.Exists(gs_TempDMSFolder) = False Then
-                    Directory.CreateDirectory(gs_TempDMSFolder)
+                If Directory.Exists(ls_TempFolder) = False Then
+                    Directory.CreateDirectory(ls_TempFolder)
                 End If
 
                 ' A copy already in the local folder is opened as is and the server is not
                 ' contacted, so a changed server file is not picked up while the local copy
                 ' exists.
-                If (File.Exists(gs_TempDMSFolder + "\" + ls_ViewFileName)) Then
-                    System.Diagnostics.Process.Start(gs_TempDMSFolder + "\" + ls_ViewFileName)
+                If (File.Exists(ls_TempFolder + "\" + ls_ViewFileName)) Then
+                    System.Diagnostics.Process.Start(ls_TempFolder + "\" + ls_ViewFileName)
                 Else
                     ' download file
                     request = DirectCast(WebRequest.Create(ls_FtpURL + "/TimeTracker_DMS/Expense/" + CStr(wl_ExpID) + "/" + ls_ViewFileName), FtpWebRequest)
@@ -276,7 +277,7 @@ Partial Public Class frmExpense
                     ftpStream = response.GetResponseStream
 
                     ' Get the FTP Server's Response Stream 
-                    fs = File.Create(gs_TempDMSFolder + "\" + ls_ViewFileName)
+                    fs = File.Create(ls_TempFolder + "\" + ls_ViewFileName)
                     ' Open a File Stream to Write the Downloaded File 
 
                     ' Read bytes from the FTP Stream, write them to the File Stream 
@@ -292,10 +293,11 @@ Partial Public Class frmExpense
                     End While
                     fs.Flush()
                     ' The file is closed before the viewer starts, so it is complete on disk and
-                    ' not held open for writing. The second Close in Finally does no harm.
+                    ' not held open for writing. Clearing fs tells Finally the copy is complete.
                     fs.Close()
+                    fs = Nothing
 
-                    System.Diagnostics.Process.Start(gs_TempDMSFolder + "\" + ls_ViewFileName)
+                    System.Diagnostics.Process.Start(ls_TempFolder + "\" + ls_ViewFileName)
 
                 End If
             Else
@@ -317,6 +319,7 @@ Partial Public Class frmExpense
             End If
             If fs IsNot Nothing Then
                 fs.Close()
+                File.Delete(ls_TempFolder + "\" + ls_ViewFileName)
             End If
         End Try
     End Sub
@@ -354,6 +357,7 @@ Partial Public Class frmExpense
                     clientRequest.Method = System.Net.WebRequestMethods.Ftp.MakeDirectory
                     clientRequest.Credentials = New System.Net.NetworkCredential(ls_FtpUserID, ls_FtpPassword)
                     ftpResponse = CType(clientRequest.GetResponse, System.Net.FtpWebResponse)
+                    ftpResponse.Close()
                 End If
                 ' File upload 
                 clientRequest = CType(WebRequest.Create(ls_FTPServerInputPath + "/" + Path.GetFileName(FileName)), System.Net.FtpWebRequest)
@@ -422,7 +426,7 @@ Partial Public Class frmExpense
             ls_FtpPassword = BasCommon.FTPPassword
             request = CType(WebRequest.Create(DirPath), System.Net.FtpWebRequest)
             request.Credentials = New System.Net.NetworkCredential(ls_FtpUserID, ls_FtpPassword)
-            request.Method = System.Net.WebRequestMethods.Ftp.PrintWorkingDirectory
+            request.Method = System.Net.WebRequestMethods.Ftp.ListDirectory
             response = CType(request.GetResponse(), System.Net.FtpWebResponse)
         Catch ex As Exception
             CheckRes = False
@@ -537,15 +541,14 @@ Partial Public Class frmExpense
                     ls_SQL = "SELECT empID,empName,empAddress,empMobileNo,empEmail " & _
                              "FROM Employee WHERE empReportingMngr_empID = " & ObjectForm.gl_EmpID
                 Case 37
-                    ' UNION ALL keeps rows found by both parts, so an employee can appear twice.
-                    ' The second part matches only the current user's own row, once per project
-                    ' they are set on.
+                    ' UNION drops rows found by both parts, so an employee appears once.
+                    ' The second part matches only the current user's own row.
                     ls_SQL = "SELECT DISTINCT(EmployeeProject.empID),Employee.empName, empAddress, empMobileNo, empEmail " & _
                             " FROM (EmployeeProject " & _
                             " LEFT JOIN Employee ON Employee.empID = EmployeeProject.empID)" & _
                             " LEFT JOIN Project ON Project.PMID = EmployeeProject.PMID" & _
                             " WHERE Project.empID = " & ObjectForm.gl_EmpID & _
-                            " UNION ALL " & _
+                            " UNION " & _
                             " SELECT DISTINCT(Employee.empID),empName,empAddress,empMobileNo,empEmail " & _
                             " FROM Employee" & _
                             " LEFT JOIN Project ON Project.empID = Employee.empID " & _
