@@ -47,7 +47,7 @@ Partial Public Class frmExpense
             ' Each date picker filters only when its box is checked. With both checked, the range
             ' includes both end dates.
             If dtpSExpFromDate.Checked = True And dtpSToDate.Checked = False Then
-                l_ConditionBuilder.Add("expDate", ClsConditionBuilder.ComparisionOperator.GreaterThan, ClsConditionBuilder.DataType.DateType, dtpSExpFromDate.Value.Date, Nothing, True)
+                l_ConditionBuilder.Add("expDate", ClsConditionBuilder.ComparisionOperator.GreaterThanOrEquals, ClsConditionBuilder.DataType.DateType, dtpSExpFromDate.Value.Date, Nothing, True)
             End If
 
             If dtpSExpFromDate.Checked = False And dtpSToDate.Checked = True Then
@@ -75,7 +75,7 @@ Partial Public Class frmExpense
                 Case 37
                     ' The builder output begins with the "WHERE " placeholder set above. Dropping
                     ' its first five characters leaves just the conditions. They are then appended
-                    ' to the WHERE of both UNION ALL branches, so the same filters apply to
+                    ' to the WHERE of both UNION branches, so the same filters apply to
                     ' project members' claims and to the user's own.
                     strQueryConditions = l_Query.Remove(0, 5)
 
@@ -86,7 +86,7 @@ Partial Public Class frmExpense
                             " WHERE Expense.empID IN (SELECT DISTINCT(EmployeeProject.empID)" &
                             " FROM EmployeeProject LEFT JOIN Project ON Project.PMID = EmployeeProject.PMID" &
                             " WHERE Project.empID = " & ObjectForm.gl_EmpID & ")" & strQueryConditions &
-                            "  UNION ALL " &
+                            "  UNION " &
                             " SELECT Expense.expID,Expense.empID,Expense.expDate,Expense.expTotalAmount, Employee.empName, Expense.expDescription, syschild.syscName " &
                             " FROM (Expense " &
                             " LEFT JOIN sysChild ON Expense.expstatus_syscID = syschild.syscID)" &
