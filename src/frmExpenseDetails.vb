@@ -116,7 +116,7 @@ Public Class frmExpenseDetails
             lintPos = odt_ExpDet.Rows.IndexOf(ldr_edit)
             With odt_ExpDet
                 .Rows(lintPos)("exdType_usrcID") = cboExpType.SelectedValue
-                .Rows(lintPos)("ExpName") = Trim(cboExpType.Text.Replace("'", "''"))
+                .Rows(lintPos)("ExpName") = cboExpType.Text
                 .Rows(lintPos)("exdAmount") = Math.Round(CDec(txtExpAmount.Text), 2)
                 .Rows(lintPos)("exdDescription") = Trim(txtDescription.Text)
             End With
