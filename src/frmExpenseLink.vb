@@ -64,10 +64,11 @@ Public Class frmExpenseLink
             ' different folders count as the same link.
             Dim sl_Filename As String = IO.Path.GetFileName(txtFileName.Text)
             If odt_ExpDetail.Rows.Count > 0 Then
+                ' Stored names hold each single quote doubled, so the name is matched doubled.
                 ' Single quotes are doubled because Select takes a filter expression in which a
                 ' quote would end the string literal. Rows with IsDeleted set to TRUE are ignored,
                 ' so a file removed earlier can be linked again.
-                dr_Linked = odt_ExpDetail.Select("lexFileName = '" & sl_Filename.Replace("'", "''") & "' AND IsDeleted = FALSE")
+                dr_Linked = odt_ExpDetail.Select("lexFileName = '" & sl_Filename.Replace("'", "''''") & "' AND IsDeleted = FALSE")
                 If dr_Linked.Length > 0 Then
                     MsgBox(txtFileName.Text & " is already added.", MsgBoxStyle.Information, "TimeTracker")
                     Exit Sub
@@ -137,13 +138,14 @@ Public Class frmExpenseLink
 
         Me.Cursor = Cursors.WaitCursor
         Try
-            Dim MyOpenFileDialog As New OpenFileDialog()
+            Using MyOpenFileDialog As New OpenFileDialog()
             MyOpenFileDialog.Filter = "All files(*.*)|*.*"
             MyOpenFileDialog.ShowDialog()
             ' FileName is empty when the user cancels the dialog, so the current text is kept.
             If MyOpenFileDialog.FileName <> "" Then
                 Me.txtFileName.Text = MyOpenFileDialog.FileName.ToString
             End If
+            End Using
 
         Catch oExcept As System.Exception
             MsgBox(oExcept.Message, MsgBoxStyle.Critical, "TimeTracker")
