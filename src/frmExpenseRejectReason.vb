@@ -101,7 +101,9 @@ Public Class frmExpenseRejectReason
             ' Input made only of spaces counts as empty.
             If Trim(txtRejectReason.Text) <> "" Then
                 wp_Edit()
-                Me.Close()
+                If odt_SubExp.Rows.Find(wl_StaID) IsNot Nothing Then
+                    Me.Close()
+                End If
             Else
                 epRjRsn.SetError(txtRejectReason, "Please enter reject reason")
             End If
