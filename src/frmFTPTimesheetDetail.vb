@@ -4,7 +4,7 @@ Imports System.Math
 Public Class frmFTPTimesheetDetail
     Implements IMaster
 
-    Dim wd_Size As Long
+    Dim wd_Size As Double
     Dim wl_StaticID As Long
     ''' <summary>
     ''' The caller must set FTPDetail to a table with ftmdFilePath, ftmdFileName, ftmdNotes and
@@ -190,8 +190,7 @@ Public Class frmFTPTimesheetDetail
         Try
             Dim FileInfo As New FileInfo(MyFilePath)
             Dim FileLen As Double = FileInfo.Length
-            ' wd_Size is a Long, so the two-decimal result is rounded again to a whole number of
-            ' kilobytes; 1536 bytes gives 1.5, stored as 2.
+            ' wd_Size holds the size in kilobytes to two decimals; 1536 bytes gives 1.5.
             wd_Size = (Round((FileLen / 1024), 2))
             wf_GetFileSize = FileLen
         Catch ex As Exception
