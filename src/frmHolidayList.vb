@@ -34,7 +34,11 @@ Public Class frmHolidayList
     Private Function wf_Isvalid() As Boolean Implements ITransaction.wf_Isvalid
         Try
             Dim odr_Row As DataRow
+            Dim odr_EditRow As DataRow = Nothing
             wf_Isvalid = True
+            If wb_IsEdit = True Then
+                odr_EditRow = odt_HolidayList.Rows.Find(wl_hllID)
+            End If
 
             ' There is no early return, so the name error and the date error can both show at
             ' once.
@@ -47,9 +51,9 @@ Public Class frmHolidayList
             End If
 
             For Each odr_Row In odt_HolidayList.Rows
-                ' The duplicate-date check runs only when IsEdit is False. A row on the same date
-                ' stops the loop and leaves the error set; rows on other dates clear it.
-                If odr_Row("hllDate") = dtpHolidayDate.Value.Date And wb_IsEdit = False Then
+                ' When IsEdit is True, the duplicate-date check skips the row being edited. A row
+                ' on the same date stops the loop and leaves the error set; rows on other dates clear it.
+                If odr_Row("hllDate") = dtpHolidayDate.Value.Date And Not odr_Row Is odr_EditRow Then
                     wf_Isvalid = False
                     epHolidayList.SetError(dtpHolidayDate, "Holiday already added of this date")
                     Exit For
@@ -152,8 +156,8 @@ Public Class frmHolidayList
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         Try
             If wf_Isvalid() = True Then
-                ' StaticID decides between add and edit, while IsEdit only turns off the date
-                ' check, so the caller sets both to match.
+                ' StaticID decides between add and edit, while IsEdit only makes the date check
+                ' skip the edited row, so the caller sets both to match.
                 If wl_hllID = 0 Then
                     wp_Add()
                 Else
