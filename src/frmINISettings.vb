@@ -168,7 +168,7 @@ Public Class frmINISettings
     Private Sub wp_MkNotePadFile()
         Try
             Dim path As String = Me.txtDMSPath.Text & "\TimeTracker_DMS\TT.txt"
-            If path = "" Then
+            If Me.txtDMSPath.Text = "" Then
                 Exit Sub
             End If
             'Create the file.
