@@ -59,7 +59,7 @@ Public Class frmLeaveRejectReason
             ' The reason is stored trimmed, the same way btnSave_Click checks it.
             odt_SubLeave.Rows(CInt(ll_pk))("rlStatusReason") = Trim(txtRejectReason.Text)
         Catch ex As Exception
-            MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
+            Throw
         End Try
     End Sub
 
