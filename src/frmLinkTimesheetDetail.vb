@@ -82,21 +82,20 @@ Public Class frmLinkTimesheetDetail
             If Trim(txtFileName.Text) = "" Then
                 lrow("ltmdFilePath") = ""
             Else
-                ' Stored text keeps quotes doubled, e.g. a'b.txt is stored as a''b.txt.
-                lrow("ltmdFilePath") = Trim((txtFileName.Text.Replace("'", "''")))
+                lrow("ltmdFilePath") = Trim(txtFileName.Text)
             End If
 
 
             If Trim(lstr) = "" Then
                 lrow("ltmdFileName") = ""
             Else
-                lrow("ltmdFileName") = (lstr.Replace("'", "''"))
+                lrow("ltmdFileName") = lstr
             End If
 
             If Trim(txtNotes.Text) = "" Then
                 lrow("ltmdNotes") = ""
             Else
-                lrow("ltmdNotes") = Trim((txtNotes.Text.Replace("'", "''")))
+                lrow("ltmdNotes") = Trim(txtNotes.Text)
             End If
             ' The row only joins the caller's table; nothing is saved from this form.
             odt_LinkDetail.Rows.Add(lrow)
