@@ -394,15 +394,15 @@ Public Class frmMain
     Private Sub tsmExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmExit.Click
         Me.Cursor = Cursors.WaitCursor
         Try
-            ' Same cleanup as in frmMain_Closing. A locked file in the folder stops
-            ' Application.Exit from being reached.
+            ' Same cleanup as in frmMain_Closing. A locked file in the folder shows an error,
+            ' and Application.Exit still runs afterwards.
             If Directory.Exists("C:\Temp\TimeTracker_DMS") Then
                 Directory.Delete("C:\Temp\TimeTracker_DMS", True)
             End If
-            Application.Exit()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
         End Try
+        Application.Exit()
         Me.Cursor = Cursors.Arrow
     End Sub
 
@@ -852,7 +852,7 @@ Public Class frmMain
             objPSI.WindowStyle = ProcessWindowStyle.Maximized
 
             objProcess.StartInfo = objPSI
-            Process.Start(objPSI)
+            objProcess.Start()
 
             objProcess.Dispose()
             objPSI = Nothing
