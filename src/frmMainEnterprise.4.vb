@@ -128,7 +128,7 @@ Partial Public Class frmMainEnterprise
                         " AND ftrStatus_syscID = " & 4 & _
                         " UNION ALL " & _
                         " SELECT Employee.empName AS [From],e.empName AS [To]," & _
-                        "'Forgot Tiimesheet' AS [Approval For],ftrTimesheetDate AS [From Date], " & _
+                        "'Forgot Timesheet' AS [Approval For],ftrTimesheetDate AS [From Date], " & _
                         "ftrTimesheetDate AS [To Date],sysChild.syscName AS [Status]" & _
                         " FROM ((ForgotTimesheetRequest" & _
                         " LEFT JOIN sysChild ON ForgotTimesheetRequest.ftrStatus_syscID = Syschild.syscID)" & _
@@ -573,14 +573,22 @@ Partial Public Class frmMainEnterprise
             Dim objZip As New KellermanSoftware.SharpZipWrapper.ZipHelper
             strOpenFile = ofDialog.FileName
 
-            ' Deleting the folder first means no file absent from the archive survives the
-            ' restore. Directory.Delete throws when the folder does not exist, so the restore
-            ' stops here with a message. If extraction below fails, the previous attachments are
-            ' already gone.
-            Directory.Delete(DMSPath & "\TimeTracker_DMS", True)
-            Directory.CreateDirectory(DMSPath & "\TimeTracker_DMS")
+            ' The archive is extracted into a separate folder first. Only when that succeeds is the
+            ' old folder, if any, replaced, so no file absent from the archive survives the
+            ' restore. If extraction fails, the previous attachments are kept.
+            Dim strTempFolder As String = DMSPath & "\TimeTracker_DMS_" & Path.GetRandomFileName()
+            Directory.CreateDirectory(strTempFolder)
+            Try
+                objZip.ExtractFilesFromZip(strOpenFile, strTempFolder, "")
+            Catch
+                Directory.Delete(strTempFolder, True)
+                Throw
+            End Try
 
-            objZip.ExtractFilesFromZip(strOpenFile, DMSPath & "\TimeTracker_DMS", "")
+            If Directory.Exists(DMSPath & "\TimeTracker_DMS") Then
+                Directory.Delete(DMSPath & "\TimeTracker_DMS", True)
+            End If
+            Directory.Move(strTempFolder, DMSPath & "\TimeTracker_DMS")
 
             MsgBox("File restoration successful. ", MsgBoxStyle.Information, "Restoration Successful")
             Try
