@@ -120,7 +120,7 @@ Public Class frmMyEmployee
             Dim lc_strSQL As String
             ' The update and the reload both target empID 1, so this form never changes any other
             ' Employee row.
-            lc_strSQL = "Update Employee set empName='" & lc_strName & "', empPerHour= " & llng_PerCost & ",empBillPerHour=" & llng_PerBill & " Where empID = " & 1
+            lc_strSQL = "Update Employee set empName='" & lc_strName & "', empPerHour= " & llng_PerCost.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",empBillPerHour=" & llng_PerBill.ToString(System.Globalization.CultureInfo.InvariantCulture) & " Where empID = " & 1
             clsDataStore.Access.UpdateStatement(lc_strSQL)
 
             MsgBox("Records Saved !!!", MsgBoxStyle.OkOnly + MsgBoxStyle.Information, "TimeTracker")
