@@ -120,6 +120,7 @@ Public Class frmMyMIS
                 objfrmMISEnlarge.DataTable = odt_Table
                 objfrmMISEnlarge.Tags = Tags
                 objfrmMISEnlarge.ShowDialog()
+                objfrmMISEnlarge.Dispose()
             End If
 
         Catch ex As Exception
@@ -311,7 +312,7 @@ Public Class frmMyMIS
                     " WHERE EmployeeProject.empID = " & gl_EmpID & _
                     " UNION " & _
                     " SELECT '0','<<All>>' FROM EmployeeProject " & _
-                    " UNION ALL " & _
+                    " UNION " & _
                     " SELECT PMID,PMName FROM Project WHERE empID = " & gl_EmpID & _
                     " ORDER BY Project.PMName"
             cboProject.DataSource = clsDataStore.Access.FillStatement(ls_SQl)
