@@ -109,8 +109,8 @@ Public Class frmMyProfile
             ' Emp2 is the signed-in employee and Emp1 is their reporting manager, so empName is
             ' the manager's name while LOB, LOC, CC and designation come from the employee.
             lc_str = "SELECT Emp1.empName,Emp2.empLOB,Emp2.empLOC,Emp2.empCC,usrChild.usrcName" & _
-                     "  FROM (Employee AS Emp1 " & _
-                     " LEFT JOIN Employee AS Emp2 ON Emp2.empReportingMngr_empID = Emp1.empID) " & _
+                     "  FROM (Employee AS Emp2 " & _
+                     " LEFT JOIN Employee AS Emp1 ON Emp2.empReportingMngr_empID = Emp1.empID) " & _
                      " LEFT JOIN usrChild ON usrChild.usrcID = emp2.empDesig_usrcID " & _
                      " WHERE Emp2.empID = " & gl_EmpID
             Access.FillStatement(lc_str, dt)
@@ -158,13 +158,13 @@ Public Class frmMyProfile
         Dim dr As DataRow
         Dim ll_EmpID As Long
         Try
-            ' UNION ALL keeps duplicates, so a project the employee is both assigned to and
-            ' manages appears in the list twice; ORDER BY sorts the combined result.
+            ' UNION keeps one row for a project the employee is both assigned to and manages;
+            ' ORDER BY sorts the combined result.
             lc_Str = "SELECT EmployeeProject.PMID,Project.PMName " & _
                      " FROM EmployeeProject " & _
                      " LEFT JOIN Project ON Project.PMID = EmployeeProject.PMID " & _
                      " WHERE EmployeeProject.empID = " & gl_EmpID & _
-                     " UNION ALL " & _
+                     " UNION " & _
                      " SELECT Project.PMID,Project.PMName" & _
                      " FROM Project " & _
                      " WHERE Project.empID = " & gl_EmpID & _
@@ -172,7 +172,7 @@ Public Class frmMyProfile
 
             dt = Access.FillStatement(lc_Str)
             ' One query per row looks up the project's manager; every row whose manager is this
-            ' employee gets the suffix, duplicates included.
+            ' employee gets the suffix.
             For Each dr In dt.Rows
                 lc_Str = "SELECT empID FROM Project WHERE PMID = " & dr.Item("PMID")
                 ll_EmpID = Access.GetSingleValue(lc_Str)
