@@ -103,13 +103,11 @@ Public Class frmMyReport
             Dim key As String = CType(tvMyReports.SelectedNode.Tag, String)
             Select Case key
 
-                ' For these tags the grid is bound again to a fresh run of ws_Query, replacing the
-                ' DataTable that wp_Query bound. Every tag listed here must leave ws_Query
-                ' non-empty in wp_Query. Group nodes are not listed, so an empty statement is
-                ' never executed.
+                ' For these tags wp_Query has already run ws_Query, bound its DataTable and
+                ' hidden the helper columns, so the grid is left as it is. Group nodes are not
+                ' listed.
                 Case 1, 2, 3, 5, 1003, 1004, 1005
-                    'Execute query
-                    grdReports.DataSource = clsDataStore.Access.FillStatement(ws_Query)
+                    'Query already executed and bound by wp_Query
 
             End Select
 
@@ -121,9 +119,9 @@ Public Class frmMyReport
 
     Private Sub btnExport_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnExport.Click
         Try
-            ' Tag 0 is the root. Group nodes with other tags pass this check and export whatever
-            ' the grid still shows from the previous report.
-            If (tvMyReports.SelectedNode.Tag = 0 Or grdReports.Rows.Count = 0) Then
+            ' The root and the group nodes (nodes with children) are excluded, so the grid left
+            ' from the previous report is not exported under a group's name.
+            If (tvMyReports.SelectedNode.Nodes.Count > 0 Or grdReports.Rows.Count = 0) Then
                 Exit Sub
             End If
             Me.Cursor = Cursors.WaitCursor
@@ -155,6 +153,7 @@ Public Class frmMyReport
             Me.Cursor = Cursors.Arrow
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
+            Me.Cursor = Cursors.Arrow
         End Try
     End Sub
 
@@ -172,9 +171,10 @@ Public Class frmMyReport
             objStartInfo.UseShellExecute = True
             objStartInfo.WindowStyle = ProcessWindowStyle.Maximized
             p.StartInfo = objStartInfo
-            ' The shared Process.Start launches the document. p only carries the settings, is
-            ' never started and is disposed right away.
-            Process.Start(objStartInfo)
+            ' The shared Process.Start launches the document; the process it returns is disposed.
+            ' p only carries the settings, is never started and is disposed right away.
+            Using pStarted As Process = Process.Start(objStartInfo)
+            End Using
             p.Dispose()
 
             objStartInfo = Nothing
@@ -184,13 +184,13 @@ Public Class frmMyReport
     End Sub
 
     ''' <summary>
-    ''' Toolbar export whose Enabled state comes from wp_CheckRightsOnLoad. Unlike btnExport, it
-    ''' rejects only an empty grid, not the root node.
+    ''' Toolbar export whose Enabled state comes from wp_CheckRightsOnLoad. Like btnExport, it
+    ''' rejects an empty grid and the root and group nodes.
     ''' </summary>
     Private Sub btnExExcel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnExExcel.Click
         Try
 
-            If grdReports.Rows.Count = 0 Then
+            If grdReports.Rows.Count = 0 OrElse tvMyReports.SelectedNode.Nodes.Count > 0 Then
                 Exit Sub
             End If
             Me.Cursor = Cursors.WaitCursor
@@ -216,6 +216,7 @@ Public Class frmMyReport
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
+            Me.Cursor = Cursors.Arrow
         End Try
     End Sub
 
@@ -470,8 +471,8 @@ Public Class frmMyReport
                         ' The inner query gives one row per timesheet date and leave/holiday ids,
                         ' with the earliest From time, the latest To time and the summed hours.
                         ' For example, details 09:00-12:00 (3) and 13:00-17:30 (4.5) give Time In
-                        ' 09:00, Time Out 17:30 and 7.5 hours. Only the month number is compared,
-                        ' so the same month of earlier years is included.
+                        ' 09:00, Time Out 17:30 and 7.5 hours. The month and the year are compared,
+                        ' so only the current month is included.
                         ws_Query = "SELECT DISTINCT tmDate AS [Date]," & _
                                          "empName AS [Employee]," & _
                                          ClsFieldParser.FormatTimeField("FT", ClsFieldParser.TimeFormat.hhmm, ":") & " AS [Time In]," & _
@@ -486,7 +487,7 @@ Public Class frmMyReport
                                                 " LEFT JOIN Task ON TimesheetDetail.tsID = Task.tsID" & _
                                             " GROUP BY tmDate,Timesheet.empID,Employee.empName," & _
                                                 " tmNotes,lvID,lvType_syscID,rlID,hllID " & _
-                                        " ) A WHERE MONTH(tmDate)= Month(" & ClsValueParser.GetdbDate & ") AND empID = " & gl_EmpID
+                                        " ) A WHERE MONTH(tmDate)= Month(" & ClsValueParser.GetdbDate & ") AND YEAR(tmDate) = Year(" & ClsValueParser.GetdbDate & ") AND empID = " & gl_EmpID
 
                     Else
                         ws_Query = "SELECT DISTINCT tmDate AS [Date]," & _
@@ -504,7 +505,7 @@ Public Class frmMyReport
                                          " GROUP BY tmDate,Timesheet.empID,Employee.empName," & _
                                          " tmNotes,Task.tsIncludeInWrkHrs,lvID,lvType_syscID,rlID,hllID " & _
                                          " HAVING Task.tsIncludeInWrkHrs = " & ClsValueParser.BooleanValue(True) & _
-                                         ") A WHERE MONTH(tmDate)= Month(" & ClsValueParser.GetdbDate & ") AND empID = " & gl_EmpID
+                                         ") A WHERE MONTH(tmDate)= Month(" & ClsValueParser.GetdbDate & ") AND YEAR(tmDate) = Year(" & ClsValueParser.GetdbDate & ") AND empID = " & gl_EmpID
 
 
                     End If
@@ -603,8 +604,8 @@ Public Class frmMyReport
                     If lg_Edition = 8 Then
 
                         ' DbDateAdd moves the current date back one month before its month number
-                        ' is taken, so a run in January matches month 12. The year is not
-                        ' compared.
+                        ' is taken, so a run in January matches month 12 of the previous year.
+                        ' The year is compared too.
                         ws_Query = "SELECT DISTINCT tmDate AS [Date]," & _
                                         "empName AS [Employee]," & _
                                         ClsFieldParser.FormatTimeField("FT", ClsFieldParser.TimeFormat.hhmm, ":") & " AS [Time In]," & _
@@ -616,7 +617,7 @@ Public Class frmMyReport
                                            " LEFT JOIN Employee ON Timesheet.empID = Employee.empID)" & _
                                            " LEFT JOIN Task ON TimesheetDetail.tsID = Task.tsID" & _
                                            " GROUP BY tmDate,Timesheet.empID,Employee.empName,tmNotes, lvID,lvType_syscID,rlID,hllID " & _
-                                         " ) A WHERE MONTH(tmDate) = " & ClsFieldParser.DbDatePart(ClsFieldParser.DateInterval.month, ClsFieldParser.DbDateAdd(ClsFieldParser.DateInterval.month, -1.0, ClsValueParser.GetdbDate)) & " AND empID = " & gl_EmpID
+                                         " ) A WHERE MONTH(tmDate) = " & ClsFieldParser.DbDatePart(ClsFieldParser.DateInterval.month, ClsFieldParser.DbDateAdd(ClsFieldParser.DateInterval.month, -1.0, ClsValueParser.GetdbDate)) & " AND YEAR(tmDate) = Year(" & ClsFieldParser.DbDateAdd(ClsFieldParser.DateInterval.month, -1.0, ClsValueParser.GetdbDate) & ") AND empID = " & gl_EmpID
                     Else
                         ' Non-Lite branch: as in Case 1, only tasks flagged in tsIncludeInWrkHrs
                         ' count.
@@ -636,7 +637,7 @@ Public Class frmMyReport
                                     " GROUP BY tmDate,Timesheet.empID,Employee.empName,tmNotes," & _
                                     " Task.tsIncludeInWrkHrs,lvID,lvType_syscID,rlID,hllID " & _
                                     " HAVING Task.tsIncludeInWrkHrs = " & ClsValueParser.BooleanValue(True) & _
-                                    ") A WHERE MONTH(tmDate) = " & ClsFieldParser.DbDatePart(ClsFieldParser.DateInterval.month, ClsFieldParser.DbDateAdd(ClsFieldParser.DateInterval.month, -1.0, ClsValueParser.GetdbDate)) & "" & " AND empID = " & gl_EmpID
+                                    ") A WHERE MONTH(tmDate) = " & ClsFieldParser.DbDatePart(ClsFieldParser.DateInterval.month, ClsFieldParser.DbDateAdd(ClsFieldParser.DateInterval.month, -1.0, ClsValueParser.GetdbDate)) & " AND YEAR(tmDate) = Year(" & ClsFieldParser.DbDateAdd(ClsFieldParser.DateInterval.month, -1.0, ClsValueParser.GetdbDate) & ") AND empID = " & gl_EmpID
                     End If
                     clsDataStore.Access.FillStatement(ws_Query, ws_DTable)
 
@@ -1141,8 +1142,8 @@ Public Class frmMyReport
                     'PROJECT SUMMARY - CURRENT MONTH
                     lblText.Text = "Project Summary - Current Month"
                     ws_DTable = New Data.DataTable
-                    ' Lite-only report. It sums hours per project for the current month number of
-                    ' any year, with no working-hours filter. Employee Name is hidden afterwards
+                    ' Lite-only report. It sums hours per project for the current month of the
+                    ' current year, with no working-hours filter. Employee Name is hidden afterwards
                     ' because every row belongs to gl_EmpID.
                     ws_Query = "SELECT  Employee.empName AS [Employee Name]," & _
                                " Project.PMName AS [Project]," & _
@@ -1152,7 +1153,7 @@ Public Class frmMyReport
                               " LEFT JOIN Project ON TimeSheetDetail.PMID = Project.PMID) " & _
                               " LEFT JOIN Employee ON Timesheet.empID = Employee.empId) " & _
                               " LEFT JOIN Task ON TimeSheetDetail.tsID = Task.tsID" & _
-                              " Where MONTH(tmDate)= Month(" & ClsValueParser.GetdbDate & ") AND " & _
+                              " Where MONTH(tmDate)= Month(" & ClsValueParser.GetdbDate & ") AND YEAR(tmDate) = Year(" & ClsValueParser.GetdbDate & ") AND " & _
                               " Employee.empId = " & gl_EmpID & "" & _
                                " GROUP BY Employee.empName, Project.PMName, Employee.empId, Employee.empCostPerHr"
 
@@ -1168,7 +1169,7 @@ Public Class frmMyReport
                     'PROJECT SUMMARY - LAST MONTH
                     lblText.Text = "Project Summary - Last Month"
                     ws_DTable = New Data.DataTable
-                    ' Previous month's number (12 when run in January), in any year.
+                    ' Previous month (12 of the previous year when run in January).
                     ws_Query = "SELECT " & _
                                "Employee.empName AS [Employee Name]," & _
                                " Project.PMName AS [Project]," & _
@@ -1178,7 +1179,7 @@ Public Class frmMyReport
                                " LEFT JOIN Project ON TimeSheetDetail.PMID = Project.PMID) " & _
                                " LEFT JOIN Employee ON Timesheet.empID = Employee.empId) " & _
                                " LEFT JOIN Task ON TimeSheetDetail.tsID = Task.tsID" & _
-                               " Where MONTH(tmDate) = " & ClsFieldParser.DbDatePart(ClsFieldParser.DateInterval.month, ClsFieldParser.DbDateAdd(ClsFieldParser.DateInterval.month, -1, ClsValueParser.GetdbDate)) & " AND  Employee.empId = " & gl_EmpID & "" & _
+                               " Where MONTH(tmDate) = " & ClsFieldParser.DbDatePart(ClsFieldParser.DateInterval.month, ClsFieldParser.DbDateAdd(ClsFieldParser.DateInterval.month, -1, ClsValueParser.GetdbDate)) & " AND YEAR(tmDate) = Year(" & ClsFieldParser.DbDateAdd(ClsFieldParser.DateInterval.month, -1, ClsValueParser.GetdbDate) & ") AND  Employee.empId = " & gl_EmpID & "" & _
                                  " GROUP BY  Employee.empName, Project.PMName, Employee.empId, Employee.empCostPerHr"
 
                     'execute query
