@@ -232,7 +232,8 @@ Public Class frmMyReports
             si.UseShellExecute = True
             si.WindowStyle = ProcessWindowStyle.Maximized
             ProcOpenXLS.StartInfo = si
-            Process.Start(si)
+            Using ProcStarted As Process = Process.Start(si)
+            End Using
 
             ProcOpenXLS.Dispose()
             si = Nothing
@@ -246,8 +247,8 @@ Public Class frmMyReports
 
     Private Sub wp_ExecelExports()
         Try
-            ' Only the root is excluded, by its Tag of 0. An empty grid produces no file.
-            If tvMyReports.SelectedNode.Tag = 0 Or grdMyReports.Rows.Count = 0 Then
+            ' The root (Tag 0) and the group nodes (Tag 1000 and above) are excluded. An empty grid produces no file.
+            If tvMyReports.SelectedNode.Tag = 0 Or tvMyReports.SelectedNode.Tag >= 1000 Or grdMyReports.Rows.Count = 0 Then
                 Exit Sub
             End If
             Me.Cursor = Cursors.WaitCursor
@@ -275,6 +276,7 @@ Public Class frmMyReports
             Fullpath = Nothing
             Me.Cursor = Cursors.Arrow
         Catch ex As Exception
+            Me.Cursor = Cursors.Arrow
             MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
         End Try
     End Sub
