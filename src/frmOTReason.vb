@@ -77,6 +77,8 @@ Public Class frmOTReason
 
     Private wd_OtHrs As Double
 
+    Private wb_SaveFailed As Boolean
+
 #Region "Functions"
     Function wf_Isvalid() As Boolean Implements IMaster.wf_Isvalid
         Try
@@ -141,10 +143,11 @@ Public Class frmOTReason
                 ld_HrsSpent = Math.Round(CDbl(txtHrsSpent.Text), 2)
             End If
 
-            Dim ls_SQL As String = "INSERT INTO OTReasonTimesheet(tmID,ortReason_usrcID,ortDescription,ortHours) VALUES(" & wl_TmID & "," & ll_OTReason & ",'" & ls_Desc & "'," & ld_HrsSpent & ")"
+            Dim ls_SQL As String = "INSERT INTO OTReasonTimesheet(tmID,ortReason_usrcID,ortDescription,ortHours) VALUES(" & wl_TmID & "," & ll_OTReason & ",'" & ls_Desc & "'," & ld_HrsSpent.ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
 
             clsDataStore.Access.InsertStatement(ls_SQL)
         Catch ex As Exception
+            wb_SaveFailed = True
             MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
         End Try
     End Sub
@@ -179,10 +182,11 @@ Public Class frmOTReason
                 ld_HrsSpent = Math.Round(CDbl(txtHrsSpent.Text), 2)
             End If
 
-            Dim ls_SQL As String = "UPDATE OTReasonTimesheet SET ortReason_usrcID = " & ll_OTReason & ", ortDescription = '" & ls_Desc & "', ortHours = " & ld_HrsSpent & " WHERE ortID = " & wl_OTID
+            Dim ls_SQL As String = "UPDATE OTReasonTimesheet SET ortReason_usrcID = " & ll_OTReason & ", ortDescription = '" & ls_Desc & "', ortHours = " & ld_HrsSpent.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE ortID = " & wl_OTID
 
             clsDataStore.Access.UpdateStatement(ls_SQL)
         Catch ex As Exception
+            wb_SaveFailed = True
             MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
         End Try
     End Sub
@@ -217,12 +221,15 @@ Public Class frmOTReason
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         Try
             If wf_Isvalid() Then
+                wb_SaveFailed = False
                 If wl_OTID = 0 Then
                     wp_Add()
                 Else
                     wp_Edit()
                 End If
-                Me.Close()
+                If Not wb_SaveFailed Then
+                    Me.Close()
+                End If
             End If
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
