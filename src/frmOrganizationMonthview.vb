@@ -81,12 +81,12 @@ Public Class frmOrganizationMonthview
             ols_SelectString = Nothing
 
             lblMonth.Text = UmvsMonthview.CalendarInfo.ActiveDay.Month.ToString
-            Dim wdt_Temp As DateTime = Date.Now
+            Dim wdt_Temp As DateTime = UmvsMonthview.CalendarInfo.ActiveDay.Date
             Dim wl_Year As String = CStr(wdt_Temp.Year)
             Dim wl_Temp As Integer = InStr(1, lblMonth.Text, "-")
             lblMonth.Text = lblMonth.Text.Substring(wl_Temp + 1) + " - " + wl_Year
             ' Only this assignment is kept. It gives the abbreviated month of the active day, such
-            ' as "Mar", and the year from the system clock.
+            ' as "Mar", and the year of the active day.
             lblMonth.Text = MonthName(UmvsMonthview.CalendarInfo.ActiveDay.Date.Month, True) + " " + wl_Year
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
