@@ -110,6 +110,7 @@ Public Class frmOrganizationReport
             ls_Adr = Nothing
             Cursor = Cursors.Arrow
         Catch ex As Exception
+            Cursor = Cursors.Arrow
             MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
         End Try
     End Sub
@@ -126,7 +127,8 @@ Public Class frmOrganizationReport
             procStart.WindowStyle = ProcessWindowStyle.Maximized
             proc.StartInfo = procStart
             ' Errors such as no program being associated with .xls are shown as a message.
-            Process.Start(procStart)
+            Dim lp_Started As Process = Process.Start(procStart)
+            If lp_Started IsNot Nothing Then lp_Started.Dispose()
             proc.Dispose()
             procStart = Nothing
         Catch ex As Exception
@@ -164,6 +166,7 @@ Public Class frmOrganizationReport
             ls_Adr = Nothing
             Cursor = Cursors.Arrow
         Catch ex As Exception
+            Cursor = Cursors.Arrow
             MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
         End Try
 
@@ -507,7 +510,8 @@ Public Class frmOrganizationReport
                 " HAVING Task.tsIncludeInWrkHrs = " & _
                 ClsValueParser.BooleanValue((True)) & _
                 ") A " & _
-                " WHERE MONTH(tmDate) = Month(" & ClsValueParser.GetdbDate & ") "
+                " WHERE MONTH(tmDate) = Month(" & ClsValueParser.GetdbDate & ") " & _
+                " AND YEAR(tmDate) = Year(" & ClsValueParser.GetdbDate & ") "
 
                     'Result With Holiday Remarks
                     clsDataStore.Access.FillStatement(ws_Query, ldt_Result)
@@ -603,7 +607,8 @@ Public Class frmOrganizationReport
                 " HAVING Task.tsIncludeInWrkHrs = " & _
                 ClsValueParser.BooleanValue((True)) & _
                 ") A " & _
-                " WHERE MONTH(tmDate) = " & ClsFieldParser.DbDatePart(ClsFieldParser.DateInterval.month, ClsFieldParser.DbDateAdd(ClsFieldParser.DateInterval.month, -1, ClsValueParser.GetdbDate))
+                " WHERE MONTH(tmDate) = " & ClsFieldParser.DbDatePart(ClsFieldParser.DateInterval.month, ClsFieldParser.DbDateAdd(ClsFieldParser.DateInterval.month, -1, ClsValueParser.GetdbDate)) & _
+                " AND YEAR(tmDate) = YEAR(" & ClsFieldParser.DbDateAdd(ClsFieldParser.DateInterval.month, -1, ClsValueParser.GetdbDate) & ")"
 
                     'Result With Holiday Remarks
                     clsDataStore.Access.FillStatement(ws_Query, ldt_Result)
@@ -935,7 +940,8 @@ Public Class frmOrganizationReport
                 " HAVING Task.tsIncludeInWrkHrs = " & _
                 ClsValueParser.BooleanValue(True) & _
                 ") A " & _
-                " WHERE MONTH(tmDate) = Month(" & ClsValueParser.GetdbDate & ") "
+                " WHERE MONTH(tmDate) = Month(" & ClsValueParser.GetdbDate & ") " & _
+                " AND YEAR(tmDate) = Year(" & ClsValueParser.GetdbDate & ") "
 
                     'Result With Holiday Remarks
                     clsDataStore.Access.FillStatement(ws_Query, ldt_Result)
@@ -1016,7 +1022,8 @@ Public Class frmOrganizationReport
                 " HAVING Task.tsIncludeInWrkHrs = " & _
                 ClsValueParser.BooleanValue(True) & _
                 ") A " & _
-                " WHERE MONTH(tmDate) = " & ClsFieldParser.DbDatePart(ClsFieldParser.DateInterval.month, ClsFieldParser.DbDateAdd(ClsFieldParser.DateInterval.month, -1, ClsValueParser.GetdbDate))
+                " WHERE MONTH(tmDate) = " & ClsFieldParser.DbDatePart(ClsFieldParser.DateInterval.month, ClsFieldParser.DbDateAdd(ClsFieldParser.DateInterval.month, -1, ClsValueParser.GetdbDate)) & _
+                " AND YEAR(tmDate) = YEAR(" & ClsFieldParser.DbDateAdd(ClsFieldParser.DateInterval.month, -1, ClsValueParser.GetdbDate) & ")"
 
                     'Result With Holiday Remarks
                     clsDataStore.Access.FillStatement(ws_Query, ldt_Result)
