@@ -104,6 +104,9 @@ Partial Public Class frmOrganizationTimesheet
 
             clsDataStore.Access.FillStatement(str, dt)
 
+            ' The day looks are reset first, so earlier styling is always cleared.
+            umvmMonth.CalendarLook.DaysOfYearLook.Reset()
+
             For Each dr In dt.Rows
                 ' A single Appearance object is shared by every bolded day. Changing it later
                 ' changes all of those days together.
@@ -112,12 +115,6 @@ Partial Public Class frmOrganizationTimesheet
                 UltraCalendarLook1.DaysOfYearLook(doa).Appearance = dapp
             Next
 
-            ' The day looks are reset only when the month has no entries. When it has entries,
-            ' earlier styling is left as it is.
-            If dt.Rows.Count = 0 Then
-                umvmMonth.CalendarLook.DaysOfYearLook.Reset()
-
-            End If
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
         Finally
@@ -168,10 +165,11 @@ Partial Public Class frmOrganizationTimesheet
         Dim str As String
 
         Try
-            ' Only requests whose start date falls in this month and year are read. Days of such a
-            ' request that run into the next month are still marked.
+            ' Requests that overlap this month and year are read, including those that start in an
+            ' earlier month. Days of such a request that run into the next month are still marked.
             str = "SELECT rlID,rlFromDate,rlToDate FROM RequestLeave " + _
-            " WHERE MONTH(rlFromDate) = " & Mnth & " AND YEAR(rlFromDate) = " & year & _
+            " WHERE (YEAR(rlFromDate) * 12 + MONTH(rlFromDate)) <= " & (year * 12 + Mnth) & _
+            " AND (YEAR(rlToDate) * 12 + MONTH(rlToDate)) >= " & (year * 12 + Mnth) & _
             " AND rlStatus_syscID = " & EnumStatus.radAccept & _
             " AND empID = " & wl_EmpID
             clsDataStore.Access.FillStatement(str, dt)
