@@ -67,12 +67,17 @@ Partial Public Class frmOrganizationTimesheet
                         lblStatusRejected.Visible = False
                 End Select
 
+            Else
+                lblStatus.Visible = False
+                lblStatusApproved.Visible = False
+                lblStatusRejected.Visible = False
             End If
 
             lo_condition = New ClsConditionBuilder
             ls_SQL = "SELECT stmID FROM Timesheet"
             lo_condition.BaseQuery = ls_SQL
             lo_condition.Add("tmDate", ClsConditionBuilder.ComparisionOperator.Equals, ClsConditionBuilder.DataType.DateType, ls_EffectiveDate, , True)
+            lo_condition.Add("empID", ClsConditionBuilder.ComparisionOperator.Equals, ClsConditionBuilder.DataType.NumericType, wl_EmpID, , True)
             ls_SQL = lo_condition.GetQuery
             wl_stmID = IIf(IsDBNull(clsDataStore.Access.GetSingleValue(ls_SQL)), 0, clsDataStore.Access.GetSingleValue(ls_SQL))
 
@@ -229,7 +234,7 @@ Partial Public Class frmOrganizationTimesheet
                     lo_condition.Add("empID", ClsConditionBuilder.ComparisionOperator.Equals, ClsConditionBuilder.DataType.NumericType, wl_EmpID, , True)
                     ls_SQL = lo_condition.GetQuery
 
-                    wl_SEID = clsDataStore.Access.GetSingleValue(ls_SQL)
+                    wl_SEID = IIf(IsDBNull(clsDataStore.Access.GetSingleValue(ls_SQL)), 0, clsDataStore.Access.GetSingleValue(ls_SQL))
                 End If
             Else
                 ' The grid has no rows, so the shown total is reset to 0.
@@ -307,7 +312,7 @@ Partial Public Class frmOrganizationTimesheet
                      " LEFT JOIN Leave ON RequestLeave.rlType_usrcID = Leave.lvID " & _
                      " WHERE rlID = " & wl_rlID
 
-            ls_LvName = clsDataStore.Access.GetSingleValue(ls_SQL)
+            ls_LvName = IIf(IsDBNull(clsDataStore.Access.GetSingleValue(ls_SQL)), "", clsDataStore.Access.GetSingleValue(ls_SQL))
 
             ' lblLeave and lblHoliday change only when an approved request covers the day.
             If wl_rlID <> 0 Then
@@ -403,7 +408,7 @@ Partial Public Class frmOrganizationTimesheet
             lo_condition.Add("seFromDate", ClsConditionBuilder.ComparisionOperator.LesserThanEquals, ClsConditionBuilder.DataType.DateType, ls_EffectiveDate, , True)
             ls_SQL = lo_condition.GetQuery
 
-            wl_SEID = clsDataStore.Access.GetSingleValue(ls_SQL)
+            wl_SEID = IIf(IsDBNull(clsDataStore.Access.GetSingleValue(ls_SQL)), 0, clsDataStore.Access.GetSingleValue(ls_SQL))
 
             If wl_SEID <> 0 Then
                 lo_condition = New ClsConditionBuilder
