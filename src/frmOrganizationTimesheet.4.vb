@@ -364,6 +364,8 @@ Partial Public Class frmOrganizationTimesheet
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
+        Finally
+            obj_TimeDetails.Dispose()
         End Try
     End Sub
 #End Region
@@ -399,9 +401,9 @@ Partial Public Class frmOrganizationTimesheet
 
             If ll_TempID <> -1 Then
                 wl_TmdID = odt_DayTable.Rows(ll_TempID)("tmdID")
-                If odt_DayTable.Rows.Count = 0 Then
-                    MsgBox("Their is no Task!", MsgBoxStyle.Information, "TimeTracker")
-                End If
+            End If
+            If odt_DayTable.Rows.Count = 0 Then
+                MsgBox("Their is no Task!", MsgBoxStyle.Information, "TimeTracker")
             End If
 
         Catch ex As Exception
