@@ -127,7 +127,8 @@ Partial Public Class frmOrganizationTimesheet
 
             'Fill Appointment
             For Each ldrtimsheet In odt_DayTable.Rows
-                myAppointment = New Infragistics.Win.UltraWinSchedule.Appointment(ldrtimsheet("FromTime"), ldrtimsheet("ToTime"))
+                myAppointment = New Infragistics.Win.UltraWinSchedule.Appointment(umvmMonth.CalendarInfo.ActiveDay.Date.Add(CDate(ldrtimsheet("FromTime")).TimeOfDay), _
+                                                                                  umvmMonth.CalendarInfo.ActiveDay.Date.Add(CDate(ldrtimsheet("ToTime")).TimeOfDay))
                 ' Without a project, the subject drops the bracketed project name. Task, subtask
                 ' and work always stay on separate lines.
                 If IsDBNull(ldrtimsheet("ProjectName")) = True Then
@@ -301,15 +302,15 @@ Partial Public Class frmOrganizationTimesheet
             ' of it.
             Me.wp_GetBaseHours()
             Me.wp_GetTmID()
+            Me.wp_GetStatusID()
+            Me.wp_GetReqLeaveID()
+            Me.wp_GetHolID()
+            Me.wp_GetLeaveType()
             Me.wp_Retrieve()
 
             ls_ActiveDate = umvmMonth.CalendarInfo.ActiveDay.Date
 
-            Me.wp_GetStatusID()
-            Me.wp_GetReqLeaveID()
-            Me.wp_GetHolID()
             Me.wp_FillOTReason()
-            Me.wp_GetLeaveType()
             Me.wp_CountAtt()
             Me.wp_GetStmID()
             Me.wp_GetExpenseStatus()
@@ -367,9 +368,9 @@ Partial Public Class frmOrganizationTimesheet
             Me.wp_GetStatusID()
             Me.wp_GetReqLeaveID()
             Me.wp_GetHolID()
+            Me.wp_GetLeaveType()
             Me.wp_Retrieve()
             Me.wp_FillOTReason()
-            Me.wp_GetLeaveType()
             Me.wp_CountAtt()
             Me.wp_GetStmID()
             Me.wp_GetExpenseStatus()
@@ -405,9 +406,9 @@ Partial Public Class frmOrganizationTimesheet
             Me.wp_GetStatusID()
             Me.wp_GetReqLeaveID()
             Me.wp_GetHolID()
+            Me.wp_GetLeaveType()
             Me.wp_Retrieve()
             Me.wp_FillOTReason()
-            Me.wp_GetLeaveType()
             Me.wp_CountAtt()
             Me.wp_GetStmID()
             Me.wp_GetExpenseStatus()
@@ -442,9 +443,9 @@ Partial Public Class frmOrganizationTimesheet
             Me.wp_GetStatusID()
             Me.wp_GetReqLeaveID()
             Me.wp_GetHolID()
+            Me.wp_GetLeaveType()
             Me.wp_Retrieve()
             Me.wp_FillOTReason()
-            Me.wp_GetLeaveType()
             Me.wp_CountAtt()
             Me.wp_GetStmID()
             Me.wp_GetExpenseStatus()
