@@ -98,11 +98,12 @@ Public Class frmPMMIS
             ' the Total row and with the query's [%] values.
             Dim ls_Level As String = tvPMMIS.SelectedNode.Tag
             If (ls_Level <> 0) Then
-                Dim lfrmMISEnlarge As New frmMISEnlarge
+                Using lfrmMISEnlarge As New frmMISEnlarge
                 lfrmMISEnlarge.LoadType = "My"
                 lfrmMISEnlarge.DataTable = odt_Table
                 lfrmMISEnlarge.Tags = ls_Level
                 lfrmMISEnlarge.ShowDialog()
+                End Using
             End If
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
@@ -344,7 +345,8 @@ Public Class frmPMMIS
         Dim ls_SQL As String
         Try
             ' The first branch lists employees on projects managed by gl_EmpID. The '<<All>>' row
-            ' has value 0. The UNION ALL branch adds gl_EmpID's own row without duplicate removal.
+            ' has value 0. The last UNION branch adds gl_EmpID's own row once, even when gl_EmpID
+            ' is also on one of the projects.
             ls_SQL = "SELECT Employee.empID,empName " & _
                      "FROM (Employee " & _
                      " LEFT JOIN EmployeeProject ON Employee.empID = EmployeeProject.empID) " & _
@@ -352,7 +354,7 @@ Public Class frmPMMIS
                      "WHERE Project.empID = " & gl_EmpID & _
                      " UNION " & _
                      " SELECT '0','<<All>>' FROM Employee" & _
-                     " UNION ALL " & _
+                     " UNION " & _
                      " SELECT Employee.empID,empName " & _
                      "FROM Employee " & _
                      "WHERE empID = " & gl_EmpID & _
