@@ -70,12 +70,12 @@ Public Class frmPMMonthview
             ws_SQLStmtDy = Nothing
             lblMonth.Text = UmvsMonthview.CalendarInfo.ActiveDay.Month.ToString
 
-            Dim wdt_CurrDate As Date = Date.Now
+            Dim wdt_CurrDate As Date = UmvsMonthview.CalendarInfo.ActiveDay.Date
             Dim ws_Year As String = wdt_CurrDate.Year.ToString
             Dim wins As Integer = InStr(1, lblMonth.Text, "-")
             lblMonth.Text = lblMonth.Text.Substring(wins + 1) & " - " & ws_Year
-            ' The label ends up as the abbreviated month of the active day plus the year from the
-            ' system clock.
+            ' The label ends up as the abbreviated month of the active day plus the year of the
+            ' active day.
             lblMonth.Text = MonthName(UmvsMonthview.CalendarInfo.ActiveDay.Date.Month, True) & " " & ws_Year
 
         Catch ex As Exception
@@ -164,7 +164,7 @@ Public Class frmPMMonthview
             Else
                 ' Picking a non-employee node only refreshes the label and leaves the previous
                 ' appointments in place.
-                Dim wdt_CurrDate As Date = Date.Now
+                Dim wdt_CurrDate As Date = UmvsMonthview.CalendarInfo.ActiveDay.Date
                 wsYear = wdt_CurrDate.Year.ToString
                 lblMonth.Text = MonthName(UmvsMonthview.CalendarInfo.ActiveDay.Date.Month, True) & " " & wsYear
 
