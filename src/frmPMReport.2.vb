@@ -101,6 +101,7 @@ Partial Public Class frmPMReport
 
             Me.Cursor = Cursors.Arrow
         Catch ex As Exception
+            Me.Cursor = Cursors.Arrow
             MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
         End Try
     End Sub
@@ -114,9 +115,10 @@ Partial Public Class frmPMReport
             psi.UseShellExecute = True
             psi.WindowStyle = ProcessWindowStyle.Maximized
             proProcess.StartInfo = psi
-            ' The shared Process.Start is called with psi. The proProcess instance is never
-            ' started and is only disposed.
-            Process.Start(psi)
+            ' The shared Process.Start is called with psi and the process it returns is disposed.
+            ' The proProcess instance is never started and is only disposed.
+            Dim lo_Started As Process = Process.Start(psi)
+            If lo_Started IsNot Nothing Then lo_Started.Dispose()
             proProcess.Dispose()
             psi = Nothing
 
@@ -169,6 +171,7 @@ Partial Public Class frmPMReport
 
             Me.Cursor = Cursors.Arrow
         Catch ex As Exception
+            Me.Cursor = Cursors.Arrow
             MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
         End Try
     End Sub
