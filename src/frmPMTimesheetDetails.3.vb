@@ -366,6 +366,8 @@ Partial Public Class frmPMTimesheetDetails
                     & " Group By TmDate"
             clsDataStore.Access.FillStatement(ls_SQL, ora_Table)
 
+            Me.umvmMonth.CalendarLook.DaysOfYearLook.Reset()
+
             For Each ora_Row In ora_Table.Rows
                 ' One Appearance instance is shared by every logged day, so changing it later
                 ' changes all of them.
@@ -375,8 +377,8 @@ Partial Public Class frmPMTimesheetDetails
                 Me.UltraCalendarLook1.DaysOfYearLook(ld_Date).Appearance = oAppear
             Next
 
-            ' The day looks are reset only when the month has no entries. Otherwise earlier
-            ' bolding is left in place.
+            ' The day looks are reset before the logged days are bolded, and again here when
+            ' the month has no entries.
             If ora_Table.Rows.Count = 0 Then
                 Me.umvmMonth.CalendarLook.DaysOfYearLook.Reset()
             End If
