@@ -389,6 +389,7 @@ Partial Public Class frmPMTimesheetDetails
             wstr_SQL = "SELECT stmID FROM Timesheet"
             wcls_ConBuilder.BaseQuery = wstr_SQL
             wcls_ConBuilder.Add("tmDate", ClsConditionBuilder.ComparisionOperator.Equals, ClsConditionBuilder.DataType.DateType, wstr_ActDay, , True)
+            wcls_ConBuilder.Add("empID", ClsConditionBuilder.ComparisionOperator.Equals, ClsConditionBuilder.DataType.NumericType, wl_EmpID, , True)
             wstr_SQL = wcls_ConBuilder.GetQuery
             ' This overwrites the wl_stmID set by wp_GetStmID with the stmID stored on the
             ' Timesheet row. It becomes 0 when that value is DBNull.
