@@ -74,6 +74,8 @@ Partial Public Class frmPMTimesheetDetails
             End With
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
+        Finally
+            ofrmtimedeatils.Dispose()
         End Try
     End Sub
 #End Region
@@ -108,12 +110,12 @@ Partial Public Class frmPMTimesheetDetails
             Dim wl_index As Long
             wl_index = odt_DayTable.Rows.IndexOf(odr_DetailRow)
             If wl_index = -1 Then
-            Else
-                wl_TmdID = odt_DayTable.Rows(wl_index)("tmdID")
                 If odt_DayTable.Rows.Count = 0 Then
                     MsgBox("Their is no Task!!!", MsgBoxStyle.Information, "TimeTracker")
                 Else
                 End If
+            Else
+                wl_TmdID = odt_DayTable.Rows(wl_index)("tmdID")
             End If
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
