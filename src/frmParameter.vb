@@ -126,7 +126,7 @@ Public Class frmParameter
 
             MsgBox("Record Saved!", MsgBoxStyle.Information, "TimeTracker")
         Catch ex As Exception
-            MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
+            Throw
         Finally
             ls_Insert = Nothing
             ls_ParameterType = Nothing
@@ -216,7 +216,7 @@ Public Class frmParameter
 
             MsgBox("Record Saved!", MsgBoxStyle.Information, "TimeTracker")
         Catch ex As Exception
-            MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
+            Throw
         Finally
             ls_Update = Nothing
             ls_Data = Nothing
@@ -404,9 +404,9 @@ Public Class frmParameter
                 lc_Condition.Add("usrparent.usrpId", ClsConditionBuilder.ComparisionOperator.Equals, ClsConditionBuilder.DataType.NumericType, CboPType_Search.SelectedValue, Nothing, True)
             End If
 
-            ls_SQL = ls_SQL & " ORDER BY usrpName "
+            ls_SQL = lc_Condition.GetQuery & " ORDER BY usrpName "
 
-            wp_FillSearchData(lc_Condition.GetQuery)
+            wp_FillSearchData(ls_SQL)
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
