@@ -96,7 +96,7 @@ Public Class frmPopup
 
             ' This branch adds the user's own Forgot Timesheet requests in status 6 that have no
             ' ftrModifiedDate, next to the status 5 ones above.
-            strSQL = strSQL & " UNION ALL  SELECT Employee.empName AS [From],e.empName AS [To],'Forgot Timesheet' AS [Approval For],ftrTimesheetDate AS [From Date], ftrTimesheetDate AS [To Date],sysChild.syscName AS [Status]" & _
+            strSQL = strSQL & " UNION ALL  SELECT e.empName AS [From],Employee.empName AS [To],'Forgot Timesheet' AS [Approval For],ftrTimesheetDate AS [From Date], ftrTimesheetDate AS [To Date],sysChild.syscName AS [Status]" & _
             " FROM ((ForgotTimesheetRequest LEFT JOIN sysChild ON ForgotTimesheetRequest.ftrStatus_syscID = Syschild.syscID)" & _
             " LEFT JOIN Employee ON ForgotTimesheetRequest.empID = Employee.empID) LEFT JOIN Employee AS E on e.empID = Employee.empReportingMngr_empID" & _
             " WHERE ForgotTimesheetRequest.empID = " & gl_EmpID & " AND ftrStatus_syscID = " & 6 & " AND ftrModifiedDate IS NULL"
