@@ -165,7 +165,7 @@ Public Class frmProjectMonthview
                 Me.UMonthview.CalendarLook.AlternateMonthDayAppearance.BackGradientStyle = Infragistics.Win.GradientStyle.Vertical
                 ls_SQL = Nothing
                 lblMonth.Text = Me.UMonthview.CalendarInfo.ActiveDay.Month.ToString
-                Dim year As Date = Date.Now
+                Dim year As Date = Me.UMonthview.CalendarInfo.ActiveDay.Date
                 strMonth = year.Year
                 ' InStr is 1-based and Substring is 0-based. A hyphen at position n means
                 ' Substring(n + 1) drops the hyphen and the one character after it. With no
