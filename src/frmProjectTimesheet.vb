@@ -98,7 +98,8 @@ Public Class frmProjectTimesheet
 
             Dim lAppointment As Appointment
             For Each lds_Data In odt_DayTable.Rows
-                lAppointment = New Appointment(CType(lds_Data("FromTime"), DateTime), CType(lds_Data("ToTime"), DateTime))
+                lAppointment = New Appointment(UmonthView.CalendarInfo.ActiveDay.Date.Add(CType(lds_Data("FromTime"), DateTime).TimeOfDay), _
+                                               UmonthView.CalendarInfo.ActiveDay.Date.Add(CType(lds_Data("ToTime"), DateTime).TimeOfDay))
                 ' Without a project the subject drops the "(project)" part. Both forms put task,
                 ' sub-task and work on three lines.
                 If IsDBNull(lds_Data("ProjectName")) Then
@@ -361,7 +362,8 @@ Public Class frmProjectTimesheet
 
             Dim lAppointment As Appointment
             For Each lds_Data In odt_DayTable.Rows
-                lAppointment = New Appointment(CType(lds_Data("FromTime"), DateTime), CType(lds_Data("ToTime"), DateTime))
+                lAppointment = New Appointment(CDate(ld_Date).Add(CType(lds_Data("FromTime"), DateTime).TimeOfDay), _
+                                               CDate(ld_Date).Add(CType(lds_Data("ToTime"), DateTime).TimeOfDay))
                 If IsDBNull(lds_Data("ProjectName")) Then
                     lAppointment.Subject = lds_Data("TaskName") & ControlChars.NewLine & lds_Data("SubTaskName") & ControlChars.NewLine & lds_Data("WorkName")
                 Else
@@ -575,8 +577,8 @@ Public Class frmProjectTimesheet
 
     Private Sub UmonthView_BeforeMonthScroll(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinSchedule.BeforeMonthScrollEventArgs) Handles UmonthView.BeforeMonthScroll
         Try
-            ' NewFirstMonth is the month about to be shown. wi_Month and wl_Year are set only
-            ' here, and wp_ActiveAppointment reads them when another staff member is selected.
+            ' NewFirstMonth is the month about to be shown. wi_Month and wl_Year are set here and
+            ' at form load, and wp_ActiveAppointment reads them when another staff member is selected.
             wl_Year = e.NewFirstMonth.Year.YearNumber
             wi_Month = e.NewFirstMonth.MonthNumber
             wp_ActiveTable(wi_Month, wl_Year)
@@ -587,6 +589,7 @@ Public Class frmProjectTimesheet
 
     Private Sub UmonthView_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles UmonthView.Click
         Try
+            If odt_DayTable Is Nothing Then Exit Sub
             odt_DayTable.Clear()
             Dim ldate As String
             ldate = UmonthView.CalendarInfo.ActiveDay.Date
@@ -609,6 +612,8 @@ Public Class frmProjectTimesheet
     Private Sub frmProjectTimesheet_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         Try
             wp_CreateTreeView()
+            wl_Year = UmonthView.CalendarInfo.ActiveDay.Date.Year
+            wi_Month = UmonthView.CalendarInfo.ActiveDay.Date.Month
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "frmProjectTimesheet_Load()")
         End Try
