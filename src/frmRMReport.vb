@@ -129,6 +129,7 @@ Public Class frmRMReport
 
             Me.Cursor = Cursors.Arrow
         Catch ex As Exception
+            Me.Cursor = Cursors.Arrow
             MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
         End Try
     End Sub
@@ -146,7 +147,8 @@ Public Class frmRMReport
             StartInfo.UseShellExecute = True
             StartInfo.WindowStyle = ProcessWindowStyle.Maximized
             Proc.StartInfo = StartInfo
-            System.Diagnostics.Process.Start(StartInfo)
+            Dim lo_Started As Process = System.Diagnostics.Process.Start(StartInfo)
+            If lo_Started IsNot Nothing Then lo_Started.Dispose()
             Proc.Dispose()
             StartInfo = Nothing
         Catch ex As Exception
@@ -184,6 +186,7 @@ Public Class frmRMReport
 
             Me.Cursor = Cursors.Arrow
         Catch ex As Exception
+            Me.Cursor = Cursors.Arrow
             MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
         End Try
     End Sub
@@ -449,7 +452,7 @@ Public Class frmRMReport
                             " GROUP BY tmDate,Timesheet.empID,Employee.empName,empReportingMngr_empID," & _
                             " Task.tsIncludeInWrkHrs,lvID,lvType_syscID,rlID,hllID" & _
                             " HAVING Task.tsIncludeInWrkHrs = " & ClsValueParser.BooleanValue(True) & ") A " & _
-                            " WHERE MONTH(tmDate) = Month(" & ClsValueParser.GetdbDate() & ") AND empReportingMngr_empID = " & ObjectForm.gl_EmpID
+                            " WHERE MONTH(tmDate) = Month(" & ClsValueParser.GetdbDate() & ") AND YEAR(tmDate) = Year(" & ClsValueParser.GetdbDate() & ") AND empReportingMngr_empID = " & ObjectForm.gl_EmpID
                     ' Filling the local table lets the rows be edited before binding. Reports that
                     ' need no post-processing bind the returned result directly.
                     clsDataStore.Access.FillStatement(ws_Query, ldt_RMReport)
@@ -544,6 +547,7 @@ Public Class frmRMReport
                             " Task.tsIncludeInWrkHrs,lvID,lvType_syscID,rlID,hllID " & _
                             " HAVING Task.tsIncludeInWrkHrs = " & ClsValueParser.BooleanValue(True) & ") A " & _
                             " WHERE MONTH(tmDate) = " & ClsFieldParser.DbDatePart(ClsFieldParser.DateInterval.month, ClsFieldParser.DbDateAdd(ClsFieldParser.DateInterval.month, -1, ClsValueParser.GetdbDate())) & _
+                            " AND YEAR(tmDate) = Year(" & ClsFieldParser.DbDateAdd(ClsFieldParser.DateInterval.month, -1, ClsValueParser.GetdbDate()) & ")" & _
                             " AND empReportingMngr_empID = " & ObjectForm.gl_EmpID
                     clsDataStore.Access.FillStatement(ws_Query, ldt_RMReport)
 
@@ -851,7 +855,7 @@ Public Class frmRMReport
                            " tmOtHours,empCostPerHr,empOtCostPerHr," & _
                            " Task.tsIncludeInWrkHrs,lvID,lvType_syscID,rlID,hllID" & _
                            " HAVING Task.tsIncludeInWrkHrs = " & ClsValueParser.BooleanValue(True) & ") A " & _
-                           " WHERE MONTH(tmDate) = Month(" & ClsValueParser.GetdbDate() & ") AND empReportingMngr_empID = " & ObjectForm.gl_EmpID
+                           " WHERE MONTH(tmDate) = Month(" & ClsValueParser.GetdbDate() & ") AND YEAR(tmDate) = Year(" & ClsValueParser.GetdbDate() & ") AND empReportingMngr_empID = " & ObjectForm.gl_EmpID
                     clsDataStore.Access.FillStatement(ws_Query, ldt_RMReport)
 
                     'Holiday
@@ -928,6 +932,7 @@ Public Class frmRMReport
                             " Task.tsIncludeInWrkHrs,lvID,lvType_syscID,rlID,hllID " & _
                             " HAVING Task.tsIncludeInWrkHrs = " & ClsValueParser.BooleanValue(True) & ") A " & _
                             " WHERE MONTH(tmDate) = " & ClsFieldParser.DbDatePart(ClsFieldParser.DateInterval.month, ClsFieldParser.DbDateAdd(ClsFieldParser.DateInterval.month, -1, ClsValueParser.GetdbDate())) & _
+                            " AND YEAR(tmDate) = Year(" & ClsFieldParser.DbDateAdd(ClsFieldParser.DateInterval.month, -1, ClsValueParser.GetdbDate()) & ")" & _
                             " AND empReportingMngr_empID = " & ObjectForm.gl_EmpID
                     clsDataStore.Access.FillStatement(ws_Query, ldt_RMReport)
 
