@@ -102,7 +102,8 @@ Partial Public Class frmRMTimesheetDetails
             End If
 
             For Each ldr_Row In odt_DayTable.Rows
-                oApp = New Appointment(CDate(ldr_Row("FromTime")), CDate(ldr_Row("ToTime")))
+                oApp = New Appointment(umvmMonth.CalendarInfo.ActiveDay.Date.Add(CDate(ldr_Row("FromTime")).TimeOfDay), _
+                                       umvmMonth.CalendarInfo.ActiveDay.Date.Add(CDate(ldr_Row("ToTime")).TimeOfDay))
                 If IsDBNull(ldr_Row("ProjectName")) Then
                     oApp.Subject = ldr_Row("TaskName") & vbCrLf & ldr_Row("SubTaskName") & vbCrLf & ldr_Row("WorkName")
                 Else
@@ -255,16 +256,16 @@ Partial Public Class frmRMTimesheetDetails
             udvDay.CalendarInfo.Appointments.Clear()
             wp_GetBaseHours()
             wp_GetTmID()
+            wp_GetStatusID()
+            wp_GetReqLeaveID()
+            wp_GetHolID()
+            wp_GetLeaveType()
 
             wp_Retrieve()
 
             ' The steps that follow load the rest of the selected day's data for this employee.
             Dim ls_date As String = umvmMonth.CalendarInfo.ActiveDay.Date
-            wp_GetStatusID()
-            wp_GetReqLeaveID()
-            wp_GetHolID()
             wp_FillOTReason()
-            wp_GetLeaveType()
             wp_CountAtt()
             wp_GetStmID()
             wp_GetExpenseStatus()
@@ -314,17 +315,17 @@ Partial Public Class frmRMTimesheetDetails
             Dim ActDate As String = umvmMonth.CalendarInfo.ActiveDay.Date
             udvDay.CalendarInfo.Appointments.Clear()
 
-            ' The timesheet ID, status, requested leave and holiday are looked up before
-            ' wp_Retrieve.
+            ' The timesheet ID, status, requested leave, holiday and leave type are looked up
+            ' before wp_Retrieve.
             wp_GetTmID()
 
             wp_GetStatusID()
             wp_GetReqLeaveID()
             wp_GetHolID()
+            wp_GetLeaveType()
 
             wp_Retrieve()
             wp_FillOTReason()
-            wp_GetLeaveType()
             wp_CountAtt()
             wp_GetStmID()
             wp_GetExpenseStatus()
@@ -354,9 +355,9 @@ Partial Public Class frmRMTimesheetDetails
             wp_GetStatusID()
             wp_GetReqLeaveID()
             wp_GetHolID()
+            wp_GetLeaveType()
             wp_Retrieve()
             wp_FillOTReason()
-            wp_GetLeaveType()
             wp_CountAtt()
             wp_GetStmID()
             wp_GetExpenseStatus()
@@ -386,9 +387,9 @@ Partial Public Class frmRMTimesheetDetails
             wp_GetStatusID()
             wp_GetReqLeaveID()
             wp_GetHolID()
+            wp_GetLeaveType()
             wp_Retrieve()
             wp_FillOTReason()
-            wp_GetLeaveType()
             wp_CountAtt()
             wp_GetStmID()
             wp_GetExpenseStatus()
