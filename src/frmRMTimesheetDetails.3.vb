@@ -83,6 +83,7 @@ Partial Public Class frmRMTimesheetDetails
             ' once.
             ls_SQL = " SELECT TmDate From TimeSheet  WHERE Month(TmDate)=" & Mnth & " AND empID=" & wl_EmpID & " AND Year(TmDate)=" & year & " Group By TmDate"
             clsDataStore.Access.FillStatement(ls_SQL, ds)
+            Me.umvmMonth.CalendarLook.DaysOfYearLook.Reset()
 
             For Each odr In ds.Rows
                 ' A single Appearance object is shared by all bolded days, so changing it later
@@ -135,9 +136,9 @@ Partial Public Class frmRMTimesheetDetails
         Try
             Dim ls_SQL As String
             Dim odr, odrTS As DataRow
-            ' Only approved requests whose start date falls in this month and year are selected.
+            ' Only approved requests whose date range overlaps this month and year are selected.
             ' Their days are then marked from the start date onward.
-            ls_SQL = "SELECT rlID,rlFromDate,rlToDate FROM RequestLeave  WHERE MONTH(rlFromDate) = " & Mnth & " AND YEAR(rlFromDate) = " & year & " AND rlStatus_syscID = " & StatusOptions.Approved & " AND empID = " & wl_EmpID
+            ls_SQL = "SELECT rlID,rlFromDate,rlToDate FROM RequestLeave  WHERE (YEAR(rlFromDate) * 12 + MONTH(rlFromDate)) <= " & (year * 12 + Mnth) & " AND (YEAR(rlToDate) * 12 + MONTH(rlToDate)) >= " & (year * 12 + Mnth) & " AND rlStatus_syscID = " & StatusOptions.Approved & " AND empID = " & wl_EmpID
             clsDataStore.Access.FillStatement(ls_SQL, ds)
             For Each odr In ds.Rows
                 ' wp_MkLvGreen reads the request ID from wl_ReqLeave. It must be set before each
