@@ -362,6 +362,8 @@ Partial Public Class frmRMTimesheetDetails
             End With
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
+        Finally
+            OFrmTime.Dispose()
         End Try
     End Sub
 
