@@ -184,7 +184,9 @@ Public Class frmRejectReason
                 clbRejectedDates.SetItemChecked(loopCounter1, True)
             Next
 
-            odt_Date.Rows(0).Item("IsUnApproved") = True
+            If odt_Date.Rows.Count > 0 Then
+                odt_Date.Rows(0).Item("IsUnApproved") = True
+            End If
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
