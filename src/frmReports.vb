@@ -107,6 +107,7 @@ Public Class frmReports
             Me.Cursor = Cursors.Arrow
 
         Catch ex As Exception
+            Me.Cursor = Cursors.Arrow
             MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
         End Try
     End Sub
@@ -215,15 +216,14 @@ Public Class frmReports
                     wp_ReportDisplayField(7)
                 Case 8
                     grdReports.Text = "Project Summary Cost"
-                    ' The inner query totals hours per project across all time sheet rows. The
-                    ' outer query joins that to the single employee whose ID is gl_EmpID and
-                    ' multiplies by that employee's per-hour rate. For example, 450 minutes become
-                    ' 7.50 hours, and at a rate of 20 the cost is 150.00.
-                    ls_Query = " SELECT A.*," & ClsFieldParser.ConvertToNumber("([Hours Worked] *  Employee.empPerHour)", 18, 2) & " As Cost  FROM (SELECT Project.PMName AS [Project Name]," & ClsFieldParser.ConvertToNumber("SUM(" & ClsFieldParser.ConvertToNumber(ClsFieldParser.datediffformat(ClsFieldParser.DateInterval.minute, "TimeSheet.TmsFromTime", "TimeSheet.TmsToTime"), 18, 2) & "/60)", 18, 2) & " AS [Hours Worked] FROM TimeSheet INNER JOIN Project ON TimeSheet.PMID = Project.PMID  GROUP BY Project.PMName) A,Employee WHERE Employee.empID = " & gl_EmpID
+                    ' The query totals hours per project across all time sheet rows and prices
+                    ' each row at the per-hour rate of the employee who logged it. For example,
+                    ' 450 minutes become 7.50 hours, and at a rate of 20 the cost is 150.00.
+                    ls_Query = " SELECT Project.PMName AS [Project Name]," & ClsFieldParser.ConvertToNumber("SUM(" & ClsFieldParser.ConvertToNumber(ClsFieldParser.datediffformat(ClsFieldParser.DateInterval.minute, "TimeSheet.TmsFromTime", "TimeSheet.TmsToTime"), 18, 2) & "/60)", 18, 2) & " AS [Hours Worked]," & ClsFieldParser.ConvertToNumber("SUM((" & ClsFieldParser.ConvertToNumber(ClsFieldParser.datediffformat(ClsFieldParser.DateInterval.minute, "TimeSheet.TmsFromTime", "TimeSheet.TmsToTime"), 18, 2) & "/60) * Employee.empPerHour)", 18, 2) & " As Cost FROM (TimeSheet INNER JOIN Project ON TimeSheet.PMID = Project.PMID) LEFT JOIN Employee ON TimeSheet.empId = Employee.empId GROUP BY Project.PMName"
                 Case 9
                     grdReports.Text = " Task Summary Cost "
-                    ls_Query = " SELECT A.*, " & ClsFieldParser.ConvertToNumber("([Hours Worked] *  Employee.empPerHour)", 18, 2) & " As Cost  FROM (SELECT Task.tsName AS [Task Name], " & ClsFieldParser.ConvertToNumber("SUM(" & ClsFieldParser.ConvertToNumber(ClsFieldParser.datediffformat(ClsFieldParser.DateInterval.minute, "TimeSheet.TmsFromTime", "TimeSheet.TmsToTime"), 18, 2) & "/60)", 18, 2) & " AS [Hours Worked] " & _
-                                " FROM TimeSheet INNER JOIN Task ON TimeSheet.tsID = Task.tsID GROUP BY Task.tsName) A,Employee Where Employee.empId = " & gl_EmpID
+                    ls_Query = " SELECT Task.tsName AS [Task Name], " & ClsFieldParser.ConvertToNumber("SUM(" & ClsFieldParser.ConvertToNumber(ClsFieldParser.datediffformat(ClsFieldParser.DateInterval.minute, "TimeSheet.TmsFromTime", "TimeSheet.TmsToTime"), 18, 2) & "/60)", 18, 2) & " AS [Hours Worked], " & ClsFieldParser.ConvertToNumber("SUM((" & ClsFieldParser.ConvertToNumber(ClsFieldParser.datediffformat(ClsFieldParser.DateInterval.minute, "TimeSheet.TmsFromTime", "TimeSheet.TmsToTime"), 18, 2) & "/60) * Employee.empPerHour)", 18, 2) & " As Cost " & _
+                                " FROM (TimeSheet INNER JOIN Task ON TimeSheet.tsID = Task.tsID) LEFT JOIN Employee ON TimeSheet.empId = Employee.empId GROUP BY Task.tsName"
                 Case 10
                     grdReports.Text = "Task SubTask Summary Cost"
                     ' This report uses the stored TmsNoOfHours rather than computing hours from
@@ -235,17 +235,16 @@ Public Class frmReports
                                 " HAVING Employee.empId = " & gl_EmpID
                 Case 11
                     ' Each date shows its earliest From time and latest To time. The filter
-                    ' compares only the month number, so that month from every year in the table
-                    ' is included.
+                    ' compares the month and the year, so only the current month is included.
                     ls_Query = "SELECT DISTINCT tmsdate AS [Date]," & ClsFieldParser.FormatTimeField("FT", ClsFieldParser.TimeFormat.hhmm, ":") & " AS [Time In]," & _
                                ClsFieldParser.FormatTimeField("TT", ClsFieldParser.TimeFormat.hhmm, ":") & " AS [Time Out] FROM ( SELECT  tmsdate,MIN(TmsFromTime) AS FT,MAX(TmsToTime) AS TT" & _
-                               "  FROM TimeSheet  GROUP BY tmsdate ) WHERE MONTH(tmsDate)=Month(DATE())"
+                               "  FROM TimeSheet  GROUP BY tmsdate ) WHERE MONTH(tmsDate)=Month(DATE()) AND YEAR(tmsDate)=Year(DATE())"
                 Case 12
                     ' DATEADD with -1 month gives the previous month, which wraps from January to
-                    ' December. As in the current-month case, the year is not compared.
+                    ' December. As in the current-month case, the year is also compared.
                     ls_Query = "SELECT DISTINCT tmsdate AS [Date]," & ClsFieldParser.FormatTimeField("FT", ClsFieldParser.TimeFormat.hhmm, ":") & " AS [Time In]," & _
                                ClsFieldParser.FormatTimeField("TT", ClsFieldParser.TimeFormat.hhmm, ":") & " AS [Time Out] FROM ( SELECT  tmsdate,MIN(TmsFromTime) AS FT,MAX(TmsToTime) AS TT" & _
-                               "  FROM TimeSheet  GROUP BY tmsdate ) WHERE MONTH(tmsDate)=Month(DATEADD('m',-1,DATE()))"
+                               "  FROM TimeSheet  GROUP BY tmsdate ) WHERE MONTH(tmsDate)=Month(DATEADD('m',-1,DATE())) AND YEAR(tmsDate)=Year(DATEADD('m',-1,DATE()))"
                 Case 13
                     ' This case has no date filter, so it returns every date in TimeSheet.
                     ls_Query = "SELECT DISTINCT tmsdate AS [Date]," & ClsFieldParser.FormatTimeField("FT", ClsFieldParser.TimeFormat.hhmm, ":") & " AS [Time In]," & _
@@ -273,7 +272,8 @@ Public Class frmReports
             xlProcess.StartInfo = xlStartInfo
             ' UseShellExecute lets the shell open the .xls with whatever program is associated
             ' with that extension.
-            System.Diagnostics.Process.Start(xlStartInfo)
+            Dim xlStarted As System.Diagnostics.Process = System.Diagnostics.Process.Start(xlStartInfo)
+            If xlStarted IsNot Nothing Then xlStarted.Dispose()
 
             xlProcess.Dispose()
             xlStartInfo = Nothing
