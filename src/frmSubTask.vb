@@ -11,6 +11,7 @@ Public Class frmSubTask
     Private wb_Add As Boolean
     Private wb_Modify As Boolean
     Private wb_Delete As Boolean
+    Private wb_SaveFailed As Boolean
 
 #End Region
 
@@ -93,6 +94,7 @@ Public Class frmSubTask
             clsDataStore.Access.InsertStatement(ls_SQL)
             MsgBox("Record Saved!", MsgBoxStyle.Information, "TimeTracker")
         Catch ex As Exception
+            wb_SaveFailed = True
             MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
         Finally
             ls_SQL = Nothing
@@ -196,6 +198,7 @@ Public Class frmSubTask
             clsDataStore.Access.UpdateStatement(ls_SQL)
             MsgBox("Record Saved!", MsgBoxStyle.Information, "TimeTracker")
         Catch ex As Exception
+            wb_SaveFailed = True
             MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
         Finally
             ls_SubTaskName = Nothing
@@ -325,13 +328,16 @@ Public Class frmSubTask
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         Try
             If wf_IsValid() Then
+                wb_SaveFailed = False
                 If wl_SubTaskID = Nothing Then
                     wp_Add()
                 Else
                     wp_Edit()
                 End If
-                wp_Clear()
-                wp_Fill()
+                If Not wb_SaveFailed Then
+                    wp_Clear()
+                    wp_Fill()
+                End If
             End If
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
