@@ -149,8 +149,8 @@ Public Class frmTaskTMember
             ldr_Row = odt_Team.Rows.Find(wl_TMemberID)
             ll_count = odt_Team.Rows.IndexOf(ldr_Row)
 
-            odt_Team.Rows(ll_count)("empID") = Cboemployee.SelectedValue
-            odt_Team.Rows(ll_count)("empName") = Cboemployee.Text
+            odt_Team.Rows(ll_count)("empID") = CType(clbEmployee.CheckedItems(0), DataRowView)("EmpID")
+            odt_Team.Rows(ll_count)("empName") = CType(clbEmployee.CheckedItems(0), DataRowView)("EmpName")
 
             Me.Close()
 
@@ -200,6 +200,7 @@ Public Class frmTaskTMember
         Dim ldr_Row As DataRow
         ldr_Row = odt_Team.Rows.Find(wl_TMemberID)
         Try
+            btnRefresh_Click(btnRefresh, EventArgs.Empty)
             Cboemployee.SelectedValue = ldr_Row("empID")
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
