@@ -197,6 +197,7 @@ Public Class frmTeamMember
         Dim ldr_Team As DataRow = odt_Team.Rows.Find(wl_TMemberID)
 
         Try
+            btnRefresh_Click(btnRefresh, EventArgs.Empty)
             Cboemployee.SelectedValue = ldr_Team.Item("empID")
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
