@@ -315,6 +315,11 @@ Partial Public Class frmTimeDetails
                         Else
                             epTimeDetails.SetError(cboOTReason, "")
                         End If
+                    Else
+                        wd_OTHrs = 0.0
+                        cboOTReason.Enabled = False
+                        txtOTDescription.Enabled = False
+                        epTimeDetails.SetError(cboOTReason, "")
                     End If
 
                 Else
@@ -389,8 +394,8 @@ Partial Public Class frmTimeDetails
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
-            ' In the handler, bl_Valid holds whatever it was set to before the exception.
-            Return bl_Valid
+            ' An exception during the checks always reports the entry as invalid.
+            Return False
         End Try
         Return bl_Valid
     End Function
