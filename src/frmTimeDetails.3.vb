@@ -55,7 +55,7 @@ Partial Public Class frmTimeDetails
 
             If odt_TimeDet.Rows.Count > 0 Then
                 OAccessTrans.BeginTransaction()
-                ls_SQL = "INSERT INTO Timesheet(tmDate,tmOTHours,tmNoOfHours,empID,hllID) VALUES(" & ld_Date & "," & wd_OTHrs & "," & wd_NoOfHours & "," & wl_EmpID & "," & wl_HllID & ")"
+                ls_SQL = "INSERT INTO Timesheet(tmDate,tmOTHours,tmNoOfHours,empID,hllID) VALUES(" & ld_Date & "," & Convert.ToString(wd_OTHrs, System.Globalization.CultureInfo.InvariantCulture) & "," & Convert.ToString(wd_NoOfHours, System.Globalization.CultureInfo.InvariantCulture) & "," & wl_EmpID & "," & wl_HllID & ")"
                 wl_TmID = OAccessTrans.InsertStatement(ls_SQL)
 
                 For Each orow In odt_TimeDet.Rows
@@ -66,7 +66,7 @@ Partial Public Class frmTimeDetails
                             "TmdToTime,TmdNoOfHours,tmdtNotes) VALUES(" & wl_TmID & "," & orow("ProjectID") & "," & "" & _
                             orow("WorkID") & "," & orow("TaskID") & "," & "" & orow("SubTaskID") & "," & "'" & _
                             FormatDateTime(orow("FromTime"), DateFormat.ShortTime) & "'," & "'" & FormatDateTime(orow("ToTime"), _
-                            DateFormat.ShortTime) & "'," & "" & orow("TmdNoOfHours") & ",'" & ls_Notes & "')"
+                            DateFormat.ShortTime) & "'," & "" & Convert.ToString(orow("TmdNoOfHours"), System.Globalization.CultureInfo.InvariantCulture) & ",'" & ls_Notes & "')"
                         wl_TmdID = OAccessTrans.InsertStatement(ls_SQL)
 
                         If lg_Edition = clsCore.Edition.Dralaren Then
@@ -99,7 +99,7 @@ Partial Public Class frmTimeDetails
                                 ls_FtpDoc = ftprow.Item("ftmdFileName")
                                 ls_SQL = "INSERT INTO FtpTimesheetDetail(tmdID,ftmdFileName, ftmdNotes,ftmdFilesize) " & _
                                         " VALUES(" & wl_TmdID & ",'" & ls_FtpDoc.Replace("'", "''") & "'," & "'" & _
-                                         Convert.ToString(ftprow("ftmdNotes")).Replace("'", "''") & "'," & ftprow("ftmdFilesize") & ")"
+                                         Convert.ToString(ftprow("ftmdNotes")).Replace("'", "''") & "'," & Convert.ToString(ftprow("ftmdFilesize"), System.Globalization.CultureInfo.InvariantCulture) & ")"
 
                                 OAccessTrans.InsertStatement(ls_SQL)
 
@@ -112,7 +112,7 @@ Partial Public Class frmTimeDetails
                 'Insert OT Reson
                 If lg_Edition = clsCore.Edition.Dralaren Then
                 Else
-                    If Me.wd_OTHrs > 0 Then Call wp_AddOTReason()
+                    If wd_OTHrs > 0 Then Call wp_AddOTReason()
                 End If
 
                 OAccessTrans.CommitTransaction()
