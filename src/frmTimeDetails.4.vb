@@ -12,6 +12,7 @@ Partial Public Class frmTimeDetails
         Dim ld_OTHrs, ld_NoHrs As Double
         Dim ls_Date, ls_File_Path, ls_Notes, ls_Exis_Server_FileName, ls_File_Size, ls_SQl As String
         Dim lo_Tr As New clsDataStore.Access.Transaction
+        Dim lo_FtpDelFiles As New System.Collections.Generic.List(Of String)
         Dim lo_dr, lo_AttDr, lo_ftpdr, lo_LinkDr As DataRow
         Try
             If wl_TimeDetID = 0 Then
@@ -42,7 +43,7 @@ Partial Public Class frmTimeDetails
             End If
             lo_Tr.BeginTransaction()
 
-            ls_SQl = "UPDATE Timesheet SET tmOTHours = " & ld_OTHrs & ", tmNoOfHours = " & ld_NoHrs & ",hllID = " & wl_HllID & ", rlID = " & wl_RlID & " WHERE tmID = " & wl_TmID & ""
+            ls_SQl = "UPDATE Timesheet SET tmOTHours = " & ld_OTHrs.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", tmNoOfHours = " & ld_NoHrs.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",hllID = " & wl_HllID & ", rlID = " & wl_RlID & " WHERE tmID = " & wl_TmID & ""
 
             lo_Tr.UpdateStatement(ls_SQl)
 
@@ -75,7 +76,7 @@ Partial Public Class frmTimeDetails
                                     "" & lo_dr("SubTaskID") & "," & _
                                     "'" & FormatDateTime(lo_dr("FromTime"), vbShortTime) & "'," & _
                                     "'" & FormatDateTime(lo_dr("ToTime"), vbShortTime) & "'," & _
-                                    "" & lo_dr("TmdNoOfHours") & ",'" & Replace("" & lo_dr("tmdtNotes"), "'", "''") & "')"
+                                    "" & Convert.ToString(lo_dr("TmdNoOfHours"), System.Globalization.CultureInfo.InvariantCulture) & ",'" & Replace("" & lo_dr("tmdtNotes"), "'", "''") & "')"
 
 
                             wl_TmdID = lo_Tr.InsertStatement(ls_SQl)
@@ -147,7 +148,7 @@ Partial Public Class frmTimeDetails
                                         ls_Exis_Server_FileName = lo_ftpdr("ftmdFileName")
                                         ls_SQl = "DELETE FROM FtpTimesheetDetail  WHERE ftmdID = " & lo_ftpdr("ftmdID")
                                         lo_Tr.DeleteStatement(ls_SQl)
-                                        wp_DeleteFileFrom_FTP(ls_Exis_Server_FileName)
+                                        lo_FtpDelFiles.Add(ls_Exis_Server_FileName)
                                     End If
 
                                 Else
@@ -155,7 +156,7 @@ Partial Public Class frmTimeDetails
 
                                         If wl_TmdID <> 0 Then
                                             ls_Exis_Server_FileName = lo_ftpdr("ftmdFileName")
-                                            ls_SQl = "INSERT INTO FtpTimesheetDetail(tmdID,ftmdFileName, ftmdNotes,ftmdFilesize)  VALUES(" & wl_TmdID & ",'" & Replace("" & lo_ftpdr("ftmdFileName"), "'", "''") & "','" & Replace("" & lo_ftpdr("ftmdNotes"), "'", "''") & "'," & lo_ftpdr("ftmdFilesize") & ")"
+                                            ls_SQl = "INSERT INTO FtpTimesheetDetail(tmdID,ftmdFileName, ftmdNotes,ftmdFilesize)  VALUES(" & wl_TmdID & ",'" & Replace("" & lo_ftpdr("ftmdFileName"), "'", "''") & "','" & Replace("" & lo_ftpdr("ftmdNotes"), "'", "''") & "'," & Convert.ToString(lo_ftpdr("ftmdFilesize"), System.Globalization.CultureInfo.InvariantCulture) & ")"
                                             lo_Tr.InsertStatement(ls_SQl)
                                             wp_Upload_File_On_FTP(ls_Exis_Server_FileName)
                                         End If
@@ -185,7 +186,7 @@ Partial Public Class frmTimeDetails
                                     " TmdFromTime ='" & FormatDateTime(lo_dr("FromTime"), vbShortTime) & "'," & _
                                     " TmdToTime ='" & FormatDateTime(lo_dr("ToTime"), vbShortTime) & "'," & _
                                     " tmdtNotes = '" & ls_Notes & "'," & _
-                                    " TmdNoOfHours = " & lo_dr("TmdNoOfHours") & "" & _
+                                    " TmdNoOfHours = " & Convert.ToString(lo_dr("TmdNoOfHours"), System.Globalization.CultureInfo.InvariantCulture) & "" & _
                                     " WHERE TmdID=" & lo_dr("TmdID") & ""
 
                             lo_Tr.UpdateStatement(ls_SQl)
@@ -210,8 +211,7 @@ Partial Public Class frmTimeDetails
                                               Replace("" & lo_LinkDr("ltmdFilePath"), "'", "''") & "'," & _
                                               "'" & Replace("" & lo_LinkDr("ltmdFileName"), "'", "''") & "'," & _
                                               "'" & Replace("" & lo_LinkDr("ltmdNotes"), "'", "''") & "')"
-                                            lo_Tr.InsertStatement(ls_SQl)
-                                            lo_LinkDr("ltmdID") = wl_TmdID
+                                            lo_LinkDr("ltmdID") = lo_Tr.InsertStatement(ls_SQl)
                                         End If
                                     End If
 
@@ -255,15 +255,15 @@ Partial Public Class frmTimeDetails
                                         ls_Exis_Server_FileName = lo_ftpdr("ftmdFileName")
                                         ls_SQl = "DELETE FROM FtpTimesheetDetail  WHERE ftmdID = " & lo_ftpdr("ftmdID")
                                         lo_Tr.DeleteStatement(ls_SQl)
-                                        wp_DeleteFileFrom_FTP(ls_Exis_Server_FileName)
+                                        lo_FtpDelFiles.Add(ls_Exis_Server_FileName)
                                     End If
 
                                 Else
-                                    If lo_ftpdr("ftmdID") = 0 Then
+                                    If lo_ftpdr("ftmdID") = 0 And lo_dr("tmdID") = wl_TmdID Then
 
                                         If wl_TmdID <> 0 Then
                                             ls_Exis_Server_FileName = lo_ftpdr("ftmdFileName")
-                                            ls_SQl = "INSERT INTO FtpTimesheetDetail(tmdID,ftmdFileName, ftmdNotes,ftmdFilesize)  VALUES(" & wl_TmdID & ",'" & Replace("" & lo_ftpdr("ftmdFileName"), "'", "''") & "','" & Replace("" & lo_ftpdr("ftmdNotes"), "'", "''") & "'," & lo_ftpdr("ftmdFilesize") & ")"
+                                            ls_SQl = "INSERT INTO FtpTimesheetDetail(tmdID,ftmdFileName, ftmdNotes,ftmdFilesize)  VALUES(" & wl_TmdID & ",'" & Replace("" & lo_ftpdr("ftmdFileName"), "'", "''") & "','" & Replace("" & lo_ftpdr("ftmdNotes"), "'", "''") & "'," & Convert.ToString(lo_ftpdr("ftmdFilesize"), System.Globalization.CultureInfo.InvariantCulture) & ")"
                                             lo_Tr.InsertStatement(ls_SQl)
                                             wp_Upload_File_On_FTP(ls_Exis_Server_FileName)
                                         End If
@@ -298,6 +298,10 @@ Partial Public Class frmTimeDetails
             End If
 
             lo_Tr.CommitTransaction()
+
+            For Each ls_DelFile As String In lo_FtpDelFiles
+                wp_DeleteFileFrom_FTP(ls_DelFile)
+            Next
 
         Catch lo_ex As Exception
 
