@@ -26,7 +26,7 @@ Partial Public Class frmTimeDetails
                            " WHERE EmployeeProject.EmpID = " & wl_EmpID & _
                            " AND PMIsActive = " & ClsValueParser.BooleanValue(True) & _
                            "" & _
-                           " UNION ALL " & _
+                           " UNION " & _
                            " SELECT PMID,PMName FROM Project WHERE empID = " & ObjectForm.gl_EmpID & _
                            "" & _
                            " AND PMIsActive = " & ClsValueParser.BooleanValue(True) & _
@@ -305,6 +305,7 @@ Partial Public Class frmTimeDetails
             End If
 
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
         End Try
 
     End Sub
