@@ -313,7 +313,8 @@ Partial Public Class frmTimeDetails
 
             odt_TimeDet.Rows.Add(lo_DRnew)
 
-            lo_appointment = New Appointment(CDate(lo_DRnew.Item("FromTime")), CDate(lo_DRnew.Item("ToTime")))
+            lo_appointment = New Appointment(o_MonthView.CalendarInfo.ActiveDay.Date.Add(CDate(lo_DRnew.Item("FromTime")).TimeOfDay), _
+                                             o_MonthView.CalendarInfo.ActiveDay.Date.Add(CDate(lo_DRnew.Item("ToTime")).TimeOfDay))
 
             ' The subject reads "Task (Project)", then the sub-task, then the work, each on its
             ' own line. When no project is chosen, the brackets are left out.
