@@ -32,7 +32,7 @@ Partial Public Class frmTimeDetails
                                            ldr_Row("TshStaticID") & " <> TshStaticID and IsDeleted=False"
 
                     If ldv_NewVew.Count > 0 Then
-                        MsgBox("Time " & Format(ldr_Row("FromTime"), "hh:mm") & "-" & Format(ldr_Row("ToTime"), "hh:mm") & " Overlaps With " & Format(ldv_NewVew(0)("FromTime"), "hh:mm") & "-" & Format(ldv_NewVew(0)("ToTime"), "hh:mm") & vbNewLine & "Please delete anyone time slot and " & vbNewLine & "Try again!", MsgBoxStyle.Critical, "TimeTracker")
+                        MsgBox("Time " & Format(ldr_Row("FromTime"), "HH:mm") & "-" & Format(ldr_Row("ToTime"), "HH:mm") & " Overlaps With " & Format(ldv_NewVew(0)("FromTime"), "HH:mm") & "-" & Format(ldv_NewVew(0)("ToTime"), "HH:mm") & vbNewLine & "Please delete anyone time slot and " & vbNewLine & "Try again!", MsgBoxStyle.Critical, "TimeTracker")
                         wf_CheckDuplicateTime = True
                         ' Only the row being tested is flagged as deleted, not the one it clashed
                         ' with. The loop stops at the first clash, so one call reports at most one
@@ -496,9 +496,10 @@ Partial Public Class frmTimeDetails
                             End If
 
                             ' The temp folder is flat and shared by all time entries. A file
-                            ' already there with the same name is opened as it is, without copying
-                            ' again.
+                            ' already there with the same name is first overwritten with the DMS
+                            ' copy.
                             If System.IO.File.Exists("C:\Temp\TimeTracker_DMS\Task\" & grdTskAtt.CurrentRow.Cells("atmdFileName").Value) = True Then
+                                System.IO.File.Copy(ls_FilePath, "C:\Temp\TimeTracker_DMS\Task\" & grdTskAtt.CurrentRow.Cells("atmdFileName").Value, True)
                                 Process.Start("C:\Temp\TimeTracker_DMS\Task\" & grdTskAtt.CurrentRow.Cells("atmdFileName").Value)
                             Else
                                 System.IO.File.Copy(ls_FilePath, "C:\Temp\TimeTracker_DMS\Task\" & grdTskAtt.CurrentRow.Cells("atmdFileName").Value)
@@ -563,16 +564,20 @@ Partial Public Class frmTimeDetails
 
                 ' Only rows that have no stored ID and do have a local path are copied. The copy
                 ' is named by atmdFileName, which is the name wp_ViewAttachment looks for.
-                If ldr_RowDR("atmdID") = 0 Then
+                If ldr_RowDR("atmdID") = 0 AndAlso Not CBool(ldr_RowDR("IsDeleted")) Then
                     If wl_TmdID <> 0 Then
                         ls_FileName = ldr_RowDR("atmdFileName")
                         ls_Path = ldr_RowDR("atmdFilePath")
 
                         If ls_Path <> "" Then
                             ' File.Copy does not overwrite. An existing target raises an
-                            ' exception, the Catch shows it, and the remaining rows are not
+                            ' exception, which is shown, and the remaining rows are still
                             ' copied.
-                            System.IO.File.Copy(ls_Path, FilePath & "\" & ls_FileName)
+                            Try
+                                System.IO.File.Copy(ls_Path, FilePath & "\" & ls_FileName)
+                            Catch exCopy As Exception
+                                MsgBox(exCopy.Message, MsgBoxStyle.Critical, "TimeTracker")
+                            End Try
                         End If
                     End If
                 End If
