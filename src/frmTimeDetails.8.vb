@@ -226,21 +226,23 @@ Partial Public Class frmTimeDetails
             ' instead.
             If (ls_User <> "Not Defined") And (ls_Pass <> "Not Defined") And (ls_FTPPath <> "Not Defined") Then
 
-                If Directory.Exists("C:\Temp\TimeTracker_DMS") = False Then
-                    Directory.CreateDirectory("C:\Temp\TimeTracker_DMS")
+                ls_Path = "C:\Temp\TimeTracker_DMS\" & wl_TmdID
+                If Directory.Exists(ls_Path) = False Then
+                    Directory.CreateDirectory(ls_Path)
                 End If
+                ls_Path = ls_Path & "\" & ls_ViewFileName
 
-                ' A file already in the temp folder with the same name is opened as it is. The
+                ' A file already in this timesheet's temp folder with the same name is opened as it is. The
                 ' server copy is not fetched again while that local file remains.
-                If File.Exists("C:\Temp\TimeTracker_DMS\" & ls_ViewFileName) = True Then
-                    Process.Start("C:\Temp\TimeTracker_DMS\" & ls_ViewFileName)
+                If File.Exists(ls_Path) = True Then
+                    Process.Start(ls_Path)
                 Else
 
                     request = System.Net.FtpWebRequest.Create(ls_FTPPath & "/TimeTracker_DMS/Task/" & wl_TmdID & "/" & ls_ViewFileName)
                     request.Credentials = New System.Net.NetworkCredential(ls_User, ls_Pass)
                     response = request.GetResponse
                     responseStream = response.GetResponseStream
-                    fs = File.Create("C:\Temp\TimeTracker_DMS\" & ls_ViewFileName)
+                    fs = File.Create(ls_Path)
                     ' VB array bounds are inclusive, so ReDim buffer(1024) gives 1025 bytes.
                     ReDim buffer(1024)
                     Do
@@ -251,9 +253,10 @@ Partial Public Class frmTimeDetails
                     Loop
                     fs.Flush()
                     fs.Close()
+                    fs = Nothing
                     ' The file is closed before it is opened, so the viewer can read the whole
                     ' file.
-                    Process.Start("C:\Temp\TimeTracker_DMS\" & ls_ViewFileName)
+                    Process.Start(ls_Path)
 
                 End If
             Else
@@ -274,7 +277,10 @@ Partial Public Class frmTimeDetails
             ' This closes the response stream on every path, including a failure part way through
             ' the copy.
             If Not reader Is Nothing Then reader.Close() Else If Not responseStream Is Nothing Then responseStream.Close()
-            If Not fs Is Nothing Then fs.Close()
+            If Not fs Is Nothing Then
+                fs.Close()
+                File.Delete(ls_Path)
+            End If
         End Try
     End Sub
     ''' <summary>
@@ -315,6 +321,8 @@ Partial Public Class frmTimeDetails
                     request.Method = System.Net.WebRequestMethods.Ftp.MakeDirectory
                     request.Credentials = New System.Net.NetworkCredential(ls_User, ls_Pass)
                     response = request.GetResponse
+                    response.Close()
+                    response = Nothing
                 End If
 
                 ' Only the file name is kept. The local folder structure is not reproduced on the
