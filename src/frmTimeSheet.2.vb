@@ -64,7 +64,7 @@ Partial Public Class frmTimeSheet
             wl_TmID = Transact.InsertStatement(strSQL)
 
             For Each odr_Row As DataRow In odt_DayTable.Rows
-                If odr_Row.Item("TmID") = 0 Then
+                If odr_Row.Item("TmID") = 0 AndAlso Not True.Equals(odr_Row.Item("IsDeleted")) Then
                     strSQL = " INSERT INTO TimeSheetDetail(tmID,PMID,WMID,tsID,stsID,TmdFromTime, TmdToTime,TmdNoOfHours,tmdtNotes)" & _
                              " VALUES(" & wl_TmID & "," & odr_Row.Item("ProjectID") & "," & "" & odr_Row.Item("WorkID") & "," & odr_Row.Item("TaskID") & "," & "" & odr_Row.Item("SubTaskID") & "," & "'" & FormatDateTime(odr_Row.Item("FromTime"), DateFormat.ShortTime) & "'," & "'" & FormatDateTime(odr_Row.Item("ToTime"), DateFormat.ShortTime) & "'," & "" & odr_Row.Item("TmdNoOfHours") & ",'" & odr_Row.Item("tmdtNotes").ToString().Replace("'", "''") & "')"
 
@@ -106,6 +106,8 @@ Partial Public Class frmTimeSheet
 
     Private Sub wp_Delete() Implements ITransaction.wp_Delete
         Dim strSQL As String
+        Dim dblTotHrs As Double
+        Dim dblOTHrs As Double
 
         Dim Transact As New Transaction
 
@@ -133,26 +135,28 @@ Partial Public Class frmTimeSheet
                         strSQL = "DELETE FROM TimesheetDetail WHERE tmdID = " & wl_TmdID
                         Transact.DeleteStatement(strSQL)
 
-                        wd_TotNoOfhrs = Math.Round(wd_TotNoOfhrs - wd_NoofHrs, 2)
-                        wd_OThrs = Math.Round(wd_TotNoOfhrs - wd_BaseHrs, 2)
+                        dblTotHrs = Math.Round(wd_TotNoOfhrs - wd_NoofHrs, 2)
+                        dblOTHrs = Math.Round(dblTotHrs - wd_BaseHrs, 2)
 
-                        If wd_OThrs <= 0 Then
-                            wd_OThrs = 0
+                        If dblOTHrs <= 0 Then
+                            dblOTHrs = 0
                             llOtHrs.Text = "OT hrs      0"
                             lblOvertimeReason.Visible = False
 
                             strSQL = "DELETE FROM OTReasonTimesheet WHERE tmID = " & wl_TmID
                             Transact.DeleteStatement(strSQL)
                         Else
-                            strSQL = "UPDATE OTReasonTimesheet SET  ortHours = " & wd_OThrs & " WHERE tmID = " & wl_TmID
+                            strSQL = "UPDATE OTReasonTimesheet SET  ortHours = " & dblOTHrs & " WHERE tmID = " & wl_TmID
                             Transact.UpdateStatement(strSQL)
                         End If
 
-                        strSQL = "UPDATE Timesheet SET tmOTHours = " & wd_OThrs & ", tmNoOfHours = " & wd_TotNoOfhrs & " WHERE tmID = " & wl_TmID
+                        strSQL = "UPDATE Timesheet SET tmOTHours = " & dblOTHrs & ", tmNoOfHours = " & dblTotHrs & " WHERE tmID = " & wl_TmID
                         Transact.UpdateStatement(strSQL)
 
                         wp_DeleteDMS()
                         Transact.CommitTransaction()
+                        wd_TotNoOfhrs = dblTotHrs
+                        wd_OThrs = dblOTHrs
 
                         wp_Retrieve()
                         wl_StaticID = 0
