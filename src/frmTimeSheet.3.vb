@@ -42,12 +42,14 @@ Partial Public Class frmTimeSheet
 
             lo_SqlTrans.BeginTransaction()
 
-            QueryString = "UPDATE Timesheet SET tmOTHours = " & ld_OtHrs & ", tmNoOfHours = " & ld_NoOfHrs & _
+            QueryString = "UPDATE Timesheet SET tmOTHours = " & ld_OtHrs.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", tmNoOfHours = " & ld_NoOfHrs.ToString(System.Globalization.CultureInfo.InvariantCulture) & _
                           ",tmNotes = '" & ls_Notes & "' WHERE tmID = " & wl_TmID
 
             lo_SqlTrans.UpdateStatement(CStr(QueryString))
 
             For Each lr_Row In odt_DayTable.Rows
+
+                If lr_Row.IsNull("TmdID") Then Continue For
 
                 LvStartDate = umvmMonth.CalendarInfo.ActiveDay.Date
 
@@ -66,7 +68,7 @@ Partial Public Class frmTimeSheet
                         " VALUES(" & wl_TmID & "," & lr_Row("ProjectID") & "," & "" &
                         lr_Row("WorkID") & "," & lr_Row("TaskID") & "," & "" &
                         lr_Row("SubTaskID") & "," & "'" & FormatDateTime(CDate(lr_Row("FromTime")), DateFormat.ShortTime) & "'," & _
-                        "'" & FormatDateTime(CDate(lr_Row("ToTime")), DateFormat.ShortTime) & "'," & "" & lr_Row("TmdNoOfHours") & ",'" &
+                        "'" & FormatDateTime(CDate(lr_Row("ToTime")), DateFormat.ShortTime) & "'," & "" & CDbl(lr_Row("TmdNoOfHours")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ",'" &
                         Replace(lr_Row("tmdtNotes").ToString(), "'", "''") & "')"
 
                         lo_SqlTrans.InsertStatement(QueryString)
@@ -82,7 +84,7 @@ Partial Public Class frmTimeSheet
                                         " TmdFromTime ='" & FormatDateTime(CDate(lr_Row("FromTime")), DateFormat.ShortTime) & "'," & _
                                         " TmdToTime ='" & FormatDateTime(CDate(lr_Row("ToTime")), DateFormat.ShortTime) & "'," & _
                                         " tmdtNotes = '" & Replace(lr_Row("tmdtNotes").ToString(), "'", "''") & "'," & _
-                                        " TmdNoOfHours = " & lr_Row("TmdNoOfHours") & "" & _
+                                        " TmdNoOfHours = " & CDbl(lr_Row("TmdNoOfHours")).ToString(System.Globalization.CultureInfo.InvariantCulture) & "" & _
                                         " WHERE TmdID=" & lr_Row("TmdID") & ""
                         lo_SqlTrans.UpdateStatement(CStr(QueryString))
                         QueryString = Nothing
@@ -124,6 +126,7 @@ Partial Public Class frmTimeSheet
         Dim lo_cbld As New ClsConditionBuilder
         Dim wheclaus As String
         Dim lo_Appointment As Infragistics.Win.UltraWinSchedule.Appointment
+        Dim lb_NoDetail As Boolean
 
         wheclaus = "'" & Format(umvmMonth.CalendarInfo.ActiveDay.Date, "yyyy/MM/dd") & "'"
 
@@ -168,11 +171,11 @@ Partial Public Class frmTimeSheet
 
             If odt_DayTable.Rows.Count > 0 Then
                 If odt_DayTable.Rows(0).IsNull("FromTime") Then
-                    Exit Sub
+                    lb_NoDetail = True
                 End If
 
                 If odt_DayTable.Rows(0).IsNull("TmdID") Then
-                    Exit Sub
+                    lb_NoDetail = True
                 End If
 
             End If
@@ -186,7 +189,9 @@ Partial Public Class frmTimeSheet
             End If
 
             For Each lr_Row In odt_DayTable.Rows
-                lo_Appointment = New Infragistics.Win.UltraWinSchedule.Appointment(CDate(lr_Row("FromTime")), CDate(lr_Row("ToTime")))
+                If lb_NoDetail Then Exit For
+                lo_Appointment = New Infragistics.Win.UltraWinSchedule.Appointment(umvmMonth.CalendarInfo.ActiveDay.Date.Add(CDate(lr_Row("FromTime")).TimeOfDay), _
+                                                                                   umvmMonth.CalendarInfo.ActiveDay.Date.Add(CDate(lr_Row("ToTime")).TimeOfDay))
 
                 If Not IsDBNull(lr_Row("ProjectName")) And Not IsDBNull(lr_Row("tmdtNotes")) Then
                     If lr_Row("tmdtNotes") <> "" Then
@@ -195,7 +200,7 @@ Partial Public Class frmTimeSheet
                         lo_Appointment.Subject = lr_Row("ProjectName") & Mid(lr_Row("tmdtNotes"), 1, 50)
                     End If
                 Else
-                    lo_Appointment.Subject = lr_Row("ProjectName") & Mid(lr_Row("tmdtNotes"), 1, 50)
+                    lo_Appointment.Subject = lr_Row("ProjectName") & Mid(lr_Row("tmdtNotes").ToString(), 1, 50)
                 End If
 
 
@@ -261,8 +266,12 @@ Partial Public Class frmTimeSheet
                 Else
                 End If
             End If
-            Call wp_FillGridProSummary()
-            Call wp_FillGridTaskSummary()
+            If lb_NoDetail Then
+                odt_TaskSummary.Clear()
+            Else
+                Call wp_FillGridProSummary()
+                Call wp_FillGridTaskSummary()
+            End If
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.ApplicationModal, "TimeTracker")
