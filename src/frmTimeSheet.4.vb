@@ -371,7 +371,8 @@ Partial Public Class frmTimeSheet
             End If
 
             For Each ldr_select In odt_DayTable.Rows
-                ao_Appt = New Appointment(ldr_select.Item("FromTime"), ldr_select.Item("ToTime"))
+                ao_Appt = New Appointment(CDate(ld_selecdate).Add(CDate(ldr_select.Item("FromTime")).TimeOfDay), _
+                                          CDate(ld_selecdate).Add(CDate(ldr_select.Item("ToTime")).TimeOfDay))
                 If Not IsDBNull(ldr_select.Item("ProjectName")) And Not IsDBNull(ldr_select.Item("tmdtNotes")) Then
                     ' The colon is added only when there are notes. Notes are cut to their first
                     ' 50 characters.
@@ -382,7 +383,7 @@ Partial Public Class frmTimeSheet
                     End If
 
                 Else
-                    ao_Appt.Subject = ldr_select.Item("ProjectName") & Mid(ldr_select.Item("tmdtNotes"), 1, 50)
+                    ao_Appt.Subject = ldr_select.Item("ProjectName") & Mid(ldr_select.Item("tmdtNotes") & "", 1, 50)
                 End If
 
                 ' TshStaticID is not in the query. It comes from the table's AutoIncrement key,
