@@ -49,8 +49,8 @@ Partial Public Class frmTimeSheet
         Try
             With New clsDataStore.Access
                 ls_sql = "SELECT rlID,rlFromDate,rlToDate FROM RequestLeave " & _
-                         " WHERE MONTH(rlFromDate) = " & Mnth & _
-                         " AND YEAR(rlFromDate) = " & year & _
+                         " WHERE (YEAR(rlFromDate) * 12 + MONTH(rlFromDate)) <= " & (year * 12 + Mnth) & _
+                         " AND (YEAR(rlToDate) * 12 + MONTH(rlToDate)) >= " & (year * 12 + Mnth) & _
                          " AND rlStatus_syscID = " & clsASL.e_LvStat.Approved & _
                          " AND empID = " & gl_EmpID
 
@@ -138,8 +138,8 @@ Partial Public Class frmTimeSheet
                 odr_Row("TshStaticID") & " <> TshStaticID and IsDeleted=False"
 
                 If odv_CheckDuplicate.Count > 0 Then
-                    MsgBox("Time " & Format(odr_Row("FromTime"), "hh:mm") & "-" & Format(odr_Row("ToTime"), "hh:mm") & _
-                            " Overlaps With " & Format(odv_CheckDuplicate(0)("FromTime"), "hh:mm") & "-" & Format(odv_CheckDuplicate(0)("ToTime"), "hh:mm") & vbNewLine & _
+                    MsgBox("Time " & Format(odr_Row("FromTime"), "HH:mm") & "-" & Format(odr_Row("ToTime"), "HH:mm") & _
+                            " Overlaps With " & Format(odv_CheckDuplicate(0)("FromTime"), "HH:mm") & "-" & Format(odv_CheckDuplicate(0)("ToTime"), "HH:mm") & vbNewLine & _
                                  "Please delete anyone time slot and " & vbNewLine & "Try again!", MsgBoxStyle.Critical, "TimeTracker")
                     ' Only the first overlap found is shown; True means an overlap was reported.
                     Return True
@@ -524,7 +524,7 @@ Partial Public Class frmTimeSheet
                     tsmEdit.Enabled = False
                     tsbEdit.Enabled = False
                     llOtHrs.Enabled = False
-                ElseIf (wb_Modify = True And wb_Modify = True) Then
+                ElseIf (wb_Modify = True And wb_Add = True) Then
                     btnAdd.Enabled = True
                     tsmAdd.Enabled = True
                     btnAddLink.Enabled = True
