@@ -502,7 +502,7 @@ Partial Public Class frmTimeSheet
             If wl_TmID > 0 Then
 
                 ls_NewFile = ls_DMSPath & "\TimeTracker_DMS\Timesheet\" & wl_TmID & "\" & grdAttachment.CurrentRow.Cells("atmFileName").Value
-                ls_TempFile = gs_TempDMSFolder & "\" & grdAttachment.CurrentRow.Cells("atmFileName").Value
+                ls_TempFile = gs_TempDMSFolder & "\Timesheet\" & wl_TmID & "\" & grdAttachment.CurrentRow.Cells("atmFileName").Value
 
                 ' Both the stored file and its temp copy are checked before any folder is created
                 ' or any file is copied. A file name that escapes either folder therefore stops
@@ -516,15 +516,15 @@ Partial Public Class frmTimeSheet
 
                 ' File.Copy does not create missing folders, so the temp folder must exist before
                 ' the copy below.
-                If Not Directory.Exists(gs_TempDMSFolder) Then
+                If Not Directory.Exists(gs_TempDMSFolder & "\Timesheet\" & wl_TmID) Then
 
-                    Directory.CreateDirectory(gs_TempDMSFolder)
+                    Directory.CreateDirectory(gs_TempDMSFolder & "\Timesheet\" & wl_TmID)
 
                 End If
 
-                ' An existing temp copy is opened as it is and is not refreshed. File.Copy without
-                ' overwrite throws on an existing target, so the copy runs only when no copy
-                ' exists.
+                ' An existing temp copy is opened as it is and is not refreshed; each timesheet has
+                ' its own temp folder. File.Copy without overwrite throws on an existing target, so
+                ' the copy runs only when no copy exists.
                 If File.Exists(ls_TempFile) = True Then
 
                     System.Diagnostics.Process.Start(ls_TempFile)
@@ -701,7 +701,7 @@ Partial Public Class frmTimeSheet
             ' branches.
             wl_StatusID = IIf(IsDBNull(Access.GetSingleValue(ls_SQLCommand)), 0, Access.GetSingleValue(ls_SQLCommand))
 
-            ' A status of 0 leaves all labels and picLock as they were.
+            ' A status of 0 hides the labels and leaves picLock as it was.
             If wl_StatusID <> 0 Then
 
                 If wl_StatusID = 4 Then
@@ -732,6 +732,10 @@ Partial Public Class frmTimeSheet
 
                 End If
 
+            Else
+                lblStatus.Visible = False
+                lblStatusApproved.Visible = False
+                lblStatusRejected.Visible = False
             End If
 
             lo_ClsConBldr = New ClsConditionBuilder
@@ -739,6 +743,7 @@ Partial Public Class frmTimeSheet
             ls_SQLCommand = "SELECT stmID FROM Timesheet"
             lo_ClsConBldr.BaseQuery = ls_SQLCommand
             lo_ClsConBldr.Add("tmDate", ClsConditionBuilder.ComparisionOperator.Equals, ClsConditionBuilder.DataType.DateType, ls_Date, Nothing, True)
+            lo_ClsConBldr.Add("empID", ClsConditionBuilder.ComparisionOperator.Equals, ClsConditionBuilder.DataType.NumericType, gl_EmpID, Nothing, True)
             ls_SQLCommand = lo_ClsConBldr.GetQuery()
 
             ' A NULL stmID becomes 0.

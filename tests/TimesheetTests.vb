@@ -157,10 +157,10 @@ Public Class TimesheetTests
         Assert.True(IO.File.Exists(ls_Stored))
         Assert.Equal(1, lo_Form.grdAttachment.RowCount)
         Assert.Equal("1", lo_Form.lblAtt.Text)
-        ' View copies the file into the temporary folder and hands the copy to Process.Start.
+        ' View copies the file into its timesheet's temporary folder and hands the copy to Process.Start.
         lo_Form.btnViewAtt.PerformClick()
         Pump()
-        Assert.Equal("minutes", IO.File.ReadAllText(IO.Path.Combine(gs_TempDMSFolder, "minutes.txt")))
+        Assert.Equal("minutes", IO.File.ReadAllText(IO.Path.Combine(gs_TempDMSFolder, "Timesheet", CStr(ll_TmID), "minutes.txt")))
         Assert.Equal("Access denied", AllMessages())
         Messages.Clear()
         lo_Form.btnDelAtt.PerformClick()
