@@ -69,7 +69,11 @@ Partial Public Class frmTimeSheet
 
             ls_Month = umvmMonth.CalendarInfo.ActiveDay.Month.MonthNumber
 
-            qu_String = "SELECT hllDate FROM HolidayList WHERE MONTH(hllDate) = " & ls_Month
+            qu_String = "SELECT hlID FROM Employee WHERE empID = " & gl_EmpID
+            Dim ll_EmpHlID As Long = IIf(IsDBNull(clsDataStore.Access.GetSingleValue(qu_String)), 0, clsDataStore.Access.GetSingleValue(qu_String))
+
+            qu_String = "SELECT hllDate FROM HolidayList WHERE MONTH(hllDate) = " & ls_Month & _
+                        " AND hlID = " & ll_EmpHlID
 
             clsDataStore.Access.FillStatement(qu_String, ltb_HolidayInMonth)
 
