@@ -225,14 +225,14 @@ Partial Public Class frmTimeSheet
                 ' A wl_TmID of 0 means the day has no Timesheet header yet. The header must be
                 ' inserted first because its new ID is used for every detail row.
                 If wl_TmID = 0 Then
-                    ls_Sql = "INSERT INTO Timesheet(tmDate,tmOTHours,tmNoOfHours,empID,hllID) VALUES(" & ls_date & "," & ld_OTHrs & "," & ld_ActualHrs & "," & ObjectForm.gl_EmpID & "," & wl_HllID & ")"
+                    ls_Sql = "INSERT INTO Timesheet(tmDate,tmOTHours,tmNoOfHours,empID,hllID) VALUES(" & ls_date & "," & ld_OTHrs.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & ld_ActualHrs.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & ObjectForm.gl_EmpID & "," & wl_HllID & ")"
                     wl_TmID = lo_Access.InsertStatement(ls_Sql)
                 Else
                     ' An existing header also has its OTReasonTimesheet hours kept in step with
                     ' the new overtime figure.
-                    ls_Sql = "UPDATE Timesheet SET tmOTHours = " & ld_OTHrs & ", tmNoOfHours = " & ld_ActualHrs & ",hllID = " & wl_HllID & ", rlID = " & wl_ReqLeave & " WHERE tmID = " & wl_TmID
+                    ls_Sql = "UPDATE Timesheet SET tmOTHours = " & ld_OTHrs.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", tmNoOfHours = " & ld_ActualHrs.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",hllID = " & wl_HllID & ", rlID = " & wl_ReqLeave & " WHERE tmID = " & wl_TmID
                     lo_Access.UpdateStatement(ls_Sql)
-                    ls_Sql = "UPDATE OTReasonTimesheet SET  ortHours = " & ld_OTHrs & " WHERE tmID = " & wl_TmID
+                    ls_Sql = "UPDATE OTReasonTimesheet SET  ortHours = " & ld_OTHrs.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE tmID = " & wl_TmID
                     lo_Access.UpdateStatement(ls_Sql)
                 End If
 
@@ -243,7 +243,7 @@ Partial Public Class frmTimeSheet
                         ls_Sql = " INSERT INTO TimeSheetDetail(tmID,PMID,WMID,tsID,stsID,TmdFromTime, TmdToTime,TmdNoOfHours) " & _
                                     "VALUES(" & wl_TmID & "," & dr_TimeDetails.Item("ProjectID") & "," & dr_TimeDetails.Item("WorkID") & "," & dr_TimeDetails.Item("TaskID") & _
                                     "," & dr_TimeDetails.Item("SubTaskID") & ",'" & FormatDateTime(dr_TimeDetails.Item("FromTime"), vbShortTime) & "','" & _
-                                    FormatDateTime(dr_TimeDetails.Item("ToTime"), vbShortTime) & "'," & dr_TimeDetails.Item("TmdNoOfHours") & ")"
+                                    FormatDateTime(dr_TimeDetails.Item("ToTime"), vbShortTime) & "'," & CDbl(dr_TimeDetails.Item("TmdNoOfHours")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                         lo_Access.InsertStatement(ls_Sql)
                     End If
                 Next
@@ -376,17 +376,17 @@ Partial Public Class frmTimeSheet
 
                             ' The DMS file is copied to a local temp folder and the copy is
                             ' opened.
-                            If Not Exists("C:\Temp" & "\" & "TimeTracker_DMS" & "\" & "Task") Then
-                                CreateDirectory("C:\Temp" & "\" & "TimeTracker_DMS" & "\" & "Task")
+                            If Not Exists("C:\Temp" & "\" & "TimeTracker_DMS" & "\" & "Task" & "\" & wl_TmdID) Then
+                                CreateDirectory("C:\Temp" & "\" & "TimeTracker_DMS" & "\" & "Task" & "\" & wl_TmdID)
                             End If
 
                             ' An existing temp copy with the same file name is opened as is and is
-                            ' not copied again, so files with the same name share one copy.
-                            If File.Exists("C:\Temp" & "\" & "TimeTracker_DMS" & "\" & "Task" & "\" & odt_TskAttachment.Rows(0).Item("atmdFileName")) Then
-                                Process.Start("C:\Temp" & "\" & "TimeTracker_DMS" & "\" & "Task" & "\" & odt_TskAttachment.Rows(0).Item("atmdFileName"))
+                            ' not copied again; each detail ID has its own temp folder.
+                            If File.Exists("C:\Temp" & "\" & "TimeTracker_DMS" & "\" & "Task" & "\" & wl_TmdID & "\" & odt_TskAttachment.Rows(0).Item("atmdFileName")) Then
+                                Process.Start("C:\Temp" & "\" & "TimeTracker_DMS" & "\" & "Task" & "\" & wl_TmdID & "\" & odt_TskAttachment.Rows(0).Item("atmdFileName"))
                             Else
-                                File.Copy(ls_FileName, "C:\Temp" & "\" & "TimeTracker_DMS" & "\" & "Task" & "\" & odt_TskAttachment.Rows(0).Item("atmdFileName"))
-                                Process.Start("C:\Temp" & "\" & "TimeTracker_DMS" & "\" & "Task" & "\" & odt_TskAttachment.Rows(0).Item("atmdFileName"))
+                                File.Copy(ls_FileName, "C:\Temp" & "\" & "TimeTracker_DMS" & "\" & "Task" & "\" & wl_TmdID & "\" & odt_TskAttachment.Rows(0).Item("atmdFileName"))
+                                Process.Start("C:\Temp" & "\" & "TimeTracker_DMS" & "\" & "Task" & "\" & wl_TmdID & "\" & odt_TskAttachment.Rows(0).Item("atmdFileName"))
                             End If
                         End If
                     End If
