@@ -139,6 +139,7 @@ Public Class frmWeeklyOff
                 MsgBox(CStr(lintDuplicate) & " day(s) are added in holiday list", MsgBoxStyle.Information, "TimeTracker")
             Catch Ex As Exception
                 MsgBox(Ex.Message, MsgBoxStyle.Critical, "TimeTracker")
+                lblnValid = False
             End Try
             If lblnValid = True Then
                 Return True
