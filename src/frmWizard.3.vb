@@ -53,7 +53,12 @@ Partial Public Class frmWizard
 
     Private Sub btnPreRM_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPreRM.Click
         Try
-            tcTTWizard.SelectedTab = tpIntroduction
+            Select Case lg_Edition
+                Case 8
+                    tcTTWizard.SelectedTab = tpIntroduction
+                Case Else
+                    tcTTWizard.SelectedTab = tpReportingManager
+            End Select
             ttToolTip.RemoveAll()
 
         Catch ex As Exception
