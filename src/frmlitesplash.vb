@@ -64,7 +64,8 @@ Public Class frmlitesplash
             psiDisk.UseShellExecute = True
             psiDisk.WindowStyle = ProcessWindowStyle.Maximized
             DiskUsage.StartInfo = psiDisk
-            Process.Start(psiDisk)
+            Dim startedProcess As Process = Process.Start(psiDisk)
+            If startedProcess IsNot Nothing Then startedProcess.Dispose()
             DiskUsage.Dispose()
             psiDisk = Nothing
         Catch ex As Exception
