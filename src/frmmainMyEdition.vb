@@ -3,6 +3,8 @@ Imports System.ComponentModel
 
 Public Class frmmainMyEdition
 
+    Private mb_ExitBackupOffered As Boolean
+
     Private Sub tsmProject_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmProject.Click
         Try
             ' Only one instance of each child screen is kept; a reference that is not Nothing
@@ -228,11 +230,12 @@ Public Class frmmainMyEdition
             Dim _objFolderDialog As FolderBrowserDialog
 
             _objFolderDialog = New FolderBrowserDialog
-
-            _objFolderDialog.ShowDialog()
-            ' SelectedPath is returned whatever button closed the dialog, so callers treat "" as
-            ' no selection.
-            Return _objFolderDialog.SelectedPath
+            Using _objFolderDialog
+                _objFolderDialog.ShowDialog()
+                ' SelectedPath is returned whatever button closed the dialog, so callers treat "" as
+                ' no selection.
+                Return _objFolderDialog.SelectedPath
+            End Using
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "wf_ShowBackupDialog()")
@@ -333,6 +336,7 @@ Public Class frmmainMyEdition
     ''' </summary>
     Private Sub tsmExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmExit.Click
         Me.Cursor = Cursors.WaitCursor
+        mb_ExitBackupOffered = True
         Try
             If MessageBox.Show("Do you wish to take backup now ?", "Backup Reminder", MessageBoxButtons.YesNo, _
                     MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = Windows.Forms.DialogResult.Yes Then
@@ -381,6 +385,7 @@ Public Class frmmainMyEdition
     ''' </summary>
     Private Sub frmmainMyEdition_Closing(ByVal sender As Object, ByVal e As CancelEventArgs) Handles Me.Closing
         Try
+            If mb_ExitBackupOffered Then Exit Sub
             If MessageBox.Show("Do you wish to take backup now ?", "Backup Reminder", MessageBoxButtons.YesNo, _
                     MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = Windows.Forms.DialogResult.Yes Then
                 wp_BackUp()
