@@ -341,20 +341,22 @@ Module modConnection
     ''' </summary>
     Public Sub wf_Add(ByVal Query As String, ByRef ID As Long)
         Try
-            Dim DBConnection As New OleDbConnection(wf_connection)
-            Dim DBCommand As New OleDbCommand(Query, DBConnection)
+            Using DBConnection As New OleDbConnection(wf_connection)
+                Using DBCommand As New OleDbCommand(Query, DBConnection)
 
-            DBConnection.Open()
-            DBCommand.ExecuteNonQuery()
-            ' @@IDENTITY reports the last identity value generated on this connection. It has
-            ' to run on the same open connection as the insert; a new connection would not see
-            ' that value.
-            DBCommand.CommandText = "SELECT @@IDENTITY"
-            ID = DBCommand.ExecuteScalar()
-            DBConnection.Close()
-            DBCommand.Dispose()
-            DBConnection.Dispose()
-            Query = Nothing
+                    DBConnection.Open()
+                    DBCommand.ExecuteNonQuery()
+                    ' @@IDENTITY reports the last identity value generated on this connection. It has
+                    ' to run on the same open connection as the insert; a new connection would not see
+                    ' that value.
+                    DBCommand.CommandText = "SELECT @@IDENTITY"
+                    ID = DBCommand.ExecuteScalar()
+                    DBConnection.Close()
+                    DBCommand.Dispose()
+                    DBConnection.Dispose()
+                    Query = Nothing
+                End Using
+            End Using
         Catch ex As Exception
             MsgBox(ex.Message, vbCritical, "TimeTracker")
         End Try
@@ -363,15 +365,17 @@ Module modConnection
 
     Public Sub wf_Edit(ByVal Query As String)
         Try
-            Dim DBConnection As New OleDbConnection(wf_connection)
-            Dim DBCommand As New OleDbCommand(Query, DBConnection)
+            Using DBConnection As New OleDbConnection(wf_connection)
+                Using DBCommand As New OleDbCommand(Query, DBConnection)
 
-            DBConnection.Open()
-            DBCommand.ExecuteNonQuery()
-            DBConnection.Close()
-            DBCommand.Dispose()
-            DBConnection.Dispose()
-            Query = Nothing
+                    DBConnection.Open()
+                    DBCommand.ExecuteNonQuery()
+                    DBConnection.Close()
+                    DBCommand.Dispose()
+                    DBConnection.Dispose()
+                    Query = Nothing
+                End Using
+            End Using
         Catch ex As Exception
             MsgBox(ex.Message, vbCritical, "TimeTracker")
         End Try
@@ -409,10 +413,12 @@ Module modConnection
     ''' </summary>
     Public Function wf_GetValue(ByVal Query As String) As Double
         Try
-            Dim DBConnection As New OleDbConnection(wf_connection)
-            Dim DBCommand As New OleDbCommand(Query, DBConnection)
-            DBConnection.Open()
-            wf_GetValue = DBCommand.ExecuteScalar
+            Using DBConnection As New OleDbConnection(wf_connection)
+                Using DBCommand As New OleDbCommand(Query, DBConnection)
+                    DBConnection.Open()
+                    wf_GetValue = DBCommand.ExecuteScalar
+                End Using
+            End Using
         Catch ex As Exception
             MsgBox(ex.Message, vbCritical, "TimeTracker")
         End Try
