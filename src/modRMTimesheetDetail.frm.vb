@@ -39,8 +39,7 @@ Partial Public Class frmRMTimesheetDetails
             ' A NULL result is stored as 0. IIf evaluates both of its arguments, so GetSingleValue
             ' runs the same query twice and the second result is the one kept.
             wl_StatusID = IIf(IsDBNull(clsDataStore.Access.GetSingleValue(lc_SQLString)), 0, clsDataStore.Access.GetSingleValue(lc_SQLString))
-            ' With a status of 0 the three labels keep their previous visibility; only a non-zero
-            ' status changes them.
+            ' With a status of 0 the three labels are hidden.
             If wl_StatusID <> 0 Then
                 ' At most one of the three labels is shown; any status other than Submitted,
                 ' Approved or Rejected hides all of them.
@@ -62,6 +61,10 @@ Partial Public Class frmRMTimesheetDetails
                         lblStatusApproved.Visible = False
                         lblStatusRejected.Visible = False
                 End Select
+            Else
+                lblStatus.Visible = False
+                lblStatusApproved.Visible = False
+                lblStatusRejected.Visible = False
             End If
 
             ' A new builder starts this query without the tmDate and empID conditions added above.
@@ -71,6 +74,8 @@ Partial Public Class frmRMTimesheetDetails
 
             lc_cls.Add("tmDate", ClsConditionBuilder.ComparisionOperator.Equals, _
             ClsConditionBuilder.DataType.DateType, lc_Date)
+            lc_cls.Add("empID", ClsConditionBuilder.ComparisionOperator.Equals, ClsConditionBuilder.DataType.NumericType, _
+            wl_EmpID)
 
             lc_SQLString = lc_cls.GetQuery()
             wl_stmID = IIf(IsDBNull(clsDataStore.Access.GetSingleValue(lc_SQLString)), 0, clsDataStore.Access.GetSingleValue(lc_SQLString))
