@@ -60,13 +60,13 @@ Partial Public Class frmTimeSheet
             Transact.BeginTransaction()
 
             strSQL = "INSERT INTO Timesheet(tmDate,tmOTHours,tmNoOfHours,empID,tmNotes)" & _
-                    " VALUES(" & strDate & "," & dblOTHrs & "," & dblTotHrs & "," & ObjectForm.gl_EmpID & ",'" & strnotes & "')"
+                    " VALUES(" & strDate & "," & dblOTHrs.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & dblTotHrs.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & ObjectForm.gl_EmpID & ",'" & strnotes & "')"
             wl_TmID = Transact.InsertStatement(strSQL)
 
             For Each odr_Row As DataRow In odt_DayTable.Rows
                 If odr_Row.Item("TmID") = 0 AndAlso Not True.Equals(odr_Row.Item("IsDeleted")) Then
                     strSQL = " INSERT INTO TimeSheetDetail(tmID,PMID,WMID,tsID,stsID,TmdFromTime, TmdToTime,TmdNoOfHours,tmdtNotes)" & _
-                             " VALUES(" & wl_TmID & "," & odr_Row.Item("ProjectID") & "," & "" & odr_Row.Item("WorkID") & "," & odr_Row.Item("TaskID") & "," & "" & odr_Row.Item("SubTaskID") & "," & "'" & FormatDateTime(odr_Row.Item("FromTime"), DateFormat.ShortTime) & "'," & "'" & FormatDateTime(odr_Row.Item("ToTime"), DateFormat.ShortTime) & "'," & "" & odr_Row.Item("TmdNoOfHours") & ",'" & odr_Row.Item("tmdtNotes").ToString().Replace("'", "''") & "')"
+                             " VALUES(" & wl_TmID & "," & odr_Row.Item("ProjectID") & "," & "" & odr_Row.Item("WorkID") & "," & odr_Row.Item("TaskID") & "," & "" & odr_Row.Item("SubTaskID") & "," & "'" & FormatDateTime(odr_Row.Item("FromTime"), DateFormat.ShortTime) & "'," & "'" & FormatDateTime(odr_Row.Item("ToTime"), DateFormat.ShortTime) & "'," & "" & CDbl(odr_Row.Item("TmdNoOfHours")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ",'" & odr_Row.Item("tmdtNotes").ToString().Replace("'", "''") & "')"
 
                     Transact.InsertStatement(strSQL)
                 End If
@@ -146,11 +146,11 @@ Partial Public Class frmTimeSheet
                             strSQL = "DELETE FROM OTReasonTimesheet WHERE tmID = " & wl_TmID
                             Transact.DeleteStatement(strSQL)
                         Else
-                            strSQL = "UPDATE OTReasonTimesheet SET  ortHours = " & dblOTHrs & " WHERE tmID = " & wl_TmID
+                            strSQL = "UPDATE OTReasonTimesheet SET  ortHours = " & dblOTHrs.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE tmID = " & wl_TmID
                             Transact.UpdateStatement(strSQL)
                         End If
 
-                        strSQL = "UPDATE Timesheet SET tmOTHours = " & dblOTHrs & ", tmNoOfHours = " & dblTotHrs & " WHERE tmID = " & wl_TmID
+                        strSQL = "UPDATE Timesheet SET tmOTHours = " & dblOTHrs.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", tmNoOfHours = " & dblTotHrs.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE tmID = " & wl_TmID
                         Transact.UpdateStatement(strSQL)
 
                         wp_DeleteDMS()
