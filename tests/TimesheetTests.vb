@@ -331,4 +331,17 @@ Public Class TimesheetTests
         Assert.Equal("o'brien.txt", lo_Form.grdLink.Rows(0).Cells("ltmFileName").Value)
         Assert.Equal("1", lo_Form.lblAtt.Text)
     End Sub
+
+    <Fact>
+    Public Sub AnEntryWithoutNotesIsShownWithTheDaysTotal()
+        Dim lo_Form As frmTimeSheet = OpenWithEntry(9, 10.5, "draft")
+        clsDataStore.Access.UpdateStatement("UPDATE TimesheetDetail SET tmdtNotes = NULL")
+        lo_Form.btnNext.PerformClick()
+        lo_Form.btnPrev.PerformClick()
+        Pump()
+        Assert.Equal("", AllMessages())
+        Assert.Equal(1, lo_Form.udvDay.CalendarInfo.Appointments.Count)
+        Assert.Equal("Test project", lo_Form.udvDay.CalendarInfo.Appointments(0).Subject)
+        Assert.Equal(1.5, CDbl(lo_Form.grdProjectSummary.Rows(0).Cells(2).Value))
+    End Sub
 End Class
