@@ -344,4 +344,12 @@ Public Class TimesheetTests
         Assert.Equal("Test project", lo_Form.udvDay.CalendarInfo.Appointments(0).Subject)
         Assert.Equal(1.5, CDbl(lo_Form.grdProjectSummary.Rows(0).Cells(2).Value))
     End Sub
+
+    <Fact>
+    Public Sub AnotherHolidayListsDayIsNotMarked()
+        Dim lo_Form As frmTimeSheet = OpenTimesheet("INSERT INTO Holiday(hlName, hlIsActive) VALUES('Office', 1); INSERT INTO Holiday(hlName, hlIsActive) VALUES('Plant', 1); " &
+                                                    "UPDATE Employee SET hlID = 1; INSERT INTO HolidayList(hlID, hllDate, hllName) VALUES(2, '" & Format(Today, "yyyy-MM-dd") & "', 'Plant Day')")
+        Assert.False(lo_Form.lblHoliday.Visible)
+        Assert.NotEqual(Drawing.Color.Pink, lo_Form.UltraCalendarLook1.GetDayLook(Today, True).Appearance.BackColor)
+    End Sub
 End Class
