@@ -352,4 +352,11 @@ Public Class TimesheetTests
         Assert.False(lo_Form.lblHoliday.Visible)
         Assert.NotEqual(Drawing.Color.Pink, lo_Form.UltraCalendarLook1.GetDayLook(Today, True).Appearance.BackColor)
     End Sub
+
+    <Fact>
+    Public Sub ARightToEditAloneDoesNotAllowAdding()
+        Dim lo_Form As frmTimeSheet = OpenTimesheet("UPDATE ProfileRights SET prCanAdd = 0, prCanEdit = 1 WHERE modID = 1")
+        Assert.False(lo_Form.btnAdd.Enabled)
+        Assert.False(lo_Form.tsmAdd.Enabled)
+    End Sub
 End Class
