@@ -359,4 +359,15 @@ Public Class TimesheetTests
         Assert.False(lo_Form.btnAdd.Enabled)
         Assert.False(lo_Form.tsmAdd.Enabled)
     End Sub
+
+    <Fact>
+    Public Sub ADaysNotesAreShownWhenItHasNoEntries()
+        Dim lo_Form As frmTimeSheet = OpenWithEntry(9, 10.5, "draft")
+        clsDataStore.Access.UpdateStatement("DELETE FROM TimesheetDetail; UPDATE Timesheet SET tmNotes = 'my notes'")
+        lo_Form.btnNext.PerformClick()
+        lo_Form.btnPrev.PerformClick()
+        Pump()
+        Assert.Equal("", AllMessages())
+        Assert.Equal("my notes", lo_Form.uteNotes.Text)
+    End Sub
 End Class
