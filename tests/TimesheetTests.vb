@@ -370,4 +370,19 @@ Public Class TimesheetTests
         Assert.Equal("", AllMessages())
         Assert.Equal("my notes", lo_Form.uteNotes.Text)
     End Sub
+
+    <Fact>
+    Public Sub SavingTheDayWorksWhereTheDecimalMarkIsAComma()
+        Dim lo_Form As frmTimeSheet = OpenWithEntry(9, 10.5, "draft")
+        Dim lo_Culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+        Try
+            lo_Form.btnSave.PerformClick()
+            Pump()
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = lo_Culture
+        End Try
+        Assert.Equal("Record Saved!", AllMessages())
+        Assert.Equal(1.5, CDbl(Scalar("SELECT tmNoOfHours FROM Timesheet")))
+    End Sub
 End Class
