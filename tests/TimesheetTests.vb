@@ -361,7 +361,7 @@ Public Class TimesheetTests
     End Sub
 
     <Fact>
-    Public Sub ADaysNotesAreShownWhenItHasNoEntries()
+    Public Sub ADayWithoutEntriesShowsAndKeepsItsNotes()
         Dim lo_Form As frmTimeSheet = OpenWithEntry(9, 10.5, "draft")
         clsDataStore.Access.UpdateStatement("DELETE FROM TimesheetDetail; UPDATE Timesheet SET tmNotes = 'my notes'")
         lo_Form.btnNext.PerformClick()
@@ -369,6 +369,10 @@ Public Class TimesheetTests
         Pump()
         Assert.Equal("", AllMessages())
         Assert.Equal("my notes", lo_Form.uteNotes.Text)
+        lo_Form.btnSave.PerformClick()
+        Pump()
+        Assert.Equal("Record Saved!", AllMessages())
+        Assert.Equal("my notes", CStr(Scalar("SELECT tmNotes FROM Timesheet")))
     End Sub
 
     <Fact>
