@@ -533,7 +533,7 @@ Partial Public Class frmTimeDetails
                 ls_Desc = Trim(txtOTDescription.Text.Replace("'", "''"))
             End If
             'insert OT Reason details to OTReasonTimesheet table
-            ls_InsertSql = "INSERT INTO OTReasonTimesheet(tmID,ortReason_usrcID,ortDescription,ortHours) VALUES(" & wl_TmID & "," & li_CatId & ",'" & ls_Desc & "'," & wd_OTHrs & ")"
+            ls_InsertSql = "INSERT INTO OTReasonTimesheet(tmID,ortReason_usrcID,ortDescription,ortHours) VALUES(" & wl_TmID & "," & li_CatId & ",'" & ls_Desc & "'," & Convert.ToString(wd_OTHrs, System.Globalization.CultureInfo.InvariantCulture) & ")"
 
             ' The insert runs on OAccessTrans, which must be open before this call. Errors go to
             ' the caller, not a message box.
@@ -567,12 +567,12 @@ Partial Public Class frmTimeDetails
             ' the timesheet.
             If wl_OTID = 0 Then
                 'insert OT Reason details to OTReasonTimesheet table
-                ls_InsertSql = "INSERT INTO OTReasonTimesheet(tmID,ortReason_usrcID,ortDescription,ortHours) VALUES(" & wl_TmID & "," & li_CatId & ",'" & ls_Desc & "'," & wd_OTHrs & ")"
+                ls_InsertSql = "INSERT INTO OTReasonTimesheet(tmID,ortReason_usrcID,ortDescription,ortHours) VALUES(" & wl_TmID & "," & li_CatId & ",'" & ls_Desc & "'," & Convert.ToString(wd_OTHrs, System.Globalization.CultureInfo.InvariantCulture) & ")"
 
                 OAccessTrans.InsertStatement(ls_InsertSql)
             Else
                 'update OT Reason details to OTReasonTimesheet table
-                se_UpdateSql = "UPDATE OTReasonTimesheet SET ortReason_usrcID = " & li_CatId & ", ortDescription = '" & ls_Desc & "', ortHours = " & wd_OTHrs & " WHERE tmID = " & wl_TmID
+                se_UpdateSql = "UPDATE OTReasonTimesheet SET ortReason_usrcID = " & li_CatId & ", ortDescription = '" & ls_Desc & "', ortHours = " & Convert.ToString(wd_OTHrs, System.Globalization.CultureInfo.InvariantCulture) & " WHERE tmID = " & wl_TmID
 
                 ' The update runs on OAccessTrans. Errors are rethrown to the caller.
                 OAccessTrans.UpdateStatement(se_UpdateSql)
