@@ -80,20 +80,19 @@ Public Class frmFTPTimesheetDetail
             If Trim(txtFileName.Text) = "" Then
                 lo_row("ftmdFilePath") = ""
             Else
-                ' Single quotes are doubled in the stored text, so O'Neil becomes O''Neil.
-                lo_row("ftmdFilePath") = Trim(txtFileName.Text.Replace("'", "''"))
+                lo_row("ftmdFilePath") = Trim(txtFileName.Text)
             End If
 
             If Trim(ls_FileName) = "" Then
                 lo_row("ftmdFileName") = ""
             Else
-                lo_row("ftmdFileName") = ls_FileName.Replace("'", "''")
+                lo_row("ftmdFileName") = ls_FileName
             End If
 
             If Trim(txtNotes.Text) = "" Then
                 lo_row("ftmdNotes") = ""
             Else
-                lo_row("ftmdNotes") = Trim(txtNotes.Text.Replace("'", "''"))
+                lo_row("ftmdNotes") = Trim(txtNotes.Text)
             End If
 
 
