@@ -389,4 +389,20 @@ Public Class TimesheetTests
         Assert.Equal("Record Saved!", AllMessages())
         Assert.Equal(1.5, CDbl(Scalar("SELECT tmNoOfHours FROM Timesheet")))
     End Sub
+
+    <Fact>
+    Public Sub AnEntryOfHalfHoursIsStoredWhereTheDecimalMarkIsAComma()
+        Dim lo_Form As frmTimeSheet = OpenTimesheet()
+        Dim lo_Culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+        Try
+            EnterDetails("Test project", Today.AddHours(9), Today.AddHours(10.5), "review")
+            lo_Form.btnAdd.PerformClick()
+            Pump()
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = lo_Culture
+        End Try
+        Assert.Equal("", AllMessages())
+        Assert.Equal(1.5, CDbl(Scalar("SELECT TmdNoOfHours FROM TimesheetDetail")))
+    End Sub
 End Class
