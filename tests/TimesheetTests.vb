@@ -405,4 +405,31 @@ Public Class TimesheetTests
         Assert.Equal("", AllMessages())
         Assert.Equal(1.5, CDbl(Scalar("SELECT TmdNoOfHours FROM TimesheetDetail")))
     End Sub
+
+    <Fact>
+    Public Sub AnAttachmentThatCannotBeStoredKeepsItsDialogOpen()
+        Dim lo_Form As frmTimeSheet = OpenWithEntry(9, 10.5, "draft")
+        BasCommon.DMSPath = IO.Path.Combine(sl_ApplicationPath, "DMS")
+        Dim ls_File As String = IO.Path.Combine(sl_ApplicationPath, "minutes.txt")
+        IO.File.WriteAllText(ls_File, "minutes")
+        Dim lb_Open As Boolean
+        OnForm = Sub(f)
+                     Dim lo_Att As frmAttachmentTimesheet = TryCast(f, frmAttachmentTimesheet)
+                     If lo_Att Is Nothing Then Exit Sub
+                     lo_Att.txtFileName.Text = ls_File
+                     lo_Att.btnSave.PerformClick()
+                     lb_Open = lo_Att.Visible
+                     If lb_Open Then lo_Att.Close()
+                 End Sub
+        lo_Form.uebMyTimesheet.SelectedGroup = lo_Form.uebMyTimesheet.Groups(1)
+        lo_Form.btnAddAtt.PerformClick()
+        Pump()
+        Assert.False(lb_Open)
+        ' The same file again: its copy is already in the timesheet's folder, so the copy fails.
+        lo_Form.btnAddAtt.PerformClick()
+        Pump()
+        Assert.True(lb_Open)
+        Assert.Contains("already exists", AllMessages())
+        Assert.Equal(1L, CLng(Scalar("SELECT COUNT(*) FROM AttachmentTimesheet")))
+    End Sub
 End Class
