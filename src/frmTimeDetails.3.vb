@@ -73,7 +73,7 @@ Partial Public Class frmTimeDetails
                         End If
 
                         For Each lrow In odt_TskLink.Rows
-                            If lrow("ltmdID") = 0 Then
+                            If lrow("ltmdID") = 0 AndAlso Not CBool(lrow("IsDeleted")) Then
                                 ls_LinkNotes = lrow("ltmdNotes")
                                 ls_LinkNotes = ls_LinkNotes.Replace("'", "''")
                                 ls_SQL = "INSERT INTO LinkTimeSheetDetail(tmdID,ltmdFilePath,ltmdFileName,ltmdNotes)VALUES(" & wl_TmdID & ",'" & _
@@ -84,7 +84,7 @@ Partial Public Class frmTimeDetails
                         Next
 
                         For Each ar In odt_TskAttachment.Rows
-                            If ar("atmdID") = 0 Then
+                            If ar("atmdID") = 0 AndAlso Not CBool(ar("IsDeleted")) Then
                                 ls_SQL = "INSERT INTO AttachmentTimesheetDetail(tmdID,atmdFileName,atmdNotes)VALUES(" & wl_TmdID & "," & "'" &
                                 Convert.ToString(ar("atmdFileName")).Replace("'", "''") & "'," & "'" & Convert.ToString(ar("atmdNotes")).Replace("'", "''") & "')"
 
@@ -95,7 +95,7 @@ Partial Public Class frmTimeDetails
 
                         ' Insert FTP Details
                         For Each ftprow In odt_FTP.Rows
-                            If ftprow("ftmdID") = 0 Then
+                            If ftprow("ftmdID") = 0 AndAlso Not CBool(ftprow("IsDeleted")) Then
                                 ls_FtpDoc = ftprow.Item("ftmdFileName")
                                 ls_SQL = "INSERT INTO FtpTimesheetDetail(tmdID,ftmdFileName, ftmdNotes,ftmdFilesize) " & _
                                         " VALUES(" & wl_TmdID & ",'" & ls_FtpDoc.Replace("'", "''") & "'," & "'" & _
