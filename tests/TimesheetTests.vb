@@ -276,7 +276,7 @@ Public Class TimesheetTests
         Dim lo_Form As frmTimeSheet = OpenWithEntry(9, 10, "ftp")
         Dim ls_Root As String = IO.Path.Combine(sl_ApplicationPath, "ftp")
         Dim ls_File As String = IO.Path.Combine(sl_ApplicationPath, "plan.txt")
-        IO.File.WriteAllText(ls_File, "plan")
+        IO.File.WriteAllText(ls_File, New String("x"c, 1536))
         IO.Directory.CreateDirectory(IO.Path.Combine(ls_Root, "TimeTracker_DMS", "Timesheet"))
         Dim lo_Server As Process = Nothing
         Dim ls_Settings() As String = {BasCommon.FTPURL, BasCommon.FTPUserID, BasCommon.FTPPassword}
@@ -296,8 +296,9 @@ Public Class TimesheetTests
             Dim ll_TmID As Long = CLng(Scalar("SELECT tmID FROM Timesheet"))
             Dim ls_Stored As String = IO.Path.Combine(ls_Root, "TimeTracker_DMS", "Timesheet", CStr(ll_TmID), "plan.txt")
             Assert.Equal("", AllMessages())
-            Assert.Equal("plan", IO.File.ReadAllText(ls_Stored))
+            Assert.Equal(New String("x"c, 1536), IO.File.ReadAllText(ls_Stored))
             Assert.Equal("plan.txt", CStr(Scalar("SELECT ftmFileName FROM FtpTimesheet WHERE tmID = ?", ll_TmID)))
+            Assert.Equal(1.5, CDbl(Scalar("SELECT ftmFilesize FROM FtpTimesheet")))
             Assert.Equal(1, lo_Form.grdFTP.RowCount)
             lo_Form.btnDeleteFTP.PerformClick()
             Pump()
