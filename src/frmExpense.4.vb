@@ -422,7 +422,7 @@ Partial Public Class frmExpense
             Dim ldt_Project As DataTable
 
             ' The first part lists projects the employee is assigned to through EmployeeProject.
-            ' The second lists projects whose empID is the employee. UNION ALL keeps both rows
+            ' The second lists projects whose empID is the employee. UNION keeps one row
             ' when a project matches both, and ORDER BY sorts the combined result. Because
             ' PMIsActive is filtered in WHERE, assignments with no matching Project row drop out
             ' despite the LEFT JOIN.
@@ -431,7 +431,7 @@ Partial Public Class frmExpense
                             " ON EmployeeProject.PMID = Project.PMID" & _
                             " WHERE EmployeeProject.empID = " & ObjectForm.gl_EmpID & "" & _
                             " AND PMIsActive = " & ClsValueParser.BooleanValue(True) & "" & _
-                    " UNION ALL " & _
+                    " UNION " & _
                             " SELECT PMID,PMName FROM Project WHERE empID = " & ObjectForm.gl_EmpID & "" & _
                             " AND PMIsActive = " & ClsValueParser.BooleanValue(True) & "" & _
                     " ORDER BY PMName"
