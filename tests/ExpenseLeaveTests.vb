@@ -402,6 +402,24 @@ Public Class ExpenseLeaveTests
         Assert.True(1 = CType(ClickMenu("tsmiPMLvDetails"), frmRequestLeave).grdLeave.RowCount, "PM leave")
     End Sub
 
+    <Fact>
+    Public Sub AnExpenseIsLinkedToTheEmployeesOwnTimesheetDayOnly()
+        Start()
+        Dim ll_Other As Long = Insert("Employee", "empID", "INSERT INTO Employee (empName, empIsActive) VALUES (?, ?)", "Other", True)
+        For Each ll_EmpID As Long In New Long() {gl_EmpID, ll_Other}
+            clsDataStore.Access.InsertStatement("INSERT INTO Timesheet (tmDate, empID) VALUES (?, ?)", New Object() {Date.Today, ll_EmpID})
+        Next
+        Dim lo_Form As frmExpense = SaveExpense("10")
+        Dim ll_ExpID As Long = CLng(Value("SELECT expID FROM Expense"))
+        Assert.Equal(ll_ExpID, CLng(Value("SELECT expID FROM Timesheet WHERE empID = ?", gl_EmpID)))
+        ClickCell(lo_Form.grdExpense, 0, FirstVisible(lo_Form.grdExpense))
+        lo_Form.btnSave.PerformClick()
+        Assert.True(IsDBNull(Value("SELECT expID FROM Timesheet WHERE empID = ?", ll_Other)))
+        ClickCell(lo_Form.grdExpense, 0, FirstVisible(lo_Form.grdExpense))
+        lo_Form.btnDelete.PerformClick()
+        Assert.True(IsDBNull(Value("SELECT expID FROM Timesheet WHERE empID = ?", gl_EmpID)))
+    End Sub
+
     ' ---- rules ----
 
     <Fact>
