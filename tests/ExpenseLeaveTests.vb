@@ -420,6 +420,21 @@ Public Class ExpenseLeaveTests
         Assert.True(IsDBNull(Value("SELECT expID FROM Timesheet WHERE empID = ?", gl_EmpID)))
     End Sub
 
+    <Fact>
+    Public Sub AProjectManagerOnTheirOwnProjectSeesTheirExpenseOnce()
+        Start()
+        clsDataStore.Access.InsertStatement("INSERT INTO EmployeeProject (empID, pmID) VALUES (?, ?)", New Object() {gl_EmpID, Value("SELECT PMID FROM Project")})
+        SaveExpense("20")
+        Dim lo_Form As frmExpense = CType(ClickMenu("tsmiPMExpDetails"), frmExpense)
+        Assert.Equal(1, lo_Form.grdExpense.RowCount)
+        ' A search from today lists the expense of today.
+        lo_Form.grpsearch.Expanded = True
+        lo_Form.dtpSExpFromDate.Value = Date.Today
+        lo_Form.dtpSExpFromDate.Checked = True
+        lo_Form.btnSearch.PerformClick()
+        Assert.Equal(1, lo_Form.grdExpense.RowCount)
+    End Sub
+
     ' ---- rules ----
 
     <Fact>
