@@ -435,6 +435,23 @@ Public Class ExpenseLeaveTests
         Assert.Equal(1, lo_Form.grdExpense.RowCount)
     End Sub
 
+    <Fact>
+    Public Sub ApproveAllAfterNewApprovesEveryListedLeave()
+        Start()
+        AddLeaveType("Casual", False)
+        Dim lo_Request As frmRequestLeave = RequestLeave(New Date(2026, 3, 2), New Date(2026, 3, 2))
+        Dim lo_Form As frmApproveLeave = Assert.IsType(Of frmApproveLeave)(ClickMenu("tsmiRMLvApprove"))
+        lo_Request.dtpStartDate.Value = New Date(2026, 3, 9)
+        lo_Request.dtpEndDate.Value = New Date(2026, 3, 9)
+        lo_Request.btnSave.PerformClick()
+        lo_Form.btnNew.PerformClick()
+        Assert.Equal(2, lo_Form.grdAppLeave.RowCount)
+        lo_Form.chkAppAll.Checked = True
+        lo_Form.btnSave.PerformClick()
+        Pump()
+        Assert.Equal(2L, CLng(Value("SELECT COUNT(*) FROM RequestLeave WHERE rlStatus_syscID = 6")))
+    End Sub
+
     ' ---- rules ----
 
     <Fact>
