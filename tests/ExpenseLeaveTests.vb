@@ -452,6 +452,26 @@ Public Class ExpenseLeaveTests
         Assert.Equal(2L, CLng(Value("SELECT COUNT(*) FROM RequestLeave WHERE rlStatus_syscID = 6")))
     End Sub
 
+    <Fact>
+    Public Sub ALeaveLeftUntickedIsNotStampedAsProcessed()
+        Start()
+        AddLeaveType("Casual", False)
+        Dim lo_Request As frmRequestLeave = RequestLeave(New Date(2026, 3, 2), New Date(2026, 3, 2))
+        lo_Request.dtpStartDate.Value = New Date(2026, 3, 9)
+        lo_Request.dtpEndDate.Value = New Date(2026, 3, 9)
+        lo_Request.btnSave.PerformClick()
+        ' Both were requested on 1 March.
+        clsDataStore.Access.UpdateStatement("UPDATE RequestLeave SET rlStatusDate = ?", New Object() {New Date(2026, 3, 1)})
+        Dim lo_Form As frmApproveLeave = Assert.IsType(Of frmApproveLeave)(ClickMenu("tsmiRMLvApprove"))
+        ClickCell(lo_Form.grdAppLeave, 0, "Approve")
+        ClickCell(lo_Form.grdAppLeave, 0, "Approve")
+        lo_Form.btnSave.PerformClick()
+        Pump()
+        Assert.Equal(6L, CLng(Value("SELECT rlStatus_syscID FROM RequestLeave ORDER BY rlID")))
+        Assert.Equal(4L, CLng(Value("SELECT rlStatus_syscID FROM RequestLeave ORDER BY rlID DESC")))
+        Assert.Equal(New Date(2026, 3, 1), CDate(Value("SELECT rlStatusDate FROM RequestLeave ORDER BY rlID DESC")))
+    End Sub
+
     ' ---- rules ----
 
     <Fact>
