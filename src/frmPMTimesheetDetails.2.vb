@@ -318,15 +318,15 @@ Partial Public Class frmPMTimesheetDetails
                 udvDay.CalendarInfo.Appointments.Clear()
                 wp_GetBaseHours()
                 wp_GetTmID()
+                wp_GetReqLeaveID()
+                wp_GetHolID()
+                wp_GetLeaveType()
                 wp_Retrieve()
 
                 ls_ActiveDate = umvmMonth.CalendarInfo.ActiveDay.Date
 
                 wp_GetStatusID()
-                wp_GetReqLeaveID()
-                wp_GetHolID()
                 wp_FillOTReason()
-                wp_GetLeaveType()
                 wp_CountAtt()
                 wp_GetStmID()
                 wp_GetExpenseStatus()
@@ -375,16 +375,16 @@ Partial Public Class frmPMTimesheetDetails
             lblMonth.Text = MonthName((umvmMonth.CalendarInfo.ActiveDay.Date.Month), True) & " " & _
                             umvmMonth.CalendarInfo.ActiveDay.Date.Year
             ls_ActiveDate = umvmMonth.CalendarInfo.ActiveDay.Date
-            ' wp_GetTmID, wp_GetStatusID, wp_GetReqLeaveID and wp_GetHolID run before wp_Retrieve
-            ' in this handler, whereas tree selection calls the last three after it.
+            ' wp_GetTmID, wp_GetStatusID, wp_GetReqLeaveID, wp_GetHolID and wp_GetLeaveType run
+            ' before wp_Retrieve, whose overtime reads the IDs they set.
             udvDay.CalendarInfo.Appointments.Clear()
             wp_GetTmID()
             wp_GetStatusID()
             wp_GetReqLeaveID()
             wp_GetHolID()
+            wp_GetLeaveType()
             wp_Retrieve()
             wp_FillOTReason()
-            wp_GetLeaveType()
             wp_CountAtt()
             wp_GetStmID()
             wp_GetExpenseStatus()
