@@ -74,9 +74,9 @@ Partial Public Class frmDailyTimesheet
             End If
 
             wstr_Sql = "SELECT rlID,rlFromDate,rlToDate FROM RequestLeave " & _
-                " WHERE MONTH(rlFromDate) = " & Mnth & " AND YEAR(rlFromDate) = " & year & " AND rlStatus_syscID = " & eSysChild.Approved & " AND empID = " & wl_EmpID
+                " WHERE (YEAR(rlFromDate) * 12 + MONTH(rlFromDate)) <= " & (year * 12 + Mnth) & " AND (YEAR(rlToDate) * 12 + MONTH(rlToDate)) >= " & (year * 12 + Mnth) & " AND rlStatus_syscID = " & eSysChild.Approved & " AND empID = " & wl_EmpID
             ' Only the first value of the first row is kept, so at most one approved request
-            ' starting in this month is expanded by wp_MkLvGreen. This must be set before that
+            ' overlapping this month is expanded by wp_MkLvGreen. This must be set before that
             ' call, because wp_MkLvGreen reads wl_ReqLeave.
             wl_ReqLeave = clsDataStore.Access.GetSingleValue(wstr_Sql)
 

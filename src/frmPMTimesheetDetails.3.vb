@@ -424,11 +424,11 @@ Partial Public Class frmPMTimesheetDetails
         Dim ora_Table As New DataTable
         Dim ora_TimeSheet As New DataTable
         Try
-            ' Only requests whose start date falls in this month and year, with status 6, are
-            ' marked. A request that starts in the previous month is not picked up here.
+            ' Only requests whose date range overlaps this month and year, with status 6, are
+            ' marked.
             ls_SQL = "SELECT rlID,rlFromDate,rlToDate FROM RequestLeave " & _
-                     " WHERE MONTH(rlFromDate) = " & Mnth & _
-                     " AND YEAR(rlFromDate) = " & year & _
+                     " WHERE (YEAR(rlFromDate) * 12 + MONTH(rlFromDate)) <= " & (year * 12 + Mnth) & _
+                     " AND (YEAR(rlToDate) * 12 + MONTH(rlToDate)) >= " & (year * 12 + Mnth) & _
                      " AND rlStatus_syscID = " & 6 & _
                      " AND empID = " & wl_EmpID
 
