@@ -161,8 +161,7 @@ Partial Public Class frmDailyTimesheet
             ' IIf evaluates both of its arguments, so this lookup runs twice. A null result (no
             ' row) becomes 0.
             wl_StatusID = IIf(IsDBNull(clsDataStore.Access.GetSingleValue(wstr_Sql)), 0, clsDataStore.Access.GetSingleValue(wstr_Sql))
-            ' At 0 (no timesheet for the day) the status labels keep the visibility they already
-            ' had.
+            ' At 0 (no timesheet for the day) the status labels are hidden.
             If wl_StatusID <> 0 Then
                 ' 4 shows lblStatus, 6 shows the approved label and 5 shows the rejected label.
                 ' Any other non-zero code hides all three. The same codes mean Submitted, Approved
@@ -184,11 +183,16 @@ Partial Public Class frmDailyTimesheet
                     lblStatusApproved.Visible = False
                     lblStatusRejected.Visible = False
                 End If
+            Else
+                lblStatus.Visible = False
+                lblStatusApproved.Visible = False
+                lblStatusRejected.Visible = False
             End If
             wo_ClsCon = New ClsConditionBuilder
             wstr_Sql = "SELECT stmID FROM Timesheet"
             wo_ClsCon.BaseQuery = wstr_Sql
             wo_ClsCon.Add("tmDate", ClsConditionBuilder.ComparisionOperator.Equals, ClsConditionBuilder.DataType.DateType, wstr_CurrDate, , True)
+            wo_ClsCon.Add("empID", ClsConditionBuilder.ComparisionOperator.Equals, ClsConditionBuilder.DataType.NumericType, wl_EmpID, , True)
             wstr_Sql = wo_ClsCon.GetQuery
             wl_StmID = IIf(IsDBNull(clsDataStore.Access.GetSingleValue(wstr_Sql)), 0, clsDataStore.Access.GetSingleValue(wstr_Sql))
         Catch ex As Exception

@@ -363,8 +363,7 @@ Partial Public Class frmPMTimesheetDetails
             ' becomes 0.
             wl_StatusID = IIf(IsDBNull(clsDataStore.Access.GetSingleValue(wstr_SQL)), 0, clsDataStore.Access.GetSingleValue(wstr_SQL))
 
-            ' When the status is 0, the three labels are not changed, so whatever an earlier call
-            ' showed stays on screen.
+            ' When the status is 0, the three labels are hidden.
             If wl_StatusID <> 0 Then
                 If wl_StatusID = eSysChild.Waiting Then
                     lblStatus.Visible = True
@@ -383,6 +382,10 @@ Partial Public Class frmPMTimesheetDetails
                     lblStatusApproved.Visible = False
                     lblStatusRejected.Visible = False
                 End If
+            Else
+                lblStatus.Visible = False
+                lblStatusApproved.Visible = False
+                lblStatusRejected.Visible = False
             End If
 
             wcls_ConBuilder = New ClsConditionBuilder
