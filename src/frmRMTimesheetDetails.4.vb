@@ -391,15 +391,14 @@ Partial Public Class frmRMTimesheetDetails
             Odr_ResultRow = odt_DayTable.Rows.Find(wl_StaticID)
 
             Dim li_dayindex As Long = odt_DayTable.Rows.IndexOf(Odr_ResultRow)
+            If odt_DayTable.Rows.Count = 0 Then
+                MsgBox("Their is no Task!!!", MsgBoxStyle.Information, "TimeTracker")
+            End If
             ' Exit Try jumps past End Try, so the cursor is still reset below.
             If li_dayindex = -1 Then Exit Try
 
             ' The row's tmdID is kept here and handed to the details form as TmDetailID.
             wl_TmdID = odt_DayTable.Rows(li_dayindex)("tmdID")
-
-            If odt_DayTable.Rows.Count = 0 Then
-                MsgBox("Their is no Task!!!", MsgBoxStyle.Information, "TimeTracker")
-            End If
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
