@@ -348,4 +348,24 @@ Public Class ManagerTimesheetTests
         lo_Form.chkAppAll.Checked = True
         Assert.False(CBool(lo_Form.grdApp.Rows(1).Cells("Approve").Value))
     End Sub
+
+    <Fact>
+    Public Sub RejectingTwoSubmissionsMarksEachOnesOwnDays()
+        Start()
+        Dim ll_First As Long = Submit(AddEmployee("ravi"), Date.Today.AddDays(-3), 6)
+        Dim ll_Second As Long = Submit(AddEmployee("mira"), Date.Today.AddDays(-7), 5)
+        Dim lo_Form As frmApproveTimesheet = CType(ClickMenu("tsmiRMTmsApprove"), frmApproveTimesheet)
+        OnForm = Sub(f)
+                     CType(f, frmRejectReason).txtRejectReason.Text = "redo"
+                     CType(f, frmRejectReason).btnSave.PerformClick()
+                 End Sub
+        Tick(lo_Form.grdApp, "Reject", 0)
+        ClickCell(lo_Form.grdApp, "empName", 1)
+        Tick(lo_Form.grdApp, "Reject", 1)
+        lo_Form.btnSave.PerformClick()
+        Pump()
+        Assert.Contains("Record Saved!", AllMessages())
+        Dim dt As DataTable = clsDataStore.Access.FillStatement("SELECT tmStatus_syscID FROM Timesheet WHERE stmID IN (?, ?) ORDER BY stmID", Nothing, New Object() {ll_First, ll_Second})
+        Assert.Equal("5,5", String.Join(",", dt.Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString)))
+    End Sub
 End Class
