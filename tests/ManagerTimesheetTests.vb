@@ -368,4 +368,18 @@ Public Class ManagerTimesheetTests
         Dim dt As DataTable = clsDataStore.Access.FillStatement("SELECT tmStatus_syscID FROM Timesheet WHERE stmID IN (?, ?) ORDER BY stmID", Nothing, New Object() {ll_First, ll_Second})
         Assert.Equal("5,5", String.Join(",", dt.Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString)))
     End Sub
+
+    <Fact>
+    Public Sub ReportingManagerOvertimeFollowsTheSelectedEmployeesLeave()
+        Start()
+        clsDataStore.Access.InsertStatement("INSERT INTO Leave (lvName, lvIsActive) VALUES ('Sick', 1)")
+        Dim ll_Tm As Long = AddTimesheet(AddEmployee("ravi"), gdt_SQLDate.Date, 3)
+        clsDataStore.Access.UpdateStatement("UPDATE Timesheet SET lvID = (SELECT MAX(lvID) FROM Leave) WHERE tmID = ?", New Object() {ll_Tm})
+        AddTimesheet(AddEmployee("mira"), gdt_SQLDate.Date, 3)
+        Dim lo_Form As frmRMTimesheetDetails = CType(ClickMenu("tsmiRMTmsDetails"), frmRMTimesheetDetails)
+        SelectEmployee(lo_Form.tvRMTimesheet, "ravi", lo_Form.udvDay, lo_Form.lblTotal)
+        Assert.Equal("OT hrs      3", lo_Form.llOtHrs.Text)
+        SelectEmployee(lo_Form.tvRMTimesheet, "mira", lo_Form.udvDay, lo_Form.lblTotal)
+        Assert.Equal("OT hrs      0", lo_Form.llOtHrs.Text)
+    End Sub
 End Class
