@@ -382,4 +382,18 @@ Public Class ManagerTimesheetTests
         SelectEmployee(lo_Form.tvRMTimesheet, "mira", lo_Form.udvDay, lo_Form.lblTotal)
         Assert.Equal("OT hrs      0", lo_Form.llOtHrs.Text)
     End Sub
+
+    <Fact>
+    Public Sub OrganizationOvertimeIsTheSelectedEmployeesOwn()
+        Start()
+        Dim ll_Anna As Long = AddEmployee("anna", 0)
+        AddTimesheet(ll_Anna, gdt_SQLDate.Date, 2)
+        clsDataStore.Access.InsertStatement("INSERT INTO Leave (lvName, lvIsActive) VALUES ('Casual', 1)")
+        clsDataStore.Access.UpdateStatement("UPDATE Timesheet SET lvID = (SELECT MAX(lvID) FROM Leave) WHERE empID = ?", New Object() {ll_Anna})
+        AddTimesheet(AddEmployee("mira", 0), gdt_SQLDate.Date, 9)
+        Dim lo_Form As frmOrganizationTimesheet = CType(ClickMenu("tsmiOrgTimesheetDetails"), frmOrganizationTimesheet)
+        SelectEmployee(lo_Form.tvOrgTimesheet, "anna", lo_Form.udvDay, lo_Form.lblTotal)
+        Assert.Equal("1 Total hrs   9", SelectEmployee(lo_Form.tvOrgTimesheet, "mira", lo_Form.udvDay, lo_Form.lblTotal))
+        Assert.Equal("OT hrs      1", lo_Form.llOtHrs.Text)
+    End Sub
 End Class
