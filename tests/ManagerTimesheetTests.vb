@@ -396,4 +396,16 @@ Public Class ManagerTimesheetTests
         Assert.Equal("1 Total hrs   9", SelectEmployee(lo_Form.tvOrgTimesheet, "mira", lo_Form.udvDay, lo_Form.lblTotal))
         Assert.Equal("OT hrs      1", lo_Form.llOtHrs.Text)
     End Sub
+
+    <Fact>
+    Public Sub OrganizationMarksLeaveDaysCarriedOverFromLastMonthGreen()
+        Start()
+        Dim ll_Emp As Long = AddEmployee("mira", 0)
+        Dim ld_First As Date = New Date(gdt_SQLDate.Year, gdt_SQLDate.Month, 1)
+        clsDataStore.Access.InsertStatement("INSERT INTO RequestLeave (empID, rlFromDate, rlToDate, rlStatus_syscID) VALUES (?, ?, ?, ?)", New Object() {ll_Emp, ld_First.AddDays(-2), ld_First.AddDays(1), 6})
+        Dim lo_Form As frmOrganizationTimesheet = CType(ClickMenu("tsmiOrgTimesheetDetails"), frmOrganizationTimesheet)
+        SelectEmployee(lo_Form.tvOrgTimesheet, "mira", lo_Form.udvDay, lo_Form.lblTotal)
+        Assert.Equal(Drawing.Color.Green, lo_Form.UltraCalendarLook1.GetDayLook(ld_First.AddDays(1), True).Appearance.ForeColor)
+        Assert.Equal("", AllMessages())
+    End Sub
 End Class
