@@ -408,4 +408,19 @@ Public Class ManagerTimesheetTests
         Assert.Equal(Drawing.Color.Green, lo_Form.UltraCalendarLook1.GetDayLook(ld_First.AddDays(1), True).Appearance.ForeColor)
         Assert.Equal("", AllMessages())
     End Sub
+
+    <Fact>
+    Public Sub AdhocGroupMarksSingleDayAndCarriedOverLeaveGreen()
+        Start()
+        Dim ll_Emp As Long = AddEmployee("mira", 0)
+        clsDataStore.Access.InsertStatement("INSERT INTO AdhocEmployee (ateReportingMngr_EmpID, empID) VALUES (?, ?)", New Object() {gl_EmpID, ll_Emp})
+        Dim ld_First As Date = New Date(gdt_SQLDate.Year, gdt_SQLDate.Month, 1)
+        clsDataStore.Access.InsertStatement("INSERT INTO RequestLeave (empID, rlFromDate, rlToDate, rlStatus_syscID) VALUES (?, ?, ?, ?)", New Object() {ll_Emp, ld_First.AddDays(-2), ld_First.AddDays(1), 6})
+        clsDataStore.Access.InsertStatement("INSERT INTO RequestLeave (empID, rlFromDate, rlToDate, rlStatus_syscID) VALUES (?, ?, ?, ?)", New Object() {ll_Emp, ld_First.AddDays(9), ld_First.AddDays(9), 6})
+        Dim lo_Form As frmAdhocTimesheet = CType(ClickMenu("tsmiAGTimesheet"), frmAdhocTimesheet)
+        SelectEmployee(lo_Form.tvAdhocTimesheet, "mira", lo_Form.udvDay, lo_Form.lblTotal)
+        Assert.Equal(Drawing.Color.Green, lo_Form.UltraCalendarLook1.GetDayLook(ld_First.AddDays(1), True).Appearance.ForeColor)
+        Assert.Equal(Drawing.Color.Green, lo_Form.UltraCalendarLook1.GetDayLook(ld_First.AddDays(9), True).Appearance.ForeColor)
+        Assert.Equal("", AllMessages())
+    End Sub
 End Class
