@@ -423,4 +423,17 @@ Public Class ManagerTimesheetTests
         Assert.Equal(Drawing.Color.Green, lo_Form.UltraCalendarLook1.GetDayLook(ld_First.AddDays(9), True).Appearance.ForeColor)
         Assert.Equal("", AllMessages())
     End Sub
+
+    <Fact>
+    Public Sub AdhocGroupHalfDayLeaveCountsHoursAboveHalfTheBaseAsOvertime()
+        Start()
+        Dim ll_Emp As Long = AddEmployee("mira", 0)
+        clsDataStore.Access.InsertStatement("INSERT INTO AdhocEmployee (ateReportingMngr_EmpID, empID) VALUES (?, ?)", New Object() {gl_EmpID, ll_Emp})
+        AddTimesheet(ll_Emp, gdt_SQLDate.Date, 6)
+        clsDataStore.Access.InsertStatement("INSERT INTO Leave (lvName, lvIsActive) VALUES ('Casual', 1)")
+        clsDataStore.Access.UpdateStatement("UPDATE Timesheet SET lvID = (SELECT MAX(lvID) FROM Leave), lvType_syscID = 7 WHERE empID = ?", New Object() {ll_Emp})
+        Dim lo_Form As frmAdhocTimesheet = CType(ClickMenu("tsmiAGTimesheet"), frmAdhocTimesheet)
+        Assert.Equal("1 Total hrs   6", SelectEmployee(lo_Form.tvAdhocTimesheet, "mira", lo_Form.udvDay, lo_Form.lblTotal))
+        Assert.Equal("OT hrs      2", lo_Form.llOtHrs.Text)
+    End Sub
 End Class
