@@ -69,7 +69,7 @@ Partial Public Class frmPMReport
                                             " FROM EmployeeProject LEFT JOIN Project ON Project.PMID = EmployeeProject.PMID" & _
                                             " WHERE Project.empID = " & gl_EmpID & "))" & _
                                 " A " & _
-                                " WHERE MONTH(tmDate) = Month(" & ClsValueParser.GetdbDate & ") " & _
+                                " WHERE MONTH(tmDate) = Month(" & ClsValueParser.GetdbDate & ") AND YEAR(tmDate) = Year(" & ClsValueParser.GetdbDate & ") " & _
                                 " UNION ALL " & _
                                 " SELECT DISTINCT tmDate AS [Date],empName AS [Employee]," & _
                                 ClsFieldParser.FormatTimeField("FT", ClsFieldParser.TimeFormat.hhmm) & " AS [Time In]," & _
@@ -86,10 +86,10 @@ Partial Public Class frmPMReport
                                             " Task.tsIncludeInWrkHrs,Employee.empID,lvID,lvType_syscID,rlID,hllID" & _
                                         " HAVING Task.tsIncludeInWrkHrs = " & ClsValueParser.BooleanValue(True) & "" & _
                                         " AND Employee.empID = " & gl_EmpID & ") A " & _
-                                " WHERE MONTH(tmDate) = Month(" & ClsValueParser.GetdbDate & ") "
+                                " WHERE MONTH(tmDate) = Month(" & ClsValueParser.GetdbDate & ") AND YEAR(tmDate) = Year(" & ClsValueParser.GetdbDate & ") "
 
-                    ' The month filter compares the month number of tmDate with that of the
-                    ' database date. The year is not part of the test.
+                    ' The month filter compares the month and the year of tmDate with those of
+                    ' the database date.
                     clsDataStore.Access.FillStatement(ws_Query, dt)
 
                     For Each r As DataRow In dt.Rows
@@ -199,7 +199,7 @@ Partial Public Class frmPMReport
                                          " AND Timesheet.empID IN (SELECT DISTINCT(EmployeeProject.empID)" & _
                                             " FROM EmployeeProject LEFT JOIN Project ON Project.PMID = EmployeeProject.PMID" & _
                                             " WHERE Project.empID = " & gl_EmpID & "))" & _
-                                " A WHERE MONTH(tmDate) = " & ClsFieldParser.DbDatePart(ClsFieldParser.DateInterval.month, ClsFieldParser.DbDateAdd(ClsFieldParser.DateInterval.month, -1, ClsValueParser.GetdbDate)) & "" & _
+                                " A WHERE MONTH(tmDate) = " & ClsFieldParser.DbDatePart(ClsFieldParser.DateInterval.month, ClsFieldParser.DbDateAdd(ClsFieldParser.DateInterval.month, -1, ClsValueParser.GetdbDate)) & " AND YEAR(tmDate) = Year(" & ClsFieldParser.DbDateAdd(ClsFieldParser.DateInterval.month, -1, ClsValueParser.GetdbDate) & ")" & "" & _
                                 " UNION ALL " & _
                                 "SELECT DISTINCT tmDate AS [Date],empName AS [Employee]," & _
                                 ClsFieldParser.FormatTimeField("FT", ClsFieldParser.TimeFormat.hhmm) & " AS [Time In]," & _
@@ -214,7 +214,7 @@ Partial Public Class frmPMReport
                                         " GROUP BY tmDate,Timesheet.empID,Employee.empName," & _
                                             " Task.tsIncludeInWrkHrs,Employee.empID,lvID,lvType_syscID,rlID,hllID " & _
                                         " HAVING Task.tsIncludeInWrkHrs = " & ClsValueParser.BooleanValue(True) & "" & _
-                                        " AND Employee.empID = " & gl_EmpID & ") A WHERE MONTH(tmDate) = " & ClsFieldParser.DbDatePart(ClsFieldParser.DateInterval.month, ClsFieldParser.DbDateAdd(ClsFieldParser.DateInterval.month, -1, ClsValueParser.GetdbDate))
+                                        " AND Employee.empID = " & gl_EmpID & ") A WHERE MONTH(tmDate) = " & ClsFieldParser.DbDatePart(ClsFieldParser.DateInterval.month, ClsFieldParser.DbDateAdd(ClsFieldParser.DateInterval.month, -1, ClsValueParser.GetdbDate)) & " AND YEAR(tmDate) = Year(" & ClsFieldParser.DbDateAdd(ClsFieldParser.DateInterval.month, -1, ClsValueParser.GetdbDate) & ")"
 
                     clsDataStore.Access.FillStatement(ws_Query, dt)
 
@@ -614,7 +614,7 @@ Partial Public Class frmPMReport
                                    " FROM EmployeeProject LEFT JOIN Project ON Project.PMID = EmployeeProject.PMID" & _
                                    " WHERE Project.empID = " & gl_EmpID & "))" & _
                                " A " & _
-                               " WHERE MONTH(tmDate) = Month(" & ClsValueParser.GetdbDate & ") " & _
+                               " WHERE MONTH(tmDate) = Month(" & ClsValueParser.GetdbDate & ") AND YEAR(tmDate) = Year(" & ClsValueParser.GetdbDate & ") " & _
                                " UNION ALL " & _
                                "SELECT DISTINCT tmDate AS [Date],empName AS [Employee]," & _
                                ClsFieldParser.FormatTimeField("FT", ClsFieldParser.TimeFormat.hhmm) & " AS [Time In]," & _
@@ -634,7 +634,7 @@ Partial Public Class frmPMReport
                                    " lvID,lvType_syscID,rlID,hllID" & _
                                    " HAVING Task.tsIncludeInWrkHrs = " & ClsValueParser.BooleanValue(True) & "" & _
                                    " AND Employee.empID = " & gl_EmpID & ") A " & _
-                               " WHERE MONTH(tmDate) = Month(" & ClsValueParser.GetdbDate & ") "
+                               " WHERE MONTH(tmDate) = Month(" & ClsValueParser.GetdbDate & ") AND YEAR(tmDate) = Year(" & ClsValueParser.GetdbDate & ") "
 
 
                     ' The remarks are filled the same way as in the timesheet reports: a holiday
@@ -722,7 +722,7 @@ Partial Public Class frmPMReport
                                    " AND Timesheet.empID IN (SELECT DISTINCT(EmployeeProject.empID)" & _
                                    " FROM EmployeeProject LEFT JOIN Project ON Project.PMID = EmployeeProject.PMID" & _
                                    " WHERE Project.empID = " & gl_EmpID & "))" & _
-                               " A WHERE MONTH(tmDate) = " & ClsFieldParser.DbDatePart(ClsFieldParser.DateInterval.month, ClsFieldParser.DbDateAdd(ClsFieldParser.DateInterval.month, -1, ClsValueParser.GetdbDate)) & "" & _
+                               " A WHERE MONTH(tmDate) = " & ClsFieldParser.DbDatePart(ClsFieldParser.DateInterval.month, ClsFieldParser.DbDateAdd(ClsFieldParser.DateInterval.month, -1, ClsValueParser.GetdbDate)) & " AND YEAR(tmDate) = Year(" & ClsFieldParser.DbDateAdd(ClsFieldParser.DateInterval.month, -1, ClsValueParser.GetdbDate) & ")" & "" & _
                                " UNION ALL " & _
                                "SELECT DISTINCT tmDate AS [Date],empName AS [Employee]," & _
                                ClsFieldParser.FormatTimeField("FT", ClsFieldParser.TimeFormat.hhmm) & " AS [Time In]," & _
@@ -740,7 +740,7 @@ Partial Public Class frmPMReport
                                    " GROUP BY tmDate,Timesheet.empID,Employee.empName," & _
                                    " Task.tsIncludeInWrkHrs,Employee.empID,tmOtHours,empCostPerHr,empOtCostPerHr,lvID,lvType_syscID,rlID,hllID " & _
                                    " HAVING Task.tsIncludeInWrkHrs = " & ClsValueParser.BooleanValue(True) & "" & _
-                                   " AND Timesheet.empID = " & gl_EmpID & ") A WHERE MONTH(tmDate) = " & ClsFieldParser.DbDatePart(ClsFieldParser.DateInterval.month, ClsFieldParser.DbDateAdd(ClsFieldParser.DateInterval.month, -1, ClsValueParser.GetdbDate))
+                                   " AND Timesheet.empID = " & gl_EmpID & ") A WHERE MONTH(tmDate) = " & ClsFieldParser.DbDatePart(ClsFieldParser.DateInterval.month, ClsFieldParser.DbDateAdd(ClsFieldParser.DateInterval.month, -1, ClsValueParser.GetdbDate)) & " AND YEAR(tmDate) = Year(" & ClsFieldParser.DbDateAdd(ClsFieldParser.DateInterval.month, -1, ClsValueParser.GetdbDate) & ")"
 
 
                     clsDataStore.Access.FillStatement(ws_Query, dt)
