@@ -176,6 +176,7 @@ Public Class frmOrganizationMIS
                 fMIS.DataTable = odt_Table
                 fMIS.Tags = wNodeTag
                 fMIS.ShowDialog()
+                fMIS.Dispose()
             End If
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")

@@ -519,6 +519,7 @@ Public Class frmRMMIS
                 ofrmMISEnlarge.DataTable = odt_Table
                 ofrmMISEnlarge.Tags = ws_Tag
                 ofrmMISEnlarge.ShowDialog()
+                ofrmMISEnlarge.Dispose()
             End If
 
         Catch ex As Exception
