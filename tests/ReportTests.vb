@@ -148,6 +148,22 @@ Public Class ReportTests
     End Sub
 
     <Fact>
+    Public Sub MonthReportsLeaveOutTheSameMonthOfEarlierYears()
+        Seed()
+        Timesheet(1, ToDay.AddYears(-1), {1, 1, 9, 8})
+        Timesheet(2, ToDay.AddYears(-1), {1, 2, 9, 8})
+        Timesheet(2, ToDay.AddMonths(-13), {1, 2, 9, 8})
+        Dim lo_My As frmMyReport = CType(ClickMenu("tsmiMyReport"), frmMyReport)
+        Pick(lo_My.tvMyReports, 1003)
+        Assert.Equal("Second|2" & vbLf & "Test project|3", Shown(lo_My.grdReports))
+        Dim lo_RM As frmRMReport = CType(ClickMenu("tsmiRMReport"), frmRMReport)
+        Pick(lo_RM.tvRMReports, 1)
+        Assert.Equal(D(ToDay) & "|Bob|09:00|14:00|5|", Shown(lo_RM.grdReports))
+        Pick(lo_RM.tvRMReports, 2)
+        Assert.Equal(0, lo_RM.grdReports.Rows.Count)
+    End Sub
+
+    <Fact>
     Public Sub LeaveReportsCountHalfDaysAsHalfAgainstTheAllowance()
         Seed()
         Dim lo_Form As frmRMReport = CType(ClickMenu("tsmiRMReport"), frmRMReport)
