@@ -212,6 +212,17 @@ Public Class ReportTests
     End Sub
 
     <Fact>
+    Public Sub AManagerOnHisOwnProjectIsListedOnceInTheCombos()
+        Seed()
+        clsDataStore.Access.InsertStatement("INSERT INTO EmployeeProject (empId, pmId) VALUES (?, ?)", {1, 1})
+        Dim lo_My As frmMyMIS = CType(ClickMenu("tsmiMyMIS"), frmMyMIS)
+        Pick(lo_My.tvMyMIS, 1)
+        Assert.Equal(1, lo_My.cboProject.Items.Cast(Of DataRowView).Count(Function(r) CStr(r("PMName")) = "Test project"))
+        Dim lo_PM As frmPMMIS = CType(ClickMenu("tsmiPMMIS"), frmPMMIS)
+        Assert.Equal(1, lo_PM.cboEmployee.Items.Cast(Of DataRowView).Count(Function(r) CStr(r("empName")) = "Admin"))
+    End Sub
+
+    <Fact>
     Public Sub EnlargeOpensTheChartOfTheLastRun()
         Seed()
         Dim lo_Form As frmMyMIS = CType(ClickMenu("tsmiMyMIS"), frmMyMIS)
