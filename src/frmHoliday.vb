@@ -149,6 +149,7 @@ Public Class frmHoliday
     Public Sub wp_Fill() Implements IMaster.wp_Fill
         Try
             grdHoliday.DataSource = clsDataStore.Access.FillStatement("SELECT hlID, hlName, hlDescription, hlIsActive FROM Holiday ORDER BY hlName")
+            wp_AddTableStyles()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
         End Try

@@ -90,6 +90,7 @@ Public Class frmLeave
     Public Sub wp_Fill() Implements IMaster.wp_Fill
         Try
             grdLeave.DataSource = clsDataStore.Access.FillStatement("SELECT lvID, lvName, lvNoOfDays, lvNeedsApproval, lvIncludeHoliday, lvIsActive FROM Leave ORDER BY lvName")
+            wp_AddTableStyles()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
         End Try

@@ -233,6 +233,7 @@ Public Class frmParameter
             ls_Fill = "SELECT usrChild.usrcID, usrParent.usrpName, usrChild.usrcName FROM usrChild INNER JOIN usrParent ON usrChild.usrpID = usrParent.usrpID " & _
                       "ORDER BY usrpName"
             grdParameter.DataSource = clsDataStore.Access.FillStatement(ls_Fill)
+            wp_AddTableStyles()
 
             ls_Fill = "SELECT usrpID,usrpName FROM usrParent ORDER BY usrpName"
             cboType.DataSource = clsDataStore.Access.FillStatement(ls_Fill)
@@ -422,6 +423,7 @@ Public Class frmParameter
             ldt_Search = clsDataStore.Access.FillStatement(ls_SQL)
 
             grdParameter.DataSource = ldt_Search
+            wp_AddTableStyles()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
         End Try
@@ -497,6 +499,7 @@ Public Class frmParameter
             ls_Fill = "SELECT usrChild.usrcID, usrParent.usrpName, usrChild.usrcName FROM usrChild INNER JOIN usrParent ON usrChild.usrpID = usrParent.usrpID " & _
                      "ORDER BY usrpName"
             grdParameter.DataSource = clsDataStore.Access.FillStatement(ls_Fill)
+            wp_AddTableStyles()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
         End Try

@@ -181,6 +181,7 @@ Public Class frmProject
             Else
                 grdProject.DataSource = clsDataStore.Access.FillStatement(ls_SQL & "ORDER BY Project.PMName")
             End If
+            wp_AddTableStyles()
 
             If wl_ModID = eModules.ProjectManager_Master_Project Then
                 cboProjectManager.DataSource = clsDataStore.Access.FillStatement("SELECT empID, empName FROM Employee WHERE empID = ?", Nothing, New Object() {gl_EmpID})

@@ -215,6 +215,7 @@ Public Class frmSubTask
         Try
             ls_SQL = "SELECT SubTask.stsID, SubTask.stsName, Task.tsName, SubTask.stsDescription FROM SubTask LEFT JOIN Task ON SubTask.tsID = Task.tsID ORDER BY SubTask.stsID "
             grdSubTask.DataSource = clsDataStore.Access.FillStatement(ls_SQL)
+            wp_AddTableStyles()
 
 
             ls_SQL = "SELECT tsID, tsName FROM Task  WHERE " & _
@@ -499,6 +500,7 @@ Public Class frmSubTask
         Try
             ldt_Table = clsDataStore.Access.FillStatement(ls_SQL)
             grdSubTask.DataSource = ldt_Table
+            wp_AddTableStyles()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
         End Try
@@ -580,6 +582,7 @@ Public Class frmSubTask
 
             ls_SQL = "SELECT SubTask.stsID, SubTask.stsName, Task.tsName, SubTask.stsDescription FROM SubTask LEFT JOIN Task ON SubTask.tsID = Task.tsID ORDER BY SubTask.stsID "
             grdSubTask.DataSource = clsDataStore.Access.FillStatement(ls_SQL)
+            wp_AddTableStyles()
 
 
         Catch ex As Exception

@@ -130,6 +130,7 @@ Public Class frmTask
     Public Sub wp_Fill() Implements IMaster.wp_Fill
         Try
             grdTask.DataSource = clsDataStore.Access.FillStatement("SELECT tsID, tsName, tsDescription, tsIncludeInWrkHrs, tsISActive FROM Task ORDER BY tsName")
+            wp_AddTableStyles()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
         End Try

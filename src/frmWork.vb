@@ -143,6 +143,7 @@ Public Class frmWork
                 grdWork.DataSource = clsDataStore.Access.FillStatement(ls_SQL & "ORDER BY [Work].WMName")
                 cboProject.DataSource = clsDataStore.Access.FillStatement("SELECT PMID, PMName FROM Project WHERE PMIsActive = ? ORDER BY PMName", Nothing, New Object() {True})
             End If
+            wp_AddTableStyles()
             cboProject.DisplayMember = "PMName"
             cboProject.ValueMember = "PMID"
             If cboProject.Items.Count > 0 Then cboProject.SelectedIndex = -1
