@@ -62,7 +62,8 @@ Public Class frmHoliday
             MsgBox("Record Saved!", MsgBoxStyle.Information, "TimeTracker")
         Catch ex As Exception
             lo_Tran.RollbackTransaction()
-            MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
+            wl_HolidayID = 0
+            Throw
         End Try
     End Sub
 
@@ -77,7 +78,7 @@ Public Class frmHoliday
             MsgBox("Record Saved!", MsgBoxStyle.Information, "TimeTracker")
         Catch ex As Exception
             lo_Tran.RollbackTransaction()
-            MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
+            Throw
         End Try
     End Sub
 

@@ -45,7 +45,7 @@ Public Class frmLeave
                                                 New Object() {Trim(txtLeaveName.Text), chkNeedsApproval.Checked, Trim(txtNotes.Text), CLng(nudNoOfDays.Value), chkIncludeHoliday.Checked, chkIsActive.Checked})
             MsgBox("Record Saved!", MsgBoxStyle.Information, "TimeTracker")
         Catch ex As Exception
-            MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
+            Throw
         End Try
     End Sub
 
@@ -55,7 +55,7 @@ Public Class frmLeave
                                                 New Object() {Trim(txtLeaveName.Text), chkNeedsApproval.Checked, Trim(txtNotes.Text), CLng(nudNoOfDays.Value), chkIncludeHoliday.Checked, chkIsActive.Checked, wl_LeaveID})
             MsgBox("Record Saved!", MsgBoxStyle.Information, "TimeTracker")
         Catch ex As Exception
-            MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
+            Throw
         End Try
     End Sub
 

@@ -96,7 +96,8 @@ Public Class frmProject
             MsgBox("Record Saved!", MsgBoxStyle.Information, "TimeTracker")
         Catch ex As Exception
             lo_Tran.RollbackTransaction()
-            MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
+            wl_ProjectID = 0
+            Throw
         End Try
     End Sub
 
@@ -113,7 +114,7 @@ Public Class frmProject
             MsgBox("Record Saved!", MsgBoxStyle.Information, "TimeTracker")
         Catch ex As Exception
             lo_Tran.RollbackTransaction()
-            MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
+            Throw
         End Try
     End Sub
 
