@@ -114,6 +114,7 @@ Partial Public Class frmEmployee
             o_EmpLeave.StaticID = 0L
             o_EmpLeave.Leaves = odt_EmpLeave
             o_EmpLeave.ShowDialog()
+            o_EmpLeave.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "TimeTracker")
         End Try
@@ -129,6 +130,7 @@ Partial Public Class frmEmployee
                 l_EmpLeave.StaticID = CLng(Me.grdLeave.CurrentRow.Cells("EmpLvStaticID").Value)
                 l_EmpLeave.Leaves = odt_EmpLeave
                 l_EmpLeave.ShowDialog()
+                l_EmpLeave.Dispose()
             Else
                 MsgBox(" Please select a record to edit.", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "TimeTracker")
             End If

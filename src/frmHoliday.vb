@@ -270,6 +270,7 @@ Public Class frmHoliday
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
         Finally
+            lfrm_Date.Dispose()
             lfrm_Date = Nothing
         End Try
     End Sub
@@ -288,6 +289,7 @@ Public Class frmHoliday
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
         Finally
+            lfrm_Date.Dispose()
             lfrm_Date = Nothing
         End Try
     End Sub
@@ -316,6 +318,7 @@ Public Class frmHoliday
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
         Finally
+            lfrm_WeeklyOff.Dispose()
             lfrm_WeeklyOff = Nothing
         End Try
     End Sub
@@ -329,6 +332,7 @@ Public Class frmHoliday
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
         Finally
+            lfrm_Employee.Dispose()
             lfrm_Employee = Nothing
         End Try
     End Sub

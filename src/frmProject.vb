@@ -328,6 +328,7 @@ Public Class frmProject
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
         Finally
+            lfrm_Member.Dispose()
             lfrm_Member = Nothing
         End Try
     End Sub

@@ -226,6 +226,7 @@ Public Class frmTask
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
         Finally
+            lfrm_Member.Dispose()
             lfrm_Member = Nothing
         End Try
     End Sub
