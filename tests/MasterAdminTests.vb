@@ -364,6 +364,14 @@ Public Class MasterAdminTests
     End Sub
 
     <Fact>
+    Public Sub MyProfileShowsMyDetailsWithoutAReportingManager()
+        OpenMain()
+        clsDataStore.Access.UpdateStatement("UPDATE Employee SET empLOB = ?, empLOC = ?, empCC = ? WHERE empID = ?", New Object() {"Sales", "Pune", "C12", gl_EmpID})
+        Dim lo_Form As frmMyProfile = CType(ClickMenu("tsmiMyProfile"), frmMyProfile)
+        Assert.Equal({"", "Sales", "Pune", "C12"}, {lo_Form.lblRM.Text, lo_Form.lblLB.Text, lo_Form.lblLC.Text, lo_Form.lblC.Text})
+    End Sub
+
+    <Fact>
     Public Sub ProfileRightsChangeWhatTheMenusAndScreensAllow()
         OpenMain()
         Dim lo_Form As frmProfileRights = CType(ClickMenu("tsmiProfileRights"), frmProfileRights)
