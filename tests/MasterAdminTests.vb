@@ -306,6 +306,38 @@ Public Class MasterAdminTests
     End Sub
 
     <Fact>
+    Public Sub HolidayDateEditedOntoAnotherListedDateIsRefused()
+        OpenMain()
+        Dim lo_Form As frmHoliday = CType(ClickMenu("tsmiMHoliday"), frmHoliday)
+        Dim ls_Error As String = Nothing
+        For Each ld_Date As Date In {#1/26/2026#, #8/15/2026#}
+            OnForm = Sub(f)
+                         CType(f, frmHolidayList).dtpHolidayDate.Value = ld_Date
+                         CType(f, frmHolidayList).txtHLName.Text = "Holiday"
+                         SaveDialog(f)
+                     End Sub
+            lo_Form.btnAddDate.PerformClick()
+        Next
+        For Each ld_Date As Date In {#1/26/2026#, #8/15/2026#}
+            lo_Form.grdHolidayList.CurrentCell = lo_Form.grdHolidayList.Rows(1).Cells("hllName")
+            OnForm = Sub(f)
+                         Dim lo_Date As frmHolidayList = CType(f, frmHolidayList)
+                         lo_Date.dtpHolidayDate.Value = ld_Date
+                         lo_Date.txtHLName.Text = "Independence Day"
+                         wo_Dialogs.Add(f)
+                         f.BeginInvoke(New Action(Sub()
+                                                      lo_Date.btnSave.PerformClick()
+                                                      ls_Error = lo_Date.epHolidayList.GetError(lo_Date.dtpHolidayDate)
+                                                      f.Close()
+                                                  End Sub))
+                     End Sub
+            lo_Form.btnEditDate.PerformClick()
+            Assert.Equal(If(ld_Date = #1/26/2026#, "Holiday already added of this date", ""), ls_Error)
+        Next
+        Assert.Equal(#8/15/2026#, CDate(lo_Form.grdHolidayList.Rows(1).Cells("hllDate").Value))
+    End Sub
+
+    <Fact>
     Public Sub TaskTeamMembersAreSaved()
         OpenMain()
         Dim lo_Form As frmTask = CType(ClickMenu("tsmiTask"), frmTask)
