@@ -153,6 +153,18 @@ Public Class MasterAdminTests
         Assert.Equal(0, Count("SELECT COUNT(1) FROM usrChild WHERE usrcID = ?", ll_ID))
     End Sub
 
+    <Fact>
+    Public Sub ParameterListKeepsItsColumnsAfterSaveAndSearch()
+        OpenMain()
+        Dim lo_Form As frmParameter = CType(ClickMenu("tsmiMParameter"), frmParameter)
+        lo_Form.cboType.SelectedIndex = 0
+        lo_Form.txtParaName.Text = "Analyst"
+        lo_Form.btnSave.PerformClick()
+        Assert.Equal({False, True}, {lo_Form.grdParameter.Columns(0).Visible, lo_Form.grdParameter.Columns(2).HeaderText = "Parameter Name"})
+        lo_Form.btnSearch.PerformClick()
+        Assert.Equal({False, True}, {lo_Form.grdParameter.Columns(0).Visible, lo_Form.grdParameter.Columns(2).HeaderText = "Parameter Name"})
+    End Sub
+
     ''' <summary>Presses the Save button of a dialog's tool strip, queued so the message box it opens is closed by the catcher's next tick.</summary>
     Private Shared Sub SaveDialog(ByVal dialog As Form, Optional ByVal close As Boolean = False)
         wo_Dialogs.Add(dialog)
