@@ -60,6 +60,7 @@ Public Class frmHolidayEmployee
                 wf_Isvalid = False
             End If
         Catch ex As Exception
+            wf_Isvalid = False
             MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
         End Try
     End Function

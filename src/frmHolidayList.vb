@@ -67,6 +67,7 @@ Public Class frmHolidayList
                 wf_Isvalid = False
             End If
         Catch ex As Exception
+            wf_Isvalid = False
             MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
         End Try
     End Function

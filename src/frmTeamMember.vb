@@ -83,6 +83,7 @@ Public Class frmTeamMember
             End If
 
         Catch ex As Exception
+            lb_Bool = False
             MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
         End Try
         Return lb_Bool
