@@ -507,13 +507,13 @@ Partial Public Class frmMainEnterprise
         Try
             ' The folder is deleted with everything inside it, and the Exists check stops a
             ' missing folder from raising an error. If the delete throws, for instance because
-            ' a file in the folder is still open, Application.Exit below is never reached and
-            ' the program stays open after the message.
+            ' a file in the folder is still open, the message shows and Application.Exit below
+            ' still runs.
             If Directory.Exists(gs_TempDMSFolder) Then Directory.Delete(gs_TempDMSFolder, True)
-            Application.Exit()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
         End Try
+        Application.Exit()
     End Sub
     ''' <summary>
     ''' Starts ProcessName through the Windows shell. Any failure is shown in a message box
