@@ -559,7 +559,7 @@ Public Class frmLogin
             lo_StartInfo.UseShellExecute = True
             lo_StartInfo.WindowStyle = ProcessWindowStyle.Maximized
             lo_Process.StartInfo = lo_StartInfo
-            Process.Start(lo_StartInfo)
+            lo_Process.Start()
             lo_Process.Dispose()
             lo_StartInfo = Nothing
         Catch ex As Exception

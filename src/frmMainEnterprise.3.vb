@@ -533,7 +533,7 @@ Partial Public Class frmMainEnterprise
             wp_Process.StartInfo = wp_ProcessStartInfo
             ' A name the shell cannot resolve raises an exception here, which the Catch below
             ' reports.
-            Process.Start(wp_ProcessStartInfo)
+            wp_Process.Start()
             wp_Process.Dispose()
             wp_ProcessStartInfo = Nothing
         Catch ex As Exception

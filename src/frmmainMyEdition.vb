@@ -324,7 +324,7 @@ Public Class frmmainMyEdition
             info.UseShellExecute = True
             info.WindowStyle = ProcessWindowStyle.Maximized
             Process.StartInfo = info
-            Process.Start(info)
+            Process.Start()
             Process.Dispose()
             info = Nothing
         Catch ex As Exception
