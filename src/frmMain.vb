@@ -505,12 +505,13 @@ Public Class frmMain
 
 
     Private Function wp_ShowBackupDialog() As String
-        Dim folderDlg As New FolderBrowserDialog
-        ' The dialog result is ignored. Callers tell a cancel apart from a choice only by an empty
-        ' SelectedPath.
-        folderDlg.ShowDialog()
+        Using folderDlg As New FolderBrowserDialog
+            ' The dialog result is ignored. Callers tell a cancel apart from a choice only by an empty
+            ' SelectedPath.
+            folderDlg.ShowDialog()
 
-        Return folderDlg.SelectedPath
+            Return folderDlg.SelectedPath
+        End Using
     End Function
 
     ''' <summary>

@@ -300,11 +300,12 @@ Partial Public Class frmMainEnterprise
     ''' </summary>
     ''' <returns>path selected from the dialog</returns>
     Private Function wp_ShowBackupDialog() As String
-        Dim dlgFolderBrowse As New System.Windows.Forms.FolderBrowserDialog
-        dlgFolderBrowse.ShowDialog()
-        ' The dialog is new on each call, so cancelling returns an empty string, which callers
-        ' treat as no selection.
-        Return dlgFolderBrowse.SelectedPath
+        Using dlgFolderBrowse As New System.Windows.Forms.FolderBrowserDialog
+            dlgFolderBrowse.ShowDialog()
+            ' The dialog is new on each call, so cancelling returns an empty string, which callers
+            ' treat as no selection.
+            Return dlgFolderBrowse.SelectedPath
+        End Using
     End Function
 
     ''' <summary>
