@@ -66,6 +66,7 @@ Public Class frmBackupControlPanel
             ObjectForm.gs_Dialog = "Backup"
 
         Catch ex As Exception
+            btnSave.Enabled = False
             MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
         End Try
     End Sub
