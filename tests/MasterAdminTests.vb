@@ -538,6 +538,11 @@ Public Class MasterAdminTests
         Assert.Contains("File restoration successful.", AllMessages())
         Assert.Equal("first", IO.File.ReadAllText(IO.Path.Combine(ls_Folder, "a.txt")))
         Assert.False(IO.File.Exists(IO.Path.Combine(ls_Folder, "b.txt")))
+
+        IO.Directory.Delete(IO.Path.Combine(DMSPath, "TimeTracker_DMS"), True)
+        ClickMenu("tsmiAttRestore")
+        Assert.EndsWith("File restoration successful. ", AllMessages())
+        Assert.Equal("first", IO.File.ReadAllText(IO.Path.Combine(ls_Folder, "a.txt")))
     End Sub
 
     <Fact>
