@@ -482,6 +482,17 @@ Public Class MasterAdminTests
         Assert.Equal({ls_Path, "ftp://127.0.0.1", "tt", "pw"}, lo_Shown.ToArray())
     End Sub
 
+    <Fact>
+    Public Sub ControlPanelDisablesAnEnabledFtpSwitch()
+        OpenMain()
+        clsDataStore.Access.UpdateStatement("UPDATE SystemSettingsChild SET sscYesNo1 = 1 WHERE sspID = ?", New Object() {CLng(eSystemSettingsParent.AttachmentS)})
+        FTPEnable = True
+        Dim lo_Form As frmControlPanel = CType(ClickMenu("tsmiControlPanel"), frmControlPanel)
+        lo_Form.tsmiEnable.PerformClick()
+        Assert.False(FTPEnable)
+        Assert.Equal(1, Count("SELECT COUNT(1) FROM SystemSettingsChild WHERE sspID = ? AND sscYesNo1 = 0", CLng(eSystemSettingsParent.AttachmentS)))
+    End Sub
+
     ''' <summary>Types a file name into the open-file dialog that is showing and presses Open.</summary>
     Private Shared Sub OpenFile(ByVal dialog As Form, ByVal file As String)
         Dim lo_All As New List(Of Control)
