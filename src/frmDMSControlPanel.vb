@@ -125,7 +125,7 @@ Public Class frmDMSControlPanel
                 sr.Close()
             End If
         Catch ex As Exception
-            MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
+            Throw
         End Try
     End Sub
 
@@ -162,8 +162,8 @@ Public Class frmDMSControlPanel
 
             'DMS Path - Verifying if Exists
             If IO.Directory.Exists(objCB.DMS_Path & "\TimeTracker_DMS") Then
-                ' wp_RightsVerify reports its own failures, so "OK" below only means the folder
-                ' exists.
+                ' wp_RightsVerify rethrows a failure to write the test file, so "OK" below means
+                ' the folder exists and the test file could be written.
                 wp_RightsVerify()
                 bFlag = True
                 ls_ErrorDescription = ls_ErrorDescription & " DMS Path ...  OK " & vbCrLf
@@ -186,8 +186,8 @@ Public Class frmDMSControlPanel
 
 
     ''' <summary>
-    ''' The file must be deleted before its directory. Each step catches its own errors, so one
-    ''' failure does not stop the later steps.
+    ''' The file must be deleted before its directory. A failure to write the test file removes the
+    ''' test folder and goes to the caller; the other steps catch their own errors.
     ''' </summary>
     Private Sub wp_RightsVerify()
         Try
@@ -199,7 +199,8 @@ Public Class frmDMSControlPanel
             wp_DeleteDirectory(objCB.DMS_Path)
 
         Catch ex As Exception
-            MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
+            wp_DeleteDirectory(objCB.DMS_Path)
+            Throw
         End Try
     End Sub
 
