@@ -68,6 +68,7 @@ Public Class frmFTPControlPanel
             pgFTPSettings.SelectedObject = objCB
             ObjectForm.gs_Dialog = "FTP"
         Catch ex As Exception
+            btnSave.Enabled = False
             MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
         End Try
     End Sub
