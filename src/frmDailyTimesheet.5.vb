@@ -283,12 +283,12 @@ Partial Public Class frmDailyTimesheet
         Dim wstr_LvFrmDate As Date
         Try
             ' The day difference excludes the start day, so 1 is added below. For example, a leave
-            ' from 1 May to 3 May gives 2, becomes 3, and days 1, 2 and 3 May are marked. A
-            ' difference of 0 exits before any day is coloured, so a leave whose from and to dates
-            ' are the same is not marked here.
+            ' from 1 May to 3 May gives 2, becomes 3, and days 1, 2 and 3 May are marked. A leave
+            ' whose from and to dates are the same gives 0 and marks that one day. With no request
+            ' (wl_ReqLeave 0) it exits before any day is coloured.
             wstr_Sql = "SELECT " & ClsFieldParser.datediffformat(ClsFieldParser.DateInterval.day, "rlFromDate", "rlToDate") & "  FROM RequestLeave WHERE rlID = " & wl_ReqLeave
             wl_NoOfDays = clsDataStore.Access.GetSingleValue(wstr_Sql)
-            If wl_NoOfDays = 0 Then
+            If wl_ReqLeave = 0 Then
                 Exit Sub
             Else
                 wl_NoOfDays += 1
