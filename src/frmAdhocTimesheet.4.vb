@@ -322,8 +322,7 @@ Partial Public Class frmAdhocTimesheet
             ls_Sql = lo_ConditionBuilder.GetQuery
             ' IIf evaluates both arguments, so the query runs twice. A DBNull result becomes 0.
             wl_StatusID = IIf(IsDBNull(clsDataStore.Access.GetSingleValue(ls_Sql)), 0, clsDataStore.Access.GetSingleValue(ls_Sql))
-            ' Nothing for a Long is 0, so this skips the label block when no status was found. The
-            ' labels then keep their previous state instead of being hidden.
+            ' Nothing for a Long is 0, so when no status was found the labels are hidden.
             If Not wl_StatusID = Nothing Then
                 If wl_StatusID = eSysChild.WaitForApprove Then
                     lblStatus.Visible = True
@@ -342,6 +341,10 @@ Partial Public Class frmAdhocTimesheet
                     lblStatusApproved.Visible = False
                     lblStatusRejected.Visible = False
                 End If
+            Else
+                lblStatus.Visible = False
+                lblStatusApproved.Visible = False
+                lblStatusRejected.Visible = False
             End If
             lo_ConditionBuilder = New ClsConditionBuilder
             ls_Sql = "SELECT stmID FROM Timesheet"
