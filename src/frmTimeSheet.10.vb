@@ -860,13 +860,12 @@ Partial Public Class frmTimeSheet
         End Try
     End Sub
 
-    ''' <summary>The table a detail dialog adds its row to; the dialogs double quotes for SQL text, which parameters don't need, so they are undone.</summary>
+    ''' <summary>The table a detail dialog adds its row to; the dialogs keep the text as typed.</summary>
     Private Function wf_DetailTable(ByVal ParamArray Columns() As String) As DataTable
         Dim lo_Table As New DataTable
         For Each ls_Column As String In Columns
             lo_Table.Columns.Add(ls_Column)
         Next
-        AddHandler lo_Table.RowChanged, Sub(s, a) If a.Action = DataRowAction.Add Then a.Row.ItemArray = Array.ConvertAll(a.Row.ItemArray, Function(o) CObj(CStr(o).Replace("''", "'")))
         Return lo_Table
     End Function
 
