@@ -125,16 +125,16 @@ Partial Public Class frmTimeDetails
         Dim ls_SQLPro As String
 
         Try
-            ' UNION ALL merges the projects assigned to wl_EmpID through EmployeeProject with the
-            ' projects whose own empID is gl_EmpID. Duplicates are kept, so a project found by
-            ' both parts is listed twice. The final ORDER BY sorts the whole combined result.
+            ' UNION merges the projects assigned to wl_EmpID through EmployeeProject with the
+            ' projects whose own empID is gl_EmpID. A project found by both parts is listed once.
+            ' The final ORDER BY sorts the whole combined result.
             ls_SQLPro = "SELECT Project.PMID, Project.PMName" & _
                       " FROM EmployeeProject" & _
                        " LEFT JOIN Project" & _
                        " ON EmployeeProject.pmId = Project.PMID " & _
                        " WHERE EmployeeProject.EmpID = " & wl_EmpID & "" & _
                        " AND PMIsActive = " & ClsValueParser.BooleanValue(True) & "" & _
-                       " UNION ALL " & _
+                       " UNION " & _
                         " SELECT PMID,PMName" & _
                         " FROM Project" & _
                         " WHERE empID = " & gl_EmpID & "" & _
