@@ -58,8 +58,8 @@ Public Class frmFTPExpense
             ' FileInfo.Length throws, no row is added and the dialog stays open.
             wf_GetFileSize(txtFileName.Text)
             lrow("fexFilePath") = Trim(txtFileName.Text)
-            lrow("fexFileName") = ls_FileName.Replace("'", "''")
-            lrow("fexNotes") = Trim(txtNotes.Text.Replace("'", "''"))
+            lrow("fexFileName") = ls_FileName
+            lrow("fexNotes") = Trim(txtNotes.Text)
             lrow("fexFilesize") = wd_Size
             odt_ExpFTP.Rows.Add(lrow)
             ' Closes only after the row is in the caller's table.
