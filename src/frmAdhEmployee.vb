@@ -75,6 +75,7 @@ Public Class frmAdhEmployee
                 Return True
             End If
         Catch ex As Exception
+            lb_Valid = False
             MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
         End Try
         Return lb_Valid

@@ -90,6 +90,7 @@ Public Class frmAdhProject
             wf_Isvalid = True
             Exit Function
         Catch ex As Exception
+            wf_Isvalid = False
             MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
             Exit Function
         End Try

@@ -25,7 +25,7 @@ Public Class frmEmpLeaves
     End Property
 
     ''' <summary>
-    ''' Only the count of ticked items decides the result.
+    ''' Only the count of ticked items decides the result; an error makes it False.
     ''' </summary>
     Private Function wf_Isvalid() As Boolean Implements IMaster.wf_Isvalid
         Dim lob_Valid As Boolean
@@ -59,6 +59,7 @@ Public Class frmEmpLeaves
                 lob_Valid = False
             End If
         Catch ex As Exception
+            lob_Valid = False
             MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
         Finally
         End Try

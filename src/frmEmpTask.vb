@@ -72,6 +72,7 @@ Public Class frmEmpTask
                 Return True
             End If
         Catch ex As Exception
+            lbl_Return = False
             MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
         End Try
         Return lbl_Return
