@@ -613,4 +613,18 @@ Public Class ExpenseLeaveTests
         Assert.Equal(4L, CLng(Value("SELECT expStatus_syscID FROM Expense")))
     End Sub
 
+    <Fact>
+    Public Sub AnExpenseWithCentsIsSavedWhereTheDecimalMarkIsAComma()
+        Start()
+        Dim lo_Culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+        Try
+            SaveExpense("12,5")
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = lo_Culture
+        End Try
+        Assert.True(AllMessages().EndsWith("Record Saved!"), AllMessages())
+        Assert.Equal(12.5, CDbl(Value("SELECT expTotalAmount FROM Expense")))
+    End Sub
+
 End Class
