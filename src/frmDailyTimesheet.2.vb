@@ -150,7 +150,8 @@ Partial Public Class frmDailyTimesheet
                 End If
             End If
             For Each odr_Row In odt_DayTable.Rows
-                Dim oap_App As New Appointment(odr_Row("FromTime"), odr_Row("ToTime"))
+                Dim oap_App As New Appointment(umvmMonth.CalendarInfo.ActiveDay.Date.Add(CDate(odr_Row("FromTime")).TimeOfDay), _
+                                               umvmMonth.CalendarInfo.ActiveDay.Date.Add(CDate(odr_Row("ToTime")).TimeOfDay))
                 ' Project is optional. Without it the LEFT JOIN gives a null ProjectName, and the
                 ' subject leaves out the bracketed project.
                 If IsDBNull(odr_Row("ProjectName")) Then
