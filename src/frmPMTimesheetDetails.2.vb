@@ -132,8 +132,8 @@ Partial Public Class frmPMTimesheetDetails
             ' Each detail row becomes one appointment spanning FromTime to ToTime. Locked keeps it
             ' from being dragged or resized in the day view.
             For Each lo_Row In odt_DayTable.Rows
-                Dim lo_NewAppionmtnent As New Appointment(lo_Row.Item("FromTime"), _
-                                                          lo_Row.Item("ToTime"))
+                Dim lo_NewAppionmtnent As New Appointment(umvmMonth.CalendarInfo.ActiveDay.Date.Add(CDate(lo_Row.Item("FromTime")).TimeOfDay), _
+                                                          umvmMonth.CalendarInfo.ActiveDay.Date.Add(CDate(lo_Row.Item("ToTime")).TimeOfDay))
                 ' ProjectName is null when the detail has no project through the LEFT JOIN, so the
                 ' bracketed project part is left out.
                 If IsDBNull(lo_Row.Item("ProjectName")) Then
