@@ -311,6 +311,7 @@ Partial Public Class frmExpense
     Private Sub wp_ViewAttFile()
         Dim ls_filepath As String = ""
         Dim ls_IsFileExists As String
+        Dim ls_TempFolder As String = gs_TempDMSFolder & "\" & wl_ExpID
         Try
             If grdExpAttchment.RowCount = 0 Then
                 MsgBox("Please select file to view", MsgBoxStyle.Exclamation, "TimeTracker")
@@ -339,19 +340,19 @@ Partial Public Class frmExpense
                         ' store. For example, expense 42 with file "r.pdf" maps to DMSPath &
                         ' "\TimeTracker_DMS\Expense\42\r.pdf".
                         ls_IsFileExists = DMSPath & "\TimeTracker_DMS\Expense\" & wl_ExpID & "\" & grdExpAttchment.CurrentRow.Cells("aexFileName").Value
-                        If Not Directory.Exists(gs_TempDMSFolder) Then
-                            Directory.CreateDirectory(gs_TempDMSFolder)
+                        If Not Directory.Exists(ls_TempFolder) Then
+                            Directory.CreateDirectory(ls_TempFolder)
                         End If
                         ' An existing temp copy with the same name is opened as is and not copied
                         ' again, because File.Copy without the overwrite flag throws when the
                         ' target exists.
-                        If System.IO.File.Exists(gs_TempDMSFolder & "\" & grdExpAttchment.CurrentRow.Cells("aexFileName").Value) Then
-                            Process.Start(gs_TempDMSFolder & "\" & grdExpAttchment.CurrentRow.Cells("aexFileName").Value)
+                        If System.IO.File.Exists(ls_TempFolder & "\" & grdExpAttchment.CurrentRow.Cells("aexFileName").Value) Then
+                            Process.Start(ls_TempFolder & "\" & grdExpAttchment.CurrentRow.Cells("aexFileName").Value)
                         Else
                             ' The store's file is copied into the local temp folder and the copy
                             ' is opened, so the user works on the copy.
-                            System.IO.File.Copy(ls_IsFileExists, gs_TempDMSFolder & "\" & grdExpAttchment.CurrentRow.Cells("aexFileName").Value)
-                            Process.Start(gs_TempDMSFolder & "\" & grdExpAttchment.CurrentRow.Cells("aexFileName").Value)
+                            System.IO.File.Copy(ls_IsFileExists, ls_TempFolder & "\" & grdExpAttchment.CurrentRow.Cells("aexFileName").Value)
+                            Process.Start(ls_TempFolder & "\" & grdExpAttchment.CurrentRow.Cells("aexFileName").Value)
                         End If
                     End If
                 End If
