@@ -183,7 +183,7 @@ Partial Public Class frmTimeSheet
                 If System.IO.Directory.Exists(gs_TempDMSFolder) = False Then
                     System.IO.Directory.CreateDirectory(gs_TempDMSFolder)
                 End If
-                Dim ls_LocalFile As String = wf_LocalDmsPath(ls_ViewFileName)
+                Dim ls_LocalFile As String = wf_LocalDmsPath("Timesheet\" & wl_TmID & "\" & ls_ViewFileName)
                 'To check whether file exists or not
                 If System.IO.File.Exists(ls_LocalFile) Then
                     'To open the file
@@ -252,7 +252,7 @@ Partial Public Class frmTimeSheet
                 If System.IO.Directory.Exists(gs_TempDMSFolder) = False Then
                     System.IO.Directory.CreateDirectory(gs_TempDMSFolder)
                 End If
-                Dim ls_LocalFile As String = wf_LocalDmsPath(ls_ViewFileName)
+                Dim ls_LocalFile As String = wf_LocalDmsPath("Task\" & wl_TmdID & "\" & ls_ViewFileName)
                 'To check whether file exists or not
                 If System.IO.File.Exists(ls_LocalFile) Then
                     'To open the file
