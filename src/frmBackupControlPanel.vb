@@ -66,6 +66,7 @@ Public Class frmBackupControlPanel
             ObjectForm.gs_Dialog = "Backup"
 
         Catch ex As Exception
+            btnSave.Enabled = False
             MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
         End Try
     End Sub
@@ -115,11 +116,14 @@ Public Class frmBackupControlPanel
                 ' The test file lives in BkTemp under this path, so these run in order: create,
                 ' write and read back, then delete.
                 Call wp_CreateDirectory(objCB.Backup_Path)
-                Call wp_MkNotePadFile()
-                Call wp_DeleteDirectory(objCB.Backup_Path)
+                Try
+                    Call wp_MkNotePadFile()
+                Finally
+                    Call wp_DeleteDirectory(objCB.Backup_Path)
+                End Try
 
-                ' wp_MkNotePadFile shows its own errors and does not rethrow, so OK here only
-                ' means the folder exists.
+                ' wp_MkNotePadFile rethrows its errors, so OK here means the folder exists and
+                ' the test file could be written.
                 lb = True
                 sm = " Backup Path ...  OK " & vbNewLine
             Else
@@ -165,7 +169,7 @@ Public Class frmBackupControlPanel
 
 
         Catch ex As Exception
-            MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
+            Throw
         End Try
 
     End Sub

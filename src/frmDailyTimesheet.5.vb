@@ -74,9 +74,9 @@ Partial Public Class frmDailyTimesheet
             End If
 
             wstr_Sql = "SELECT rlID,rlFromDate,rlToDate FROM RequestLeave " & _
-                " WHERE MONTH(rlFromDate) = " & Mnth & " AND YEAR(rlFromDate) = " & year & " AND rlStatus_syscID = " & eSysChild.Approved & " AND empID = " & wl_EmpID
+                " WHERE (YEAR(rlFromDate) * 12 + MONTH(rlFromDate)) <= " & (year * 12 + Mnth) & " AND (YEAR(rlToDate) * 12 + MONTH(rlToDate)) >= " & (year * 12 + Mnth) & " AND rlStatus_syscID = " & eSysChild.Approved & " AND empID = " & wl_EmpID
             ' Only the first value of the first row is kept, so at most one approved request
-            ' starting in this month is expanded by wp_MkLvGreen. This must be set before that
+            ' overlapping this month is expanded by wp_MkLvGreen. This must be set before that
             ' call, because wp_MkLvGreen reads wl_ReqLeave.
             wl_ReqLeave = clsDataStore.Access.GetSingleValue(wstr_Sql)
 
@@ -161,8 +161,7 @@ Partial Public Class frmDailyTimesheet
             ' IIf evaluates both of its arguments, so this lookup runs twice. A null result (no
             ' row) becomes 0.
             wl_StatusID = IIf(IsDBNull(clsDataStore.Access.GetSingleValue(wstr_Sql)), 0, clsDataStore.Access.GetSingleValue(wstr_Sql))
-            ' At 0 (no timesheet for the day) the status labels keep the visibility they already
-            ' had.
+            ' At 0 (no timesheet for the day) the status labels are hidden.
             If wl_StatusID <> 0 Then
                 ' 4 shows lblStatus, 6 shows the approved label and 5 shows the rejected label.
                 ' Any other non-zero code hides all three. The same codes mean Submitted, Approved
@@ -184,11 +183,16 @@ Partial Public Class frmDailyTimesheet
                     lblStatusApproved.Visible = False
                     lblStatusRejected.Visible = False
                 End If
+            Else
+                lblStatus.Visible = False
+                lblStatusApproved.Visible = False
+                lblStatusRejected.Visible = False
             End If
             wo_ClsCon = New ClsConditionBuilder
             wstr_Sql = "SELECT stmID FROM Timesheet"
             wo_ClsCon.BaseQuery = wstr_Sql
             wo_ClsCon.Add("tmDate", ClsConditionBuilder.ComparisionOperator.Equals, ClsConditionBuilder.DataType.DateType, wstr_CurrDate, , True)
+            wo_ClsCon.Add("empID", ClsConditionBuilder.ComparisionOperator.Equals, ClsConditionBuilder.DataType.NumericType, wl_EmpID, , True)
             wstr_Sql = wo_ClsCon.GetQuery
             wl_StmID = IIf(IsDBNull(clsDataStore.Access.GetSingleValue(wstr_Sql)), 0, clsDataStore.Access.GetSingleValue(wstr_Sql))
         Catch ex As Exception
@@ -279,12 +283,12 @@ Partial Public Class frmDailyTimesheet
         Dim wstr_LvFrmDate As Date
         Try
             ' The day difference excludes the start day, so 1 is added below. For example, a leave
-            ' from 1 May to 3 May gives 2, becomes 3, and days 1, 2 and 3 May are marked. A
-            ' difference of 0 exits before any day is coloured, so a leave whose from and to dates
-            ' are the same is not marked here.
+            ' from 1 May to 3 May gives 2, becomes 3, and days 1, 2 and 3 May are marked. A leave
+            ' whose from and to dates are the same gives 0 and marks that one day. With no request
+            ' (wl_ReqLeave 0) it exits before any day is coloured.
             wstr_Sql = "SELECT " & ClsFieldParser.datediffformat(ClsFieldParser.DateInterval.day, "rlFromDate", "rlToDate") & "  FROM RequestLeave WHERE rlID = " & wl_ReqLeave
             wl_NoOfDays = clsDataStore.Access.GetSingleValue(wstr_Sql)
-            If wl_NoOfDays = 0 Then
+            If wl_ReqLeave = 0 Then
                 Exit Sub
             Else
                 wl_NoOfDays += 1
@@ -350,14 +354,14 @@ Partial Public Class frmDailyTimesheet
                     ' The source path is DMS path\TimeTracker_DMS\Timesheet\tmID\file name.
                     ' Without a tmID above 0 nothing is opened and no message is shown.
                     wstr_SourceFile = wf_ReadIni_DMSPath() & "\TimeTracker_DMS\Timesheet\" & wl_TmID & "\" & grdAttachment.CurrentRow.Cells("atmFileName").Value
-                    If Not Directory.Exists(gs_TempDMSFolder) Then Directory.CreateDirectory(gs_TempDMSFolder)
+                    If Not Directory.Exists(gs_TempDMSFolder & "\Timesheet\" & wl_TmID) Then Directory.CreateDirectory(gs_TempDMSFolder & "\Timesheet\" & wl_TmID)
                     ' A copy already in the temp folder under the same name is opened as it is.
                     ' The source is copied only when no such copy exists.
-                    If File.Exists(gs_TempDMSFolder & "\" & grdAttachment.CurrentRow.Cells("atmFileName").Value) Then
-                        Process.Start(gs_TempDMSFolder & "\" & grdAttachment.CurrentRow.Cells("atmFileName").Value)
+                    If File.Exists(gs_TempDMSFolder & "\Timesheet\" & wl_TmID & "\" & grdAttachment.CurrentRow.Cells("atmFileName").Value) Then
+                        Process.Start(gs_TempDMSFolder & "\Timesheet\" & wl_TmID & "\" & grdAttachment.CurrentRow.Cells("atmFileName").Value)
                     Else
-                        File.Copy(wstr_SourceFile, gs_TempDMSFolder & "\" & grdAttachment.CurrentRow.Cells("atmFileName").Value)
-                        Process.Start(gs_TempDMSFolder & "\" & grdAttachment.CurrentRow.Cells("atmFileName").Value)
+                        File.Copy(wstr_SourceFile, gs_TempDMSFolder & "\Timesheet\" & wl_TmID & "\" & grdAttachment.CurrentRow.Cells("atmFileName").Value)
+                        Process.Start(gs_TempDMSFolder & "\Timesheet\" & wl_TmID & "\" & grdAttachment.CurrentRow.Cells("atmFileName").Value)
                     End If
                 End If
             Else

@@ -4,7 +4,7 @@ Imports System.Math
 Public Class frmFTPTimesheetDetail
     Implements IMaster
 
-    Dim wd_Size As Long
+    Dim wd_Size As Double
     Dim wl_StaticID As Long
     ''' <summary>
     ''' The caller must set FTPDetail to a table with ftmdFilePath, ftmdFileName, ftmdNotes and
@@ -80,20 +80,19 @@ Public Class frmFTPTimesheetDetail
             If Trim(txtFileName.Text) = "" Then
                 lo_row("ftmdFilePath") = ""
             Else
-                ' Single quotes are doubled in the stored text, so O'Neil becomes O''Neil.
-                lo_row("ftmdFilePath") = Trim(txtFileName.Text.Replace("'", "''"))
+                lo_row("ftmdFilePath") = Trim(txtFileName.Text)
             End If
 
             If Trim(ls_FileName) = "" Then
                 lo_row("ftmdFileName") = ""
             Else
-                lo_row("ftmdFileName") = ls_FileName.Replace("'", "''")
+                lo_row("ftmdFileName") = ls_FileName
             End If
 
             If Trim(txtNotes.Text) = "" Then
                 lo_row("ftmdNotes") = ""
             Else
-                lo_row("ftmdNotes") = Trim(txtNotes.Text.Replace("'", "''"))
+                lo_row("ftmdNotes") = Trim(txtNotes.Text)
             End If
 
 
@@ -190,8 +189,7 @@ Public Class frmFTPTimesheetDetail
         Try
             Dim FileInfo As New FileInfo(MyFilePath)
             Dim FileLen As Double = FileInfo.Length
-            ' wd_Size is a Long, so the two-decimal result is rounded again to a whole number of
-            ' kilobytes; 1536 bytes gives 1.5, stored as 2.
+            ' wd_Size holds the size in kilobytes to two decimals; 1536 bytes gives 1.5.
             wd_Size = (Round((FileLen / 1024), 2))
             wf_GetFileSize = FileLen
         Catch ex As Exception

@@ -62,7 +62,8 @@ Public Class frmHoliday
             MsgBox("Record Saved!", MsgBoxStyle.Information, "TimeTracker")
         Catch ex As Exception
             lo_Tran.RollbackTransaction()
-            MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
+            wl_HolidayID = 0
+            Throw
         End Try
     End Sub
 
@@ -77,7 +78,7 @@ Public Class frmHoliday
             MsgBox("Record Saved!", MsgBoxStyle.Information, "TimeTracker")
         Catch ex As Exception
             lo_Tran.RollbackTransaction()
-            MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
+            Throw
         End Try
     End Sub
 
@@ -149,6 +150,7 @@ Public Class frmHoliday
     Public Sub wp_Fill() Implements IMaster.wp_Fill
         Try
             grdHoliday.DataSource = clsDataStore.Access.FillStatement("SELECT hlID, hlName, hlDescription, hlIsActive FROM Holiday ORDER BY hlName")
+            wp_AddTableStyles()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
         End Try
@@ -268,6 +270,7 @@ Public Class frmHoliday
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
         Finally
+            lfrm_Date.Dispose()
             lfrm_Date = Nothing
         End Try
     End Sub
@@ -286,6 +289,7 @@ Public Class frmHoliday
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
         Finally
+            lfrm_Date.Dispose()
             lfrm_Date = Nothing
         End Try
     End Sub
@@ -314,6 +318,7 @@ Public Class frmHoliday
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
         Finally
+            lfrm_WeeklyOff.Dispose()
             lfrm_WeeklyOff = Nothing
         End Try
     End Sub
@@ -327,6 +332,7 @@ Public Class frmHoliday
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
         Finally
+            lfrm_Employee.Dispose()
             lfrm_Employee = Nothing
         End Try
     End Sub

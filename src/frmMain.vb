@@ -394,15 +394,15 @@ Public Class frmMain
     Private Sub tsmExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmExit.Click
         Me.Cursor = Cursors.WaitCursor
         Try
-            ' Same cleanup as in frmMain_Closing. A locked file in the folder stops
-            ' Application.Exit from being reached.
+            ' Same cleanup as in frmMain_Closing. A locked file in the folder shows an error,
+            ' and Application.Exit still runs afterwards.
             If Directory.Exists("C:\Temp\TimeTracker_DMS") Then
                 Directory.Delete("C:\Temp\TimeTracker_DMS", True)
             End If
-            Application.Exit()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
         End Try
+        Application.Exit()
         Me.Cursor = Cursors.Arrow
     End Sub
 
@@ -505,12 +505,13 @@ Public Class frmMain
 
 
     Private Function wp_ShowBackupDialog() As String
-        Dim folderDlg As New FolderBrowserDialog
-        ' The dialog result is ignored. Callers tell a cancel apart from a choice only by an empty
-        ' SelectedPath.
-        folderDlg.ShowDialog()
+        Using folderDlg As New FolderBrowserDialog
+            ' The dialog result is ignored. Callers tell a cancel apart from a choice only by an empty
+            ' SelectedPath.
+            folderDlg.ShowDialog()
 
-        Return folderDlg.SelectedPath
+            Return folderDlg.SelectedPath
+        End Using
     End Function
 
     ''' <summary>
@@ -852,7 +853,7 @@ Public Class frmMain
             objPSI.WindowStyle = ProcessWindowStyle.Maximized
 
             objProcess.StartInfo = objPSI
-            Process.Start(objPSI)
+            objProcess.Start()
 
             objProcess.Dispose()
             objPSI = Nothing

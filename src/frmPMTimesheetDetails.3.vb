@@ -194,9 +194,9 @@ Partial Public Class frmPMTimesheetDetails
             wp_GetStatusID()
             wp_GetReqLeaveID()
             wp_GetHolID()
+            wp_GetLeaveType()
             wp_Retrieve()
             wp_FillOTReason()
-            wp_GetLeaveType()
             wp_CountAtt()
             wp_GetStmID()
             wp_GetExpenseStatus()
@@ -230,9 +230,9 @@ Partial Public Class frmPMTimesheetDetails
             wp_GetStatusID()
             wp_GetReqLeaveID()
             wp_GetHolID()
+            wp_GetLeaveType()
             wp_Retrieve()
             wp_FillOTReason()
-            wp_GetLeaveType()
             wp_CountAtt()
             wp_GetStmID()
             wp_GetExpenseStatus()
@@ -366,6 +366,8 @@ Partial Public Class frmPMTimesheetDetails
                     & " Group By TmDate"
             clsDataStore.Access.FillStatement(ls_SQL, ora_Table)
 
+            Me.umvmMonth.CalendarLook.DaysOfYearLook.Reset()
+
             For Each ora_Row In ora_Table.Rows
                 ' One Appearance instance is shared by every logged day, so changing it later
                 ' changes all of them.
@@ -375,8 +377,8 @@ Partial Public Class frmPMTimesheetDetails
                 Me.UltraCalendarLook1.DaysOfYearLook(ld_Date).Appearance = oAppear
             Next
 
-            ' The day looks are reset only when the month has no entries. Otherwise earlier
-            ' bolding is left in place.
+            ' The day looks are reset before the logged days are bolded, and again here when
+            ' the month has no entries.
             If ora_Table.Rows.Count = 0 Then
                 Me.umvmMonth.CalendarLook.DaysOfYearLook.Reset()
             End If
@@ -422,11 +424,11 @@ Partial Public Class frmPMTimesheetDetails
         Dim ora_Table As New DataTable
         Dim ora_TimeSheet As New DataTable
         Try
-            ' Only requests whose start date falls in this month and year, with status 6, are
-            ' marked. A request that starts in the previous month is not picked up here.
+            ' Only requests whose date range overlaps this month and year, with status 6, are
+            ' marked.
             ls_SQL = "SELECT rlID,rlFromDate,rlToDate FROM RequestLeave " & _
-                     " WHERE MONTH(rlFromDate) = " & Mnth & _
-                     " AND YEAR(rlFromDate) = " & year & _
+                     " WHERE (YEAR(rlFromDate) * 12 + MONTH(rlFromDate)) <= " & (year * 12 + Mnth) & _
+                     " AND (YEAR(rlToDate) * 12 + MONTH(rlToDate)) >= " & (year * 12 + Mnth) & _
                      " AND rlStatus_syscID = " & 6 & _
                      " AND empID = " & wl_EmpID
 

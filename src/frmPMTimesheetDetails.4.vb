@@ -363,8 +363,7 @@ Partial Public Class frmPMTimesheetDetails
             ' becomes 0.
             wl_StatusID = IIf(IsDBNull(clsDataStore.Access.GetSingleValue(wstr_SQL)), 0, clsDataStore.Access.GetSingleValue(wstr_SQL))
 
-            ' When the status is 0, the three labels are not changed, so whatever an earlier call
-            ' showed stays on screen.
+            ' When the status is 0, the three labels are hidden.
             If wl_StatusID <> 0 Then
                 If wl_StatusID = eSysChild.Waiting Then
                     lblStatus.Visible = True
@@ -383,12 +382,17 @@ Partial Public Class frmPMTimesheetDetails
                     lblStatusApproved.Visible = False
                     lblStatusRejected.Visible = False
                 End If
+            Else
+                lblStatus.Visible = False
+                lblStatusApproved.Visible = False
+                lblStatusRejected.Visible = False
             End If
 
             wcls_ConBuilder = New ClsConditionBuilder
             wstr_SQL = "SELECT stmID FROM Timesheet"
             wcls_ConBuilder.BaseQuery = wstr_SQL
             wcls_ConBuilder.Add("tmDate", ClsConditionBuilder.ComparisionOperator.Equals, ClsConditionBuilder.DataType.DateType, wstr_ActDay, , True)
+            wcls_ConBuilder.Add("empID", ClsConditionBuilder.ComparisionOperator.Equals, ClsConditionBuilder.DataType.NumericType, wl_EmpID, , True)
             wstr_SQL = wcls_ConBuilder.GetQuery
             ' This overwrites the wl_stmID set by wp_GetStmID with the stmID stored on the
             ' Timesheet row. It becomes 0 when that value is DBNull.

@@ -126,7 +126,7 @@ Public Class frmParameter
 
             MsgBox("Record Saved!", MsgBoxStyle.Information, "TimeTracker")
         Catch ex As Exception
-            MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
+            Throw
         Finally
             ls_Insert = Nothing
             ls_ParameterType = Nothing
@@ -216,7 +216,7 @@ Public Class frmParameter
 
             MsgBox("Record Saved!", MsgBoxStyle.Information, "TimeTracker")
         Catch ex As Exception
-            MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
+            Throw
         Finally
             ls_Update = Nothing
             ls_Data = Nothing
@@ -233,6 +233,7 @@ Public Class frmParameter
             ls_Fill = "SELECT usrChild.usrcID, usrParent.usrpName, usrChild.usrcName FROM usrChild INNER JOIN usrParent ON usrChild.usrpID = usrParent.usrpID " & _
                       "ORDER BY usrpName"
             grdParameter.DataSource = clsDataStore.Access.FillStatement(ls_Fill)
+            wp_AddTableStyles()
 
             ls_Fill = "SELECT usrpID,usrpName FROM usrParent ORDER BY usrpName"
             cboType.DataSource = clsDataStore.Access.FillStatement(ls_Fill)
@@ -404,9 +405,9 @@ Public Class frmParameter
                 lc_Condition.Add("usrparent.usrpId", ClsConditionBuilder.ComparisionOperator.Equals, ClsConditionBuilder.DataType.NumericType, CboPType_Search.SelectedValue, Nothing, True)
             End If
 
-            ls_SQL = ls_SQL & " ORDER BY usrpName "
+            ls_SQL = lc_Condition.GetQuery & " ORDER BY usrpName "
 
-            wp_FillSearchData(lc_Condition.GetQuery)
+            wp_FillSearchData(ls_SQL)
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
@@ -422,6 +423,7 @@ Public Class frmParameter
             ldt_Search = clsDataStore.Access.FillStatement(ls_SQL)
 
             grdParameter.DataSource = ldt_Search
+            wp_AddTableStyles()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
         End Try
@@ -497,6 +499,7 @@ Public Class frmParameter
             ls_Fill = "SELECT usrChild.usrcID, usrParent.usrpName, usrChild.usrcName FROM usrChild INNER JOIN usrParent ON usrChild.usrpID = usrParent.usrpID " & _
                      "ORDER BY usrpName"
             grdParameter.DataSource = clsDataStore.Access.FillStatement(ls_Fill)
+            wp_AddTableStyles()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
         End Try

@@ -96,7 +96,8 @@ Public Class frmProject
             MsgBox("Record Saved!", MsgBoxStyle.Information, "TimeTracker")
         Catch ex As Exception
             lo_Tran.RollbackTransaction()
-            MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
+            wl_ProjectID = 0
+            Throw
         End Try
     End Sub
 
@@ -113,7 +114,7 @@ Public Class frmProject
             MsgBox("Record Saved!", MsgBoxStyle.Information, "TimeTracker")
         Catch ex As Exception
             lo_Tran.RollbackTransaction()
-            MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
+            Throw
         End Try
     End Sub
 
@@ -181,6 +182,7 @@ Public Class frmProject
             Else
                 grdProject.DataSource = clsDataStore.Access.FillStatement(ls_SQL & "ORDER BY Project.PMName")
             End If
+            wp_AddTableStyles()
 
             If wl_ModID = eModules.ProjectManager_Master_Project Then
                 cboProjectManager.DataSource = clsDataStore.Access.FillStatement("SELECT empID, empName FROM Employee WHERE empID = ?", Nothing, New Object() {gl_EmpID})
@@ -326,6 +328,7 @@ Public Class frmProject
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
         Finally
+            lfrm_Member.Dispose()
             lfrm_Member = Nothing
         End Try
     End Sub

@@ -55,7 +55,8 @@ Public Class frmTask
             MsgBox("Record Saved!", MsgBoxStyle.Information, "TimeTracker")
         Catch ex As Exception
             lo_Tran.RollbackTransaction()
-            MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
+            wl_TaskID = 0
+            Throw
         End Try
     End Sub
 
@@ -70,7 +71,7 @@ Public Class frmTask
             MsgBox("Record Saved!", MsgBoxStyle.Information, "TimeTracker")
         Catch ex As Exception
             lo_Tran.RollbackTransaction()
-            MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
+            Throw
         End Try
     End Sub
 
@@ -130,6 +131,7 @@ Public Class frmTask
     Public Sub wp_Fill() Implements IMaster.wp_Fill
         Try
             grdTask.DataSource = clsDataStore.Access.FillStatement("SELECT tsID, tsName, tsDescription, tsIncludeInWrkHrs, tsISActive FROM Task ORDER BY tsName")
+            wp_AddTableStyles()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
         End Try
@@ -224,6 +226,7 @@ Public Class frmTask
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
         Finally
+            lfrm_Member.Dispose()
             lfrm_Member = Nothing
         End Try
     End Sub

@@ -83,6 +83,7 @@ Public Class frmTeamMember
             End If
 
         Catch ex As Exception
+            lb_Bool = False
             MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
         End Try
         Return lb_Bool
@@ -197,6 +198,7 @@ Public Class frmTeamMember
         Dim ldr_Team As DataRow = odt_Team.Rows.Find(wl_TMemberID)
 
         Try
+            btnRefresh_Click(btnRefresh, EventArgs.Empty)
             Cboemployee.SelectedValue = ldr_Team.Item("empID")
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")

@@ -55,7 +55,7 @@ Partial Public Class frmTimeDetails
 
             If odt_TimeDet.Rows.Count > 0 Then
                 OAccessTrans.BeginTransaction()
-                ls_SQL = "INSERT INTO Timesheet(tmDate,tmOTHours,tmNoOfHours,empID,hllID) VALUES(" & ld_Date & "," & wd_OTHrs & "," & wd_NoOfHours & "," & wl_EmpID & "," & wl_HllID & ")"
+                ls_SQL = "INSERT INTO Timesheet(tmDate,tmOTHours,tmNoOfHours,empID,hllID) VALUES(" & ld_Date & "," & Convert.ToString(wd_OTHrs, System.Globalization.CultureInfo.InvariantCulture) & "," & Convert.ToString(wd_NoOfHours, System.Globalization.CultureInfo.InvariantCulture) & "," & wl_EmpID & "," & wl_HllID & ")"
                 wl_TmID = OAccessTrans.InsertStatement(ls_SQL)
 
                 For Each orow In odt_TimeDet.Rows
@@ -66,14 +66,14 @@ Partial Public Class frmTimeDetails
                             "TmdToTime,TmdNoOfHours,tmdtNotes) VALUES(" & wl_TmID & "," & orow("ProjectID") & "," & "" & _
                             orow("WorkID") & "," & orow("TaskID") & "," & "" & orow("SubTaskID") & "," & "'" & _
                             FormatDateTime(orow("FromTime"), DateFormat.ShortTime) & "'," & "'" & FormatDateTime(orow("ToTime"), _
-                            DateFormat.ShortTime) & "'," & "" & orow("TmdNoOfHours") & ",'" & ls_Notes & "')"
+                            DateFormat.ShortTime) & "'," & "" & Convert.ToString(orow("TmdNoOfHours"), System.Globalization.CultureInfo.InvariantCulture) & ",'" & ls_Notes & "')"
                         wl_TmdID = OAccessTrans.InsertStatement(ls_SQL)
 
                         If lg_Edition = clsCore.Edition.Dralaren Then
                         End If
 
                         For Each lrow In odt_TskLink.Rows
-                            If lrow("ltmdID") = 0 Then
+                            If lrow("ltmdID") = 0 AndAlso Not CBool(lrow("IsDeleted")) Then
                                 ls_LinkNotes = lrow("ltmdNotes")
                                 ls_LinkNotes = ls_LinkNotes.Replace("'", "''")
                                 ls_SQL = "INSERT INTO LinkTimeSheetDetail(tmdID,ltmdFilePath,ltmdFileName,ltmdNotes)VALUES(" & wl_TmdID & ",'" & _
@@ -84,7 +84,7 @@ Partial Public Class frmTimeDetails
                         Next
 
                         For Each ar In odt_TskAttachment.Rows
-                            If ar("atmdID") = 0 Then
+                            If ar("atmdID") = 0 AndAlso Not CBool(ar("IsDeleted")) Then
                                 ls_SQL = "INSERT INTO AttachmentTimesheetDetail(tmdID,atmdFileName,atmdNotes)VALUES(" & wl_TmdID & "," & "'" &
                                 Convert.ToString(ar("atmdFileName")).Replace("'", "''") & "'," & "'" & Convert.ToString(ar("atmdNotes")).Replace("'", "''") & "')"
 
@@ -95,11 +95,11 @@ Partial Public Class frmTimeDetails
 
                         ' Insert FTP Details
                         For Each ftprow In odt_FTP.Rows
-                            If ftprow("ftmdID") = 0 Then
+                            If ftprow("ftmdID") = 0 AndAlso Not CBool(ftprow("IsDeleted")) Then
                                 ls_FtpDoc = ftprow.Item("ftmdFileName")
                                 ls_SQL = "INSERT INTO FtpTimesheetDetail(tmdID,ftmdFileName, ftmdNotes,ftmdFilesize) " & _
                                         " VALUES(" & wl_TmdID & ",'" & ls_FtpDoc.Replace("'", "''") & "'," & "'" & _
-                                         Convert.ToString(ftprow("ftmdNotes")).Replace("'", "''") & "'," & ftprow("ftmdFilesize") & ")"
+                                         Convert.ToString(ftprow("ftmdNotes")).Replace("'", "''") & "'," & Convert.ToString(ftprow("ftmdFilesize"), System.Globalization.CultureInfo.InvariantCulture) & ")"
 
                                 OAccessTrans.InsertStatement(ls_SQL)
 
@@ -112,7 +112,7 @@ Partial Public Class frmTimeDetails
                 'Insert OT Reson
                 If lg_Edition = clsCore.Edition.Dralaren Then
                 Else
-                    If Me.wd_OTHrs > 0 Then Call wp_AddOTReason()
+                    If wd_OTHrs > 0 Then Call wp_AddOTReason()
                 End If
 
                 OAccessTrans.CommitTransaction()

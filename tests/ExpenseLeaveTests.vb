@@ -402,6 +402,76 @@ Public Class ExpenseLeaveTests
         Assert.True(1 = CType(ClickMenu("tsmiPMLvDetails"), frmRequestLeave).grdLeave.RowCount, "PM leave")
     End Sub
 
+    <Fact>
+    Public Sub AnExpenseIsLinkedToTheEmployeesOwnTimesheetDayOnly()
+        Start()
+        Dim ll_Other As Long = Insert("Employee", "empID", "INSERT INTO Employee (empName, empIsActive) VALUES (?, ?)", "Other", True)
+        For Each ll_EmpID As Long In New Long() {gl_EmpID, ll_Other}
+            clsDataStore.Access.InsertStatement("INSERT INTO Timesheet (tmDate, empID) VALUES (?, ?)", New Object() {Date.Today, ll_EmpID})
+        Next
+        Dim lo_Form As frmExpense = SaveExpense("10")
+        Dim ll_ExpID As Long = CLng(Value("SELECT expID FROM Expense"))
+        Assert.Equal(ll_ExpID, CLng(Value("SELECT expID FROM Timesheet WHERE empID = ?", gl_EmpID)))
+        ClickCell(lo_Form.grdExpense, 0, FirstVisible(lo_Form.grdExpense))
+        lo_Form.btnSave.PerformClick()
+        Assert.True(IsDBNull(Value("SELECT expID FROM Timesheet WHERE empID = ?", ll_Other)))
+        ClickCell(lo_Form.grdExpense, 0, FirstVisible(lo_Form.grdExpense))
+        lo_Form.btnDelete.PerformClick()
+        Assert.True(IsDBNull(Value("SELECT expID FROM Timesheet WHERE empID = ?", gl_EmpID)))
+    End Sub
+
+    <Fact>
+    Public Sub AProjectManagerOnTheirOwnProjectSeesTheirExpenseOnce()
+        Start()
+        clsDataStore.Access.InsertStatement("INSERT INTO EmployeeProject (empID, pmID) VALUES (?, ?)", New Object() {gl_EmpID, Value("SELECT PMID FROM Project")})
+        SaveExpense("20")
+        Dim lo_Form As frmExpense = CType(ClickMenu("tsmiPMExpDetails"), frmExpense)
+        Assert.Equal(1, lo_Form.grdExpense.RowCount)
+        ' A search from today lists the expense of today.
+        lo_Form.grpsearch.Expanded = True
+        lo_Form.dtpSExpFromDate.Value = Date.Today
+        lo_Form.dtpSExpFromDate.Checked = True
+        lo_Form.btnSearch.PerformClick()
+        Assert.Equal(1, lo_Form.grdExpense.RowCount)
+    End Sub
+
+    <Fact>
+    Public Sub ApproveAllAfterNewApprovesEveryListedLeave()
+        Start()
+        AddLeaveType("Casual", False)
+        Dim lo_Request As frmRequestLeave = RequestLeave(New Date(2026, 3, 2), New Date(2026, 3, 2))
+        Dim lo_Form As frmApproveLeave = Assert.IsType(Of frmApproveLeave)(ClickMenu("tsmiRMLvApprove"))
+        lo_Request.dtpStartDate.Value = New Date(2026, 3, 9)
+        lo_Request.dtpEndDate.Value = New Date(2026, 3, 9)
+        lo_Request.btnSave.PerformClick()
+        lo_Form.btnNew.PerformClick()
+        Assert.Equal(2, lo_Form.grdAppLeave.RowCount)
+        lo_Form.chkAppAll.Checked = True
+        lo_Form.btnSave.PerformClick()
+        Pump()
+        Assert.Equal(2L, CLng(Value("SELECT COUNT(*) FROM RequestLeave WHERE rlStatus_syscID = 6")))
+    End Sub
+
+    <Fact>
+    Public Sub ALeaveLeftUntickedIsNotStampedAsProcessed()
+        Start()
+        AddLeaveType("Casual", False)
+        Dim lo_Request As frmRequestLeave = RequestLeave(New Date(2026, 3, 2), New Date(2026, 3, 2))
+        lo_Request.dtpStartDate.Value = New Date(2026, 3, 9)
+        lo_Request.dtpEndDate.Value = New Date(2026, 3, 9)
+        lo_Request.btnSave.PerformClick()
+        ' Both were requested on 1 March.
+        clsDataStore.Access.UpdateStatement("UPDATE RequestLeave SET rlStatusDate = ?", New Object() {New Date(2026, 3, 1)})
+        Dim lo_Form As frmApproveLeave = Assert.IsType(Of frmApproveLeave)(ClickMenu("tsmiRMLvApprove"))
+        ClickCell(lo_Form.grdAppLeave, 0, "Approve")
+        ClickCell(lo_Form.grdAppLeave, 0, "Approve")
+        lo_Form.btnSave.PerformClick()
+        Pump()
+        Assert.Equal(6L, CLng(Value("SELECT rlStatus_syscID FROM RequestLeave ORDER BY rlID")))
+        Assert.Equal(4L, CLng(Value("SELECT rlStatus_syscID FROM RequestLeave ORDER BY rlID DESC")))
+        Assert.Equal(New Date(2026, 3, 1), CDate(Value("SELECT rlStatusDate FROM RequestLeave ORDER BY rlID DESC")))
+    End Sub
+
     ' ---- rules ----
 
     <Fact>
@@ -541,6 +611,20 @@ Public Class ExpenseLeaveTests
         Assert.Equal("", Value("SELECT seStatusReason FROM SubmitExpense"))
         Assert.Equal("No receipt", Value("SELECT seLastRejectReason FROM SubmitExpense"))
         Assert.Equal(4L, CLng(Value("SELECT expStatus_syscID FROM Expense")))
+    End Sub
+
+    <Fact>
+    Public Sub AnExpenseWithCentsIsSavedWhereTheDecimalMarkIsAComma()
+        Start()
+        Dim lo_Culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+        Try
+            SaveExpense("12,5")
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = lo_Culture
+        End Try
+        Assert.True(AllMessages().EndsWith("Record Saved!"), AllMessages())
+        Assert.Equal(12.5, CDbl(Value("SELECT expTotalAmount FROM Expense")))
     End Sub
 
 End Class

@@ -348,4 +348,92 @@ Public Class ManagerTimesheetTests
         lo_Form.chkAppAll.Checked = True
         Assert.False(CBool(lo_Form.grdApp.Rows(1).Cells("Approve").Value))
     End Sub
+
+    <Fact>
+    Public Sub RejectingTwoSubmissionsMarksEachOnesOwnDays()
+        Start()
+        Dim ll_First As Long = Submit(AddEmployee("ravi"), Date.Today.AddDays(-3), 6)
+        Dim ll_Second As Long = Submit(AddEmployee("mira"), Date.Today.AddDays(-7), 5)
+        Dim lo_Form As frmApproveTimesheet = CType(ClickMenu("tsmiRMTmsApprove"), frmApproveTimesheet)
+        OnForm = Sub(f)
+                     CType(f, frmRejectReason).txtRejectReason.Text = "redo"
+                     CType(f, frmRejectReason).btnSave.PerformClick()
+                 End Sub
+        Tick(lo_Form.grdApp, "Reject", 0)
+        ClickCell(lo_Form.grdApp, "empName", 1)
+        Tick(lo_Form.grdApp, "Reject", 1)
+        lo_Form.btnSave.PerformClick()
+        Pump()
+        Assert.Contains("Record Saved!", AllMessages())
+        Dim dt As DataTable = clsDataStore.Access.FillStatement("SELECT tmStatus_syscID FROM Timesheet WHERE stmID IN (?, ?) ORDER BY stmID", Nothing, New Object() {ll_First, ll_Second})
+        Assert.Equal("5,5", String.Join(",", dt.Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString)))
+    End Sub
+
+    <Fact>
+    Public Sub ReportingManagerOvertimeFollowsTheSelectedEmployeesLeave()
+        Start()
+        clsDataStore.Access.InsertStatement("INSERT INTO Leave (lvName, lvIsActive) VALUES ('Sick', 1)")
+        Dim ll_Tm As Long = AddTimesheet(AddEmployee("ravi"), gdt_SQLDate.Date, 3)
+        clsDataStore.Access.UpdateStatement("UPDATE Timesheet SET lvID = (SELECT MAX(lvID) FROM Leave) WHERE tmID = ?", New Object() {ll_Tm})
+        AddTimesheet(AddEmployee("mira"), gdt_SQLDate.Date, 3)
+        Dim lo_Form As frmRMTimesheetDetails = CType(ClickMenu("tsmiRMTmsDetails"), frmRMTimesheetDetails)
+        SelectEmployee(lo_Form.tvRMTimesheet, "ravi", lo_Form.udvDay, lo_Form.lblTotal)
+        Assert.Equal("OT hrs      3", lo_Form.llOtHrs.Text)
+        SelectEmployee(lo_Form.tvRMTimesheet, "mira", lo_Form.udvDay, lo_Form.lblTotal)
+        Assert.Equal("OT hrs      0", lo_Form.llOtHrs.Text)
+    End Sub
+
+    <Fact>
+    Public Sub OrganizationOvertimeIsTheSelectedEmployeesOwn()
+        Start()
+        Dim ll_Anna As Long = AddEmployee("anna", 0)
+        AddTimesheet(ll_Anna, gdt_SQLDate.Date, 2)
+        clsDataStore.Access.InsertStatement("INSERT INTO Leave (lvName, lvIsActive) VALUES ('Casual', 1)")
+        clsDataStore.Access.UpdateStatement("UPDATE Timesheet SET lvID = (SELECT MAX(lvID) FROM Leave) WHERE empID = ?", New Object() {ll_Anna})
+        AddTimesheet(AddEmployee("mira", 0), gdt_SQLDate.Date, 9)
+        Dim lo_Form As frmOrganizationTimesheet = CType(ClickMenu("tsmiOrgTimesheetDetails"), frmOrganizationTimesheet)
+        SelectEmployee(lo_Form.tvOrgTimesheet, "anna", lo_Form.udvDay, lo_Form.lblTotal)
+        Assert.Equal("1 Total hrs   9", SelectEmployee(lo_Form.tvOrgTimesheet, "mira", lo_Form.udvDay, lo_Form.lblTotal))
+        Assert.Equal("OT hrs      1", lo_Form.llOtHrs.Text)
+    End Sub
+
+    <Fact>
+    Public Sub OrganizationMarksLeaveDaysCarriedOverFromLastMonthGreen()
+        Start()
+        Dim ll_Emp As Long = AddEmployee("mira", 0)
+        Dim ld_First As Date = New Date(gdt_SQLDate.Year, gdt_SQLDate.Month, 1)
+        clsDataStore.Access.InsertStatement("INSERT INTO RequestLeave (empID, rlFromDate, rlToDate, rlStatus_syscID) VALUES (?, ?, ?, ?)", New Object() {ll_Emp, ld_First.AddDays(-2), ld_First.AddDays(1), 6})
+        Dim lo_Form As frmOrganizationTimesheet = CType(ClickMenu("tsmiOrgTimesheetDetails"), frmOrganizationTimesheet)
+        SelectEmployee(lo_Form.tvOrgTimesheet, "mira", lo_Form.udvDay, lo_Form.lblTotal)
+        Assert.Equal(Drawing.Color.Green, lo_Form.UltraCalendarLook1.GetDayLook(ld_First.AddDays(1), True).Appearance.ForeColor)
+        Assert.Equal("", AllMessages())
+    End Sub
+
+    <Fact>
+    Public Sub AdhocGroupMarksSingleDayAndCarriedOverLeaveGreen()
+        Start()
+        Dim ll_Emp As Long = AddEmployee("mira", 0)
+        clsDataStore.Access.InsertStatement("INSERT INTO AdhocEmployee (ateReportingMngr_EmpID, empID) VALUES (?, ?)", New Object() {gl_EmpID, ll_Emp})
+        Dim ld_First As Date = New Date(gdt_SQLDate.Year, gdt_SQLDate.Month, 1)
+        clsDataStore.Access.InsertStatement("INSERT INTO RequestLeave (empID, rlFromDate, rlToDate, rlStatus_syscID) VALUES (?, ?, ?, ?)", New Object() {ll_Emp, ld_First.AddDays(-2), ld_First.AddDays(1), 6})
+        clsDataStore.Access.InsertStatement("INSERT INTO RequestLeave (empID, rlFromDate, rlToDate, rlStatus_syscID) VALUES (?, ?, ?, ?)", New Object() {ll_Emp, ld_First.AddDays(9), ld_First.AddDays(9), 6})
+        Dim lo_Form As frmAdhocTimesheet = CType(ClickMenu("tsmiAGTimesheet"), frmAdhocTimesheet)
+        SelectEmployee(lo_Form.tvAdhocTimesheet, "mira", lo_Form.udvDay, lo_Form.lblTotal)
+        Assert.Equal(Drawing.Color.Green, lo_Form.UltraCalendarLook1.GetDayLook(ld_First.AddDays(1), True).Appearance.ForeColor)
+        Assert.Equal(Drawing.Color.Green, lo_Form.UltraCalendarLook1.GetDayLook(ld_First.AddDays(9), True).Appearance.ForeColor)
+        Assert.Equal("", AllMessages())
+    End Sub
+
+    <Fact>
+    Public Sub AdhocGroupHalfDayLeaveCountsHoursAboveHalfTheBaseAsOvertime()
+        Start()
+        Dim ll_Emp As Long = AddEmployee("mira", 0)
+        clsDataStore.Access.InsertStatement("INSERT INTO AdhocEmployee (ateReportingMngr_EmpID, empID) VALUES (?, ?)", New Object() {gl_EmpID, ll_Emp})
+        AddTimesheet(ll_Emp, gdt_SQLDate.Date, 6)
+        clsDataStore.Access.InsertStatement("INSERT INTO Leave (lvName, lvIsActive) VALUES ('Casual', 1)")
+        clsDataStore.Access.UpdateStatement("UPDATE Timesheet SET lvID = (SELECT MAX(lvID) FROM Leave), lvType_syscID = 7 WHERE empID = ?", New Object() {ll_Emp})
+        Dim lo_Form As frmAdhocTimesheet = CType(ClickMenu("tsmiAGTimesheet"), frmAdhocTimesheet)
+        Assert.Equal("1 Total hrs   6", SelectEmployee(lo_Form.tvAdhocTimesheet, "mira", lo_Form.udvDay, lo_Form.lblTotal))
+        Assert.Equal("OT hrs      2", lo_Form.llOtHrs.Text)
+    End Sub
 End Class

@@ -153,6 +153,18 @@ Public Class MasterAdminTests
         Assert.Equal(0, Count("SELECT COUNT(1) FROM usrChild WHERE usrcID = ?", ll_ID))
     End Sub
 
+    <Fact>
+    Public Sub ParameterListKeepsItsColumnsAfterSaveAndSearch()
+        OpenMain()
+        Dim lo_Form As frmParameter = CType(ClickMenu("tsmiMParameter"), frmParameter)
+        lo_Form.cboType.SelectedIndex = 0
+        lo_Form.txtParaName.Text = "Analyst"
+        lo_Form.btnSave.PerformClick()
+        Assert.Equal({False, True}, {lo_Form.grdParameter.Columns(0).Visible, lo_Form.grdParameter.Columns(2).HeaderText = "Parameter Name"})
+        lo_Form.btnSearch.PerformClick()
+        Assert.Equal({False, True}, {lo_Form.grdParameter.Columns(0).Visible, lo_Form.grdParameter.Columns(2).HeaderText = "Parameter Name"})
+    End Sub
+
     ''' <summary>Presses the Save button of a dialog's tool strip, queued so the message box it opens is closed by the catcher's next tick.</summary>
     Private Shared Sub SaveDialog(ByVal dialog As Form, Optional ByVal close As Boolean = False)
         wo_Dialogs.Add(dialog)
@@ -306,6 +318,38 @@ Public Class MasterAdminTests
     End Sub
 
     <Fact>
+    Public Sub HolidayDateEditedOntoAnotherListedDateIsRefused()
+        OpenMain()
+        Dim lo_Form As frmHoliday = CType(ClickMenu("tsmiMHoliday"), frmHoliday)
+        Dim ls_Error As String = Nothing
+        For Each ld_Date As Date In {#1/26/2026#, #8/15/2026#}
+            OnForm = Sub(f)
+                         CType(f, frmHolidayList).dtpHolidayDate.Value = ld_Date
+                         CType(f, frmHolidayList).txtHLName.Text = "Holiday"
+                         SaveDialog(f)
+                     End Sub
+            lo_Form.btnAddDate.PerformClick()
+        Next
+        For Each ld_Date As Date In {#1/26/2026#, #8/15/2026#}
+            lo_Form.grdHolidayList.CurrentCell = lo_Form.grdHolidayList.Rows(1).Cells("hllName")
+            OnForm = Sub(f)
+                         Dim lo_Date As frmHolidayList = CType(f, frmHolidayList)
+                         lo_Date.dtpHolidayDate.Value = ld_Date
+                         lo_Date.txtHLName.Text = "Independence Day"
+                         wo_Dialogs.Add(f)
+                         f.BeginInvoke(New Action(Sub()
+                                                      lo_Date.btnSave.PerformClick()
+                                                      ls_Error = lo_Date.epHolidayList.GetError(lo_Date.dtpHolidayDate)
+                                                      f.Close()
+                                                  End Sub))
+                     End Sub
+            lo_Form.btnEditDate.PerformClick()
+            Assert.Equal(If(ld_Date = #1/26/2026#, "Holiday already added of this date", ""), ls_Error)
+        Next
+        Assert.Equal(#8/15/2026#, CDate(lo_Form.grdHolidayList.Rows(1).Cells("hllDate").Value))
+    End Sub
+
+    <Fact>
     Public Sub TaskTeamMembersAreSaved()
         OpenMain()
         Dim lo_Form As frmTask = CType(ClickMenu("tsmiTask"), frmTask)
@@ -361,6 +405,14 @@ Public Class MasterAdminTests
         Assert.Equal({"Boss", "Sales", "Pune", "C12", "Analyst"}, {lo_Form.lblRM.Text, lo_Form.lblLB.Text, lo_Form.lblLC.Text, lo_Form.lblC.Text, lo_Form.lblDesing.Text})
         Assert.Equal("Test project (Project Manager)", lo_Form.lstProjectList.GetItemText(lo_Form.lstProjectList.Items(0)))
         Assert.Equal("Coding", lo_Form.lstTaskList.GetItemText(lo_Form.lstTaskList.Items(0)))
+    End Sub
+
+    <Fact>
+    Public Sub MyProfileShowsMyDetailsWithoutAReportingManager()
+        OpenMain()
+        clsDataStore.Access.UpdateStatement("UPDATE Employee SET empLOB = ?, empLOC = ?, empCC = ? WHERE empID = ?", New Object() {"Sales", "Pune", "C12", gl_EmpID})
+        Dim lo_Form As frmMyProfile = CType(ClickMenu("tsmiMyProfile"), frmMyProfile)
+        Assert.Equal({"", "Sales", "Pune", "C12"}, {lo_Form.lblRM.Text, lo_Form.lblLB.Text, lo_Form.lblLC.Text, lo_Form.lblC.Text})
     End Sub
 
     <Fact>
@@ -430,6 +482,17 @@ Public Class MasterAdminTests
         Assert.Equal({ls_Path, "ftp://127.0.0.1", "tt", "pw"}, lo_Shown.ToArray())
     End Sub
 
+    <Fact>
+    Public Sub ControlPanelDisablesAnEnabledFtpSwitch()
+        OpenMain()
+        clsDataStore.Access.UpdateStatement("UPDATE SystemSettingsChild SET sscYesNo1 = 1 WHERE sspID = ?", New Object() {CLng(eSystemSettingsParent.AttachmentS)})
+        FTPEnable = True
+        Dim lo_Form As frmControlPanel = CType(ClickMenu("tsmiControlPanel"), frmControlPanel)
+        lo_Form.tsmiEnable.PerformClick()
+        Assert.False(FTPEnable)
+        Assert.Equal(1, Count("SELECT COUNT(1) FROM SystemSettingsChild WHERE sspID = ? AND sscYesNo1 = 0", CLng(eSystemSettingsParent.AttachmentS)))
+    End Sub
+
     ''' <summary>Types a file name into the open-file dialog that is showing and presses Open.</summary>
     Private Shared Sub OpenFile(ByVal dialog As Form, ByVal file As String)
         Dim lo_All As New List(Of Control)
@@ -486,6 +549,11 @@ Public Class MasterAdminTests
         Assert.Contains("File restoration successful.", AllMessages())
         Assert.Equal("first", IO.File.ReadAllText(IO.Path.Combine(ls_Folder, "a.txt")))
         Assert.False(IO.File.Exists(IO.Path.Combine(ls_Folder, "b.txt")))
+
+        IO.Directory.Delete(IO.Path.Combine(DMSPath, "TimeTracker_DMS"), True)
+        ClickMenu("tsmiAttRestore")
+        Assert.EndsWith("File restoration successful. ", AllMessages())
+        Assert.Equal("first", IO.File.ReadAllText(IO.Path.Combine(ls_Folder, "a.txt")))
     End Sub
 
     <Fact>

@@ -157,10 +157,10 @@ Public Class TimesheetTests
         Assert.True(IO.File.Exists(ls_Stored))
         Assert.Equal(1, lo_Form.grdAttachment.RowCount)
         Assert.Equal("1", lo_Form.lblAtt.Text)
-        ' View copies the file into the temporary folder and hands the copy to Process.Start.
+        ' View copies the file into its timesheet's temporary folder and hands the copy to Process.Start.
         lo_Form.btnViewAtt.PerformClick()
         Pump()
-        Assert.Equal("minutes", IO.File.ReadAllText(IO.Path.Combine(gs_TempDMSFolder, "minutes.txt")))
+        Assert.Equal("minutes", IO.File.ReadAllText(IO.Path.Combine(gs_TempDMSFolder, "Timesheet", CStr(ll_TmID), "minutes.txt")))
         Assert.Equal("Access denied", AllMessages())
         Messages.Clear()
         lo_Form.btnDelAtt.PerformClick()
@@ -276,7 +276,7 @@ Public Class TimesheetTests
         Dim lo_Form As frmTimeSheet = OpenWithEntry(9, 10, "ftp")
         Dim ls_Root As String = IO.Path.Combine(sl_ApplicationPath, "ftp")
         Dim ls_File As String = IO.Path.Combine(sl_ApplicationPath, "plan.txt")
-        IO.File.WriteAllText(ls_File, "plan")
+        IO.File.WriteAllText(ls_File, New String("x"c, 1536))
         IO.Directory.CreateDirectory(IO.Path.Combine(ls_Root, "TimeTracker_DMS", "Timesheet"))
         Dim lo_Server As Process = Nothing
         Dim ls_Settings() As String = {BasCommon.FTPURL, BasCommon.FTPUserID, BasCommon.FTPPassword}
@@ -296,8 +296,9 @@ Public Class TimesheetTests
             Dim ll_TmID As Long = CLng(Scalar("SELECT tmID FROM Timesheet"))
             Dim ls_Stored As String = IO.Path.Combine(ls_Root, "TimeTracker_DMS", "Timesheet", CStr(ll_TmID), "plan.txt")
             Assert.Equal("", AllMessages())
-            Assert.Equal("plan", IO.File.ReadAllText(ls_Stored))
+            Assert.Equal(New String("x"c, 1536), IO.File.ReadAllText(ls_Stored))
             Assert.Equal("plan.txt", CStr(Scalar("SELECT ftmFileName FROM FtpTimesheet WHERE tmID = ?", ll_TmID)))
+            Assert.Equal(1.5, CDbl(Scalar("SELECT ftmFilesize FROM FtpTimesheet")))
             Assert.Equal(1, lo_Form.grdFTP.RowCount)
             lo_Form.btnDeleteFTP.PerformClick()
             Pump()
@@ -330,5 +331,106 @@ Public Class TimesheetTests
         Assert.Equal(1, lo_Form.grdLink.RowCount)
         Assert.Equal("o'brien.txt", lo_Form.grdLink.Rows(0).Cells("ltmFileName").Value)
         Assert.Equal("1", lo_Form.lblAtt.Text)
+    End Sub
+
+    <Fact>
+    Public Sub AnEntryWithoutNotesIsShownWithTheDaysTotal()
+        Dim lo_Form As frmTimeSheet = OpenWithEntry(9, 10.5, "draft")
+        clsDataStore.Access.UpdateStatement("UPDATE TimesheetDetail SET tmdtNotes = NULL")
+        lo_Form.btnNext.PerformClick()
+        lo_Form.btnPrev.PerformClick()
+        Pump()
+        Assert.Equal("", AllMessages())
+        Assert.Equal(1, lo_Form.udvDay.CalendarInfo.Appointments.Count)
+        Assert.Equal("Test project", lo_Form.udvDay.CalendarInfo.Appointments(0).Subject)
+        Assert.Equal(1.5, CDbl(lo_Form.grdProjectSummary.Rows(0).Cells(2).Value))
+    End Sub
+
+    <Fact>
+    Public Sub AnotherHolidayListsDayIsNotMarked()
+        Dim lo_Form As frmTimeSheet = OpenTimesheet("INSERT INTO Holiday(hlName, hlIsActive) VALUES('Office', 1); INSERT INTO Holiday(hlName, hlIsActive) VALUES('Plant', 1); " &
+                                                    "UPDATE Employee SET hlID = 1; INSERT INTO HolidayList(hlID, hllDate, hllName) VALUES(2, '" & Format(Today, "yyyy-MM-dd") & "', 'Plant Day')")
+        Assert.False(lo_Form.lblHoliday.Visible)
+        Assert.NotEqual(Drawing.Color.Pink, lo_Form.UltraCalendarLook1.GetDayLook(Today, True).Appearance.BackColor)
+    End Sub
+
+    <Fact>
+    Public Sub ARightToEditAloneDoesNotAllowAdding()
+        Dim lo_Form As frmTimeSheet = OpenTimesheet("UPDATE ProfileRights SET prCanAdd = 0, prCanEdit = 1 WHERE modID = 1")
+        Assert.False(lo_Form.btnAdd.Enabled)
+        Assert.False(lo_Form.tsmAdd.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub ADayWithoutEntriesShowsAndKeepsItsNotes()
+        Dim lo_Form As frmTimeSheet = OpenWithEntry(9, 10.5, "draft")
+        clsDataStore.Access.UpdateStatement("DELETE FROM TimesheetDetail; UPDATE Timesheet SET tmNotes = 'my notes'")
+        lo_Form.btnNext.PerformClick()
+        lo_Form.btnPrev.PerformClick()
+        Pump()
+        Assert.Equal("", AllMessages())
+        Assert.Equal("my notes", lo_Form.uteNotes.Text)
+        lo_Form.btnSave.PerformClick()
+        Pump()
+        Assert.Equal("Record Saved!", AllMessages())
+        Assert.Equal("my notes", CStr(Scalar("SELECT tmNotes FROM Timesheet")))
+    End Sub
+
+    <Fact>
+    Public Sub SavingTheDayWorksWhereTheDecimalMarkIsAComma()
+        Dim lo_Form As frmTimeSheet = OpenWithEntry(9, 10.5, "draft")
+        Dim lo_Culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+        Try
+            lo_Form.btnSave.PerformClick()
+            Pump()
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = lo_Culture
+        End Try
+        Assert.Equal("Record Saved!", AllMessages())
+        Assert.Equal(1.5, CDbl(Scalar("SELECT tmNoOfHours FROM Timesheet")))
+    End Sub
+
+    <Fact>
+    Public Sub AnEntryOfHalfHoursIsStoredWhereTheDecimalMarkIsAComma()
+        Dim lo_Form As frmTimeSheet = OpenTimesheet()
+        Dim lo_Culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+        Try
+            EnterDetails("Test project", Today.AddHours(9), Today.AddHours(10.5), "review")
+            lo_Form.btnAdd.PerformClick()
+            Pump()
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = lo_Culture
+        End Try
+        Assert.Equal("", AllMessages())
+        Assert.Equal(1.5, CDbl(Scalar("SELECT TmdNoOfHours FROM TimesheetDetail")))
+    End Sub
+
+    <Fact>
+    Public Sub AnAttachmentThatCannotBeStoredKeepsItsDialogOpen()
+        Dim lo_Form As frmTimeSheet = OpenWithEntry(9, 10.5, "draft")
+        BasCommon.DMSPath = IO.Path.Combine(sl_ApplicationPath, "DMS")
+        Dim ls_File As String = IO.Path.Combine(sl_ApplicationPath, "minutes.txt")
+        IO.File.WriteAllText(ls_File, "minutes")
+        Dim lb_Open As Boolean
+        OnForm = Sub(f)
+                     Dim lo_Att As frmAttachmentTimesheet = TryCast(f, frmAttachmentTimesheet)
+                     If lo_Att Is Nothing Then Exit Sub
+                     lo_Att.txtFileName.Text = ls_File
+                     lo_Att.btnSave.PerformClick()
+                     lb_Open = lo_Att.Visible
+                     If lb_Open Then lo_Att.Close()
+                 End Sub
+        lo_Form.uebMyTimesheet.SelectedGroup = lo_Form.uebMyTimesheet.Groups(1)
+        lo_Form.btnAddAtt.PerformClick()
+        Pump()
+        Assert.False(lb_Open)
+        ' The same file again: its copy is already in the timesheet's folder, so the copy fails.
+        lo_Form.btnAddAtt.PerformClick()
+        Pump()
+        Assert.True(lb_Open)
+        Assert.Contains("already exists", AllMessages())
+        Assert.Equal(1L, CLng(Scalar("SELECT COUNT(*) FROM AttachmentTimesheet")))
     End Sub
 End Class
