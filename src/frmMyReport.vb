@@ -171,10 +171,8 @@ Public Class frmMyReport
             objStartInfo.UseShellExecute = True
             objStartInfo.WindowStyle = ProcessWindowStyle.Maximized
             p.StartInfo = objStartInfo
-            ' The shared Process.Start launches the document; the process it returns is disposed.
-            ' p only carries the settings, is never started and is disposed right away.
-            Using pStarted As Process = Process.Start(objStartInfo)
-            End Using
+            ' p launches the document and is disposed right away.
+            p.Start()
             p.Dispose()
 
             objStartInfo = Nothing

@@ -232,8 +232,7 @@ Public Class frmMyReports
             si.UseShellExecute = True
             si.WindowStyle = ProcessWindowStyle.Maximized
             ProcOpenXLS.StartInfo = si
-            Using ProcStarted As Process = Process.Start(si)
-            End Using
+            ProcOpenXLS.Start()
 
             ProcOpenXLS.Dispose()
             si = Nothing

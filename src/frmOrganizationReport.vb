@@ -127,8 +127,7 @@ Public Class frmOrganizationReport
             procStart.WindowStyle = ProcessWindowStyle.Maximized
             proc.StartInfo = procStart
             ' Errors such as no program being associated with .xls are shown as a message.
-            Dim lp_Started As Process = Process.Start(procStart)
-            If lp_Started IsNot Nothing Then lp_Started.Dispose()
+            proc.Start()
             proc.Dispose()
             procStart = Nothing
         Catch ex As Exception

@@ -115,10 +115,8 @@ Partial Public Class frmPMReport
             psi.UseShellExecute = True
             psi.WindowStyle = ProcessWindowStyle.Maximized
             proProcess.StartInfo = psi
-            ' The shared Process.Start is called with psi and the process it returns is disposed.
-            ' The proProcess instance is never started and is only disposed.
-            Dim lo_Started As Process = Process.Start(psi)
-            If lo_Started IsNot Nothing Then lo_Started.Dispose()
+            ' proProcess is started with psi and then disposed.
+            proProcess.Start()
             proProcess.Dispose()
             psi = Nothing
 

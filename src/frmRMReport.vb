@@ -147,8 +147,7 @@ Public Class frmRMReport
             StartInfo.UseShellExecute = True
             StartInfo.WindowStyle = ProcessWindowStyle.Maximized
             Proc.StartInfo = StartInfo
-            Dim lo_Started As Process = System.Diagnostics.Process.Start(StartInfo)
-            If lo_Started IsNot Nothing Then lo_Started.Dispose()
+            Proc.Start()
             Proc.Dispose()
             StartInfo = Nothing
         Catch ex As Exception

@@ -272,8 +272,7 @@ Public Class frmReports
             xlProcess.StartInfo = xlStartInfo
             ' UseShellExecute lets the shell open the .xls with whatever program is associated
             ' with that extension.
-            Dim xlStarted As System.Diagnostics.Process = System.Diagnostics.Process.Start(xlStartInfo)
-            If xlStarted IsNot Nothing Then xlStarted.Dispose()
+            xlProcess.Start()
 
             xlProcess.Dispose()
             xlStartInfo = Nothing
