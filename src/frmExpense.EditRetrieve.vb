@@ -75,7 +75,9 @@ Partial Public Class frmExpense
 
             SQLFilter.Add("tmDate", ClsConditionBuilder.ComparisionOperator.Equals,
                           ClsConditionBuilder.DataType.DateType, ldt_date, Nothing, True)
-            ws_SQL = SQLFilter.GetQuery & " AND empID = " & gl_EmpID
+            SQLFilter.Add("empID", ClsConditionBuilder.ComparisionOperator.Equals,
+                          ClsConditionBuilder.DataType.NumericType, gl_EmpID, Nothing, True)
+            ws_SQL = SQLFilter.GetQuery
             Tran.UpdateStatement(ws_SQL)
 
 
