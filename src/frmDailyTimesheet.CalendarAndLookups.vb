@@ -354,14 +354,15 @@ Partial Public Class frmDailyTimesheet
                     ' The source path is DMS path\TimeTracker_DMS\Timesheet\tmID\file name.
                     ' Without a tmID above 0 nothing is opened and no message is shown.
                     wstr_SourceFile = wf_ReadIni_DMSPath() & "\TimeTracker_DMS\Timesheet\" & wl_TmID & "\" & grdAttachment.CurrentRow.Cells("atmFileName").Value
-                    If Not Directory.Exists(gs_TempDMSFolder & "\Timesheet\" & wl_TmID) Then Directory.CreateDirectory(gs_TempDMSFolder & "\Timesheet\" & wl_TmID)
+                    Dim wstr_TempFolder As String = gs_TempDMSFolder & "\Timesheet\" & wl_TmID
+                    If Not Directory.Exists(wstr_TempFolder) Then Directory.CreateDirectory(wstr_TempFolder)
                     ' A copy already in the temp folder under the same name is opened as it is.
                     ' The source is copied only when no such copy exists.
-                    If File.Exists(gs_TempDMSFolder & "\Timesheet\" & wl_TmID & "\" & grdAttachment.CurrentRow.Cells("atmFileName").Value) Then
-                        Process.Start(gs_TempDMSFolder & "\Timesheet\" & wl_TmID & "\" & grdAttachment.CurrentRow.Cells("atmFileName").Value)
+                    If File.Exists(wstr_TempFolder & "\" & grdAttachment.CurrentRow.Cells("atmFileName").Value) Then
+                        Process.Start(wstr_TempFolder & "\" & grdAttachment.CurrentRow.Cells("atmFileName").Value)
                     Else
-                        File.Copy(wstr_SourceFile, gs_TempDMSFolder & "\Timesheet\" & wl_TmID & "\" & grdAttachment.CurrentRow.Cells("atmFileName").Value)
-                        Process.Start(gs_TempDMSFolder & "\Timesheet\" & wl_TmID & "\" & grdAttachment.CurrentRow.Cells("atmFileName").Value)
+                        File.Copy(wstr_SourceFile, wstr_TempFolder & "\" & grdAttachment.CurrentRow.Cells("atmFileName").Value)
+                        Process.Start(wstr_TempFolder & "\" & grdAttachment.CurrentRow.Cells("atmFileName").Value)
                     End If
                 End If
             Else
