@@ -366,6 +366,7 @@ Partial Public Class frmPMTimesheetDetails
                     & " Group By TmDate"
             clsDataStore.Access.FillStatement(ls_SQL, ora_Table)
 
+            ' The day looks are reset before the logged days are bolded.
             Me.umvmMonth.CalendarLook.DaysOfYearLook.Reset()
 
             For Each ora_Row In ora_Table.Rows
@@ -376,12 +377,6 @@ Partial Public Class frmPMTimesheetDetails
 
                 Me.UltraCalendarLook1.DaysOfYearLook(ld_Date).Appearance = oAppear
             Next
-
-            ' The day looks are reset before the logged days are bolded, and again here when
-            ' the month has no entries.
-            If ora_Table.Rows.Count = 0 Then
-                Me.umvmMonth.CalendarLook.DaysOfYearLook.Reset()
-            End If
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")

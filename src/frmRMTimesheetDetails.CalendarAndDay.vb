@@ -83,6 +83,8 @@ Partial Public Class frmRMTimesheetDetails
             ' once.
             ls_SQL = " SELECT TmDate From TimeSheet  WHERE Month(TmDate)=" & Mnth & " AND empID=" & wl_EmpID & " AND Year(TmDate)=" & year & " Group By TmDate"
             clsDataStore.Access.FillStatement(ls_SQL, ds)
+            ' All day-of-year looks are reset first, so bolding left from another employee or
+            ' month does not carry over.
             Me.umvmMonth.CalendarLook.DaysOfYearLook.Reset()
 
             For Each odr In ds.Rows
@@ -93,12 +95,6 @@ Partial Public Class frmRMTimesheetDetails
                 datee = CType(odr.Item("TmDate"), Date)
                 UltraCalendarLook1.DaysOfYearLook.Item(datee).Appearance = Styless
             Next
-            ' With no logged days, all day-of-year looks are reset, so bolding left from another
-            ' employee or month does not carry over.
-            If ds.Rows.Count = 0 Then
-                Me.umvmMonth.CalendarLook.DaysOfYearLook.Reset()
-                Exit Sub
-            End If
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
         Finally
