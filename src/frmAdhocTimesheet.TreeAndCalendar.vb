@@ -236,9 +236,6 @@ Partial Public Class frmAdhocTimesheet
         Dim ls_SQL As String
         Dim lrowtmDate As DataRow
         Dim ldtm As DateTime
-        ' Each matching date is bolded through its own day look, so only that date in that year
-        ' is affected.
-        Dim lapp_active As New Infragistics.Win.Appearance
 
         Try
 
@@ -249,8 +246,8 @@ Partial Public Class frmAdhocTimesheet
             clsDataStore.Access.FillStatement(ls_SQL, ldt_TableList)
 
             For Each lrowtmDate In ldt_TableList.Rows
-                'while looping the row values in table change the color code
-                lapp_active.FontData.Bold = Infragistics.Win.DefaultableBoolean.True
+                ' Each matching date is bolded through its own day look, so only that date in
+                ' that year is affected.
                 ldtm = CDate(lrowtmDate!TmDate)
                 Me.UltraCalendarLook1.GetDayLook(ldtm, True).Appearance.FontData.Bold = Infragistics.Win.DefaultableBoolean.True
 
@@ -268,7 +265,6 @@ Partial Public Class frmAdhocTimesheet
             lrowtmDate = Nothing
 
 
-            lapp_active = Nothing
         End Try
     End Sub
 
