@@ -147,23 +147,19 @@ Public Class EmployeeTests
     <Fact>
     Public Sub CostPerHourWithDecimalsSavedWhereTheDecimalSeparatorIsAComma()
         OpenMain()
-        Dim lo_Culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
-        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
-        Try
-            Dim lo_Form As frmEmployee = Assert.IsType(Of frmEmployee)(ClickMenu("tsmiMEmployee"))
-            Enter(lo_Form, "Bob", "bob")
-            lo_Form.txtCost.Text = "12,5"
-            Messages.Clear()
-            lo_Form.btnSave.PerformClick()
-            Assert.Equal("Record Saved!", AllMessages())
-            Assert.Equal(12.5, CDbl(Value("SELECT empCostPerHr FROM Employee WHERE empName = ?", "Bob")))
-            ClickRow(lo_Form, "Bob")
-            lo_Form.txtCost.Text = "13,25"
-            lo_Form.btnSave.PerformClick()
-            Assert.Equal(13.25, CDbl(Value("SELECT empCostPerHr FROM Employee WHERE empName = ?", "Bob")))
-        Finally
-            Threading.Thread.CurrentThread.CurrentCulture = lo_Culture
-        End Try
+        WithCommaDecimals(Sub()
+                              Dim lo_Form As frmEmployee = Assert.IsType(Of frmEmployee)(ClickMenu("tsmiMEmployee"))
+                              Enter(lo_Form, "Bob", "bob")
+                              lo_Form.txtCost.Text = "12,5"
+                              Messages.Clear()
+                              lo_Form.btnSave.PerformClick()
+                              Assert.Equal("Record Saved!", AllMessages())
+                              Assert.Equal(12.5, CDbl(Value("SELECT empCostPerHr FROM Employee WHERE empName = ?", "Bob")))
+                              ClickRow(lo_Form, "Bob")
+                              lo_Form.txtCost.Text = "13,25"
+                              lo_Form.btnSave.PerformClick()
+                              Assert.Equal(13.25, CDbl(Value("SELECT empCostPerHr FROM Employee WHERE empName = ?", "Bob")))
+                          End Sub)
     End Sub
 
 End Class

@@ -616,13 +616,7 @@ Public Class ExpenseLeaveTests
     <Fact>
     Public Sub AnExpenseWithCentsIsSavedWhereTheDecimalMarkIsAComma()
         Start()
-        Dim lo_Culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
-        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
-        Try
-            SaveExpense("12,5")
-        Finally
-            Threading.Thread.CurrentThread.CurrentCulture = lo_Culture
-        End Try
+        WithCommaDecimals(Sub() SaveExpense("12,5"))
         Assert.True(AllMessages().EndsWith("Record Saved!"), AllMessages())
         Assert.Equal(12.5, CDbl(Value("SELECT expTotalAmount FROM Expense")))
     End Sub

@@ -201,4 +201,15 @@ Public Module TestSupport
     Public Function AllMessages() As String
         Return String.Join(vbCrLf, Messages)
     End Function
+
+    ''' <summary>Runs the steps where the decimal mark is a comma (de-DE), then puts the culture back.</summary>
+    Public Sub WithCommaDecimals(ByVal steps As Action)
+        Dim lo_Culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+        Try
+            steps()
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = lo_Culture
+        End Try
+    End Sub
 End Module

@@ -379,14 +379,10 @@ Public Class TimesheetTests
     <Fact>
     Public Sub SavingTheDayWorksWhereTheDecimalMarkIsAComma()
         Dim lo_Form As frmTimeSheet = OpenWithEntry(9, 10.5, "draft")
-        Dim lo_Culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
-        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
-        Try
-            lo_Form.btnSave.PerformClick()
-            Pump()
-        Finally
-            Threading.Thread.CurrentThread.CurrentCulture = lo_Culture
-        End Try
+        WithCommaDecimals(Sub()
+                              lo_Form.btnSave.PerformClick()
+                              Pump()
+                          End Sub)
         Assert.Equal("Record Saved!", AllMessages())
         Assert.Equal(1.5, CDbl(Scalar("SELECT tmNoOfHours FROM Timesheet")))
     End Sub
@@ -394,15 +390,11 @@ Public Class TimesheetTests
     <Fact>
     Public Sub AnEntryOfHalfHoursIsStoredWhereTheDecimalMarkIsAComma()
         Dim lo_Form As frmTimeSheet = OpenTimesheet()
-        Dim lo_Culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
-        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
-        Try
-            EnterDetails("Test project", Today.AddHours(9), Today.AddHours(10.5), "review")
-            lo_Form.btnAdd.PerformClick()
-            Pump()
-        Finally
-            Threading.Thread.CurrentThread.CurrentCulture = lo_Culture
-        End Try
+        WithCommaDecimals(Sub()
+                              EnterDetails("Test project", Today.AddHours(9), Today.AddHours(10.5), "review")
+                              lo_Form.btnAdd.PerformClick()
+                              Pump()
+                          End Sub)
         Assert.Equal("", AllMessages())
         Assert.Equal(1.5, CDbl(Scalar("SELECT TmdNoOfHours FROM TimesheetDetail")))
     End Sub
