@@ -55,7 +55,7 @@ Public Class ClsFieldParser
                     Select Case lg_Edition
                         Case 1, 2, 4, 6, 8
                             strFunctionCall = "IIf(isnull(" & Fieldname & ") = True," & TrueCond & "," & Fieldname & ")"
-                        Case 3
+                        Case 3, 7
                             strFunctionCall = "ISNULL(" & Fieldname & "," & TrueCond & ")"
                     End Select
             End Select
@@ -69,13 +69,13 @@ Public Class ClsFieldParser
         Dim strFunctionCall As String = Nothing
 
         Try
-            ' Only editions 1 to 6 are handled in this overload, so 7 and 8 return Nothing.
+            ' Edition 5 has no branch in this overload, so it returns Nothing.
             Select Case lg_Edition
                 Case 1 To 8
                     Select Case lg_Edition
                         Case 1, 2, 4, 6, 8
                             strFunctionCall = "IIf(isnull(" & Fieldname & ") = True," & TrueCond & "," & Fieldname & ")"
-                        Case 3
+                        Case 3, 7
                             strFunctionCall = "ISNULL(" & Fieldname & "," & TrueCond & ")"
                     End Select
             End Select
@@ -96,9 +96,10 @@ Public Class ClsFieldParser
                             ' A Boolean concatenates as True or False, which the Access-style
                             ' dialect reads as keywords.
                             strFunctionCall = "IIf(isnull(" & Fieldname & ") = True," & TrueCond & "," & Fieldname & ")"
-                        Case 3
+                        Case 3, 7
                             If Not TrueCond Then TrueCond = False Else TrueCond = True
-                            strFunctionCall = "ISNULL(" & Fieldname & "," & TrueCond & ")"
+                            ' SQL Server has no boolean literal, so the bit value 1 or 0 is given.
+                            strFunctionCall = "ISNULL(" & Fieldname & "," & IIf(TrueCond, 1, 0) & ")"
                     End Select
             End Select
 
