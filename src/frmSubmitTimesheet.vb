@@ -813,6 +813,14 @@ Public Class frmSubmitTimesheet
                 Else
                     chkSubExpense.Checked = ll_WeekList.Rows(0).Item("stmExpense")
                 End If
+                ' The expense claim that wp_AddExpense made with this submission has the same
+                ' employee and dates. wp_EditExpense resubmits it through wl_SEID; 0 when none.
+                ls_Query = "SELECT SubmitExpense.seID FROM SubmitExpense, SubmitTimesheet " & _
+                           " WHERE SubmitExpense.empID = SubmitTimesheet.empID" & _
+                           " AND SubmitExpense.seFromDate = SubmitTimesheet.stmFromDate" & _
+                           " AND SubmitExpense.seToDate = SubmitTimesheet.stmToDate" & _
+                           " AND SubmitTimesheet.stmID = " & wl_StmID
+                wl_SEID = clsDataStore.Access.GetSingleValue(ls_Query)
 
                 If ll_WeekList.Rows(0).IsNull("stmStatus_syscID") Then
                     wl_Status = 0

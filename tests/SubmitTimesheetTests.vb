@@ -298,4 +298,31 @@ Public Class SubmitTimesheetTests
         Assert.True(IsDBNull(ldt_Days.Rows(1)("hllID")), AllMessages())
         Assert.Equal(2L, CLng(ldt_Days.Rows(2)("hllID")))
     End Sub
+
+    <Fact>
+    Public Sub ResubmittingARejectedSubmissionWithExpenseResubmitsItsExpenseClaim()
+        OpenMain()
+        AddDay(#3/2/2015#, 8)
+        clsDataStore.Access.InsertStatement("INSERT INTO Expense (expDate, expTotalAmount, empID) VALUES (?, 10, 1)", New Object() {#3/2/2015#})
+        Dim lo_Form As frmSubmitTimesheet = CType(ClickMenu("tsmiSubmitTimesheet"), frmSubmitTimesheet)
+        lo_Form.dtpFromDate.Value = #3/2/2015#
+        lo_Form.dtpToDate.Value = #3/2/2015#
+        lo_Form.chkSubExpense.Checked = True
+        lo_Form.btnSave.PerformClick()
+        Pump()
+        lo_Form.Close()
+        Pump()
+        Dim ll_SEID As Long = CLng(clsDataStore.Access.GetSingleValue("SELECT seID FROM SubmitExpense"))
+        clsDataStore.Access.UpdateStatement("UPDATE SubmitTimesheet SET stmStatus_syscID = ?, stmStatusReason = 'No receipt'", New Object() {CLng(eSysChild.Rejected)})
+        clsDataStore.Access.UpdateStatement("UPDATE SubmitExpense SET seStatus_syscID = ?", New Object() {CLng(eSysChild.Rejected)})
+        ' the screen opened afresh: the rejected submission is picked from the list and saved again
+        lo_Form = CType(ClickMenu("tsmiSubmitTimesheet"), frmSubmitTimesheet)
+        lo_Form.grdSubTms.CurrentCell = lo_Form.grdSubTms.Rows(0).Cells(2)
+        Raise(lo_Form.grdSubTms, "OnCellClick", New DataGridViewCellEventArgs(2, 0))
+        lo_Form.btnSave.PerformClick()
+        Pump()
+        Assert.Equal(CLng(eSysChild.Submitted), CLng(clsDataStore.Access.GetSingleValue("SELECT seStatus_syscID FROM SubmitExpense WHERE seID = ?", New Object() {ll_SEID})))
+        Assert.Equal("No receipt", CStr(clsDataStore.Access.GetSingleValue("SELECT seLastRejectReason FROM SubmitExpense WHERE seID = ?", New Object() {ll_SEID})))
+        Assert.Equal(ll_SEID, CLng(clsDataStore.Access.GetSingleValue("SELECT seID FROM Expense")))
+    End Sub
 End Class
