@@ -819,8 +819,8 @@ Public Class frmSubmitTimesheet
                            " WHERE SubmitExpense.empID = SubmitTimesheet.empID" & _
                            " AND SubmitExpense.seFromDate = SubmitTimesheet.stmFromDate" & _
                            " AND SubmitExpense.seToDate = SubmitTimesheet.stmToDate" & _
-                           " AND SubmitTimesheet.stmID = " & wl_StmID
-                wl_SEID = clsDataStore.Access.GetSingleValue(ls_Query)
+                           " AND SubmitTimesheet.stmID = ?"
+                wl_SEID = clsDataStore.Access.GetSingleValue(ls_Query, New Object() {wl_StmID})
 
                 If ll_WeekList.Rows(0).IsNull("stmStatus_syscID") Then
                     wl_Status = 0
