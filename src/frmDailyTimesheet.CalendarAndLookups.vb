@@ -23,6 +23,9 @@ Partial Public Class frmDailyTimesheet
             wstr_Sql = (" SELECT TmDate From TimeSheet " & _
                 " WHERE Month(TmDate)=" & Mnth & " AND empID=" & wl_EmpID & " AND Year(TmDate)=" & year & " Group By TmDate")
             clsDataStore.Access.FillStatement(wstr_Sql, wdt_Holiday)
+            ' All day-of-year looks are cleared first, so bold marks from a month shown earlier
+            ' (the same month of another year among them) do not carry over.
+            umvmMonth.CalendarLook.DaysOfYearLook.Reset()
             For Each wdr_Row In wdt_Holiday.Rows
                 ' One Appearance object is shared by every timesheet date, so changing it changes
                 ' all of them.
@@ -31,11 +34,6 @@ Partial Public Class frmDailyTimesheet
                 wdt_TmDate = wdr_Row.Item("TmDate")
                 UltraCalendarLook1.DaysOfYearLook(wdt_TmDate).Appearance = wo_DayLook
             Next
-            If wdt_Holiday.Rows.Count = 0 Then
-                ' Clears all day-of-year looks when the month has no timesheet dates, so bold
-                ' marks from a month shown earlier do not carry over.
-                umvmMonth.CalendarLook.DaysOfYearLook.Reset()
-            End If
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
         Finally

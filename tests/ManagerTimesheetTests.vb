@@ -436,4 +436,33 @@ Public Class ManagerTimesheetTests
         Assert.Equal("1 Total hrs   6", SelectEmployee(lo_Form.tvAdhocTimesheet, "mira", lo_Form.udvDay, lo_Form.lblTotal))
         Assert.Equal("OT hrs      2", lo_Form.llOtHrs.Text)
     End Sub
+
+    <Fact>
+    Public Sub DailyTimesheetBoldsALoggedDayOnlyInItsOwnYear()
+        Start()
+        Dim ll_Emp As Long = AddEmployee("ravi")
+        clsDataStore.Access.InsertStatement("INSERT INTO SubmitTimesheet (stmDate, stmFromDate, stmToDate, stmNotes, stmExpense, empID, stmStatus_syscID, stmStatusDate) VALUES (?, ?, ?, '', 0, ?, ?, ?)",
+                                            New Object() {#4/1/2015#, #3/1/2014#, #3/31/2015#, ll_Emp, CLng(modLogin.eSysChild.Submitted), #4/1/2015#})
+        For i As Integer = 0 To 12
+            AddTimesheet(ll_Emp, #3/2/2014#.AddMonths(i), 8)
+        Next
+        AddTimesheet(ll_Emp, #3/10/2014#, 8)
+        Dim lo_Approve As frmApproveTimesheet = CType(ClickMenu("tsmiRMTmsApprove"), frmApproveTimesheet)
+        ClickCell(lo_Approve.grdApp, "empName", 0)
+        lo_Approve.tsmiDlyTimesheet.PerformClick()
+        Pump()
+        Dim lo_Daily As frmDailyTimesheet = objfrmDailyTimesheet
+        For i As Integer = 1 To 12
+            lo_Daily.btnPreMonth.PerformClick()
+            Pump()
+        Next
+        For i As Integer = 1 To 12
+            lo_Daily.btnNxtMnth.PerformClick()
+            Pump()
+        Next
+        Assert.Equal("3 2015", lo_Daily.umvmMonth.CalendarInfo.ActiveDay.Date.ToString("M yyyy"))
+        Assert.Equal(Infragistics.Win.DefaultableBoolean.True, lo_Daily.UltraCalendarLook1.DaysOfYearLook(#3/2/2015#).Appearance.FontData.Bold)
+        Assert.NotEqual(Infragistics.Win.DefaultableBoolean.True, lo_Daily.UltraCalendarLook1.DaysOfYearLook(#3/10/2015#).Appearance.FontData.Bold)
+        Assert.Equal("", AllMessages())
+    End Sub
 End Class
