@@ -200,6 +200,10 @@ Public Class frmSubmitExpense
             ' seLastRejectReason instead, with its quotes already doubled.
             ws_Query = "UPDATE SubmitExpense SET seDate = " & ws_TStartdate & ", SeFromDate = " & ws_FromDate & ", SeToDate = " & ws_ToDate & ", seStatus_syscID = " & 4 & ", seStatusReason = '" & ws_StatusReason & "', seLastRejectReason = '" & ws_LastRejectReason & "', seStatusDate = '" & Format(gdt_SQLDate, "yyyy-MM-dd") & "' WHERE seID = " & wl_SEID
             ao_Trans.UpdateStatement(ws_Query)
+            ' The expenses of the old range are let go first, so those the new range leaves out
+            ' are no longer linked to this submission; those in the new range are linked below.
+            ws_Query = "UPDATE Expense SET seID = NULL, expStatus_SyscID = NULL WHERE seID = " & wl_SEID
+            ao_Trans.UpdateStatement(ws_Query)
             For Each dtt_Expense In wdt_Expenses.Rows
                 lo_ConditionBuilder = New ClsConditionBuilder
                 ws_Query = "UPDATE Expense SET seID = " & wl_SEID & ", expStatus_SyscID = " & 4 & ""

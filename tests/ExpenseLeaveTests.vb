@@ -621,4 +621,29 @@ Public Class ExpenseLeaveTests
         Assert.Equal(12.5, CDbl(Value("SELECT expTotalAmount FROM Expense")))
     End Sub
 
+    <Fact>
+    Public Sub AResubmissionNarrowedToFewerDaysLetsGoOfTheExpensesLeftOut()
+        Start()
+        Dim lo_Expense As frmExpense = SaveExpense("20")
+        lo_Expense.dtpExpDate.Value = Date.Today.AddDays(-1)
+        AddLine(lo_Expense, "7")
+        lo_Expense.btnSave.PerformClick()
+        Pump()
+        Dim lo_Submit As frmSubmitExpense = Assert.IsType(Of frmSubmitExpense)(ClickMenu("tsmiExpenseSubmit"))
+        lo_Submit.dtpFromDate.Value = Date.Today.AddDays(-1)
+        lo_Submit.btnSave.PerformClick()
+        Pump()
+        Assert.Equal(2L, CLng(Value("SELECT COUNT(*) FROM Expense WHERE seID IS NOT NULL")))
+        clsDataStore.Access.UpdateStatement("UPDATE SubmitExpense SET seStatus_syscID = 5")
+        clsDataStore.Access.UpdateStatement("UPDATE Expense SET expStatus_syscID = 5")
+        lo_Submit.btnShowAll.PerformClick()
+        ClickCell(lo_Submit.grdSubExpense, 0, FirstVisible(lo_Submit.grdSubExpense))
+        lo_Submit.dtpFromDate.Value = Date.Today
+        lo_Submit.btnSave.PerformClick()
+        Pump()
+        Assert.Equal(4L, CLng(Value("SELECT expStatus_syscID FROM Expense WHERE expTotalAmount = 20")))
+        Assert.True(IsDBNull(Value("SELECT seID FROM Expense WHERE expTotalAmount = 7")))
+        Assert.True(IsDBNull(Value("SELECT expStatus_syscID FROM Expense WHERE expTotalAmount = 7")))
+    End Sub
+
 End Class
