@@ -223,7 +223,8 @@ Partial Public Class frmExpense
 
         Catch ex As Exception
             la_Transaction.RollbackTransaction()
-            Call MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
+            wl_ExpID = 0
+            Throw
         End Try
     End Sub
 

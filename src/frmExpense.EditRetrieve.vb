@@ -210,7 +210,7 @@ Partial Public Class frmExpense
             MsgBox("Record Saved!", MsgBoxStyle.Information, "TimeTracker")
         Catch ex As Exception
             Tran.RollbackTransaction()
-            MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
+            Throw
         End Try
     End Sub
 #End Region

@@ -146,7 +146,8 @@ Public Class frmSubmitExpense
             MsgBox("Record saved!", MsgBoxStyle.Information, "TimeTracker")
         Catch ex As Exception
             ao_Trans.RollbackTransaction()
-            MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
+            wl_SEID = 0
+            Throw
         End Try
     End Sub
 
@@ -217,7 +218,7 @@ Public Class frmSubmitExpense
             MsgBox("Record Saved!", MsgBoxStyle.Information, "TimeTracker")
         Catch ex As Exception
             ao_Trans.RollbackTransaction()
-            MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
+            Throw
         End Try
 
     End Sub
@@ -330,8 +331,8 @@ Public Class frmSubmitExpense
                 Else
                     wp_Edit()
                 End If
-                ' wp_Add and wp_Edit handle their own errors, so the form is cleared and the grid
-                ' reloaded even when the save failed.
+                ' wp_Add and wp_Edit pass a failed save on to the Catch below, so the form is
+                ' cleared and the grid reloaded only after a save.
                 wp_Clear()
                 wp_Fill()
             End If

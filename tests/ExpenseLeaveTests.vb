@@ -646,4 +646,28 @@ Public Class ExpenseLeaveTests
         Assert.True(IsDBNull(Value("SELECT expStatus_syscID FROM Expense WHERE expTotalAmount = 7")))
     End Sub
 
+    <Fact>
+    Public Sub AFailedExpenseEditKeepsTheEntryAndSavesWhenTriedAgain()
+        Start()
+        Dim lo_Form As frmExpense = SaveExpense("10")
+        ClickCell(lo_Form.grdExpense, 0, FirstVisible(lo_Form.grdExpense))
+        lo_Form.txtNote.Text = "Client visit"
+        AddLine(lo_Form, "5")
+        ' The database refuses the change (as a full disk or a locked file would).
+        clsDataStore.Access.UpdateStatement("CREATE TRIGGER NoEdit BEFORE UPDATE ON Expense BEGIN SELECT RAISE(ABORT, 'database is full'); END")
+        Messages.Clear()
+        lo_Form.btnSave.PerformClick()
+        Pump()
+        Assert.Contains("database is full", AllMessages())
+        Assert.DoesNotContain("Record Saved!", AllMessages())
+        Assert.Equal("Client visit", lo_Form.txtNote.Text)
+        Assert.Equal(2, lo_Form.grdExpDetails.RowCount)
+        clsDataStore.Access.UpdateStatement("DROP TRIGGER NoEdit")
+        lo_Form.btnSave.PerformClick()
+        Pump()
+        Assert.Equal(1L, CLng(Value("SELECT COUNT(*) FROM Expense")))
+        Assert.Equal("Client visit", Value("SELECT expDescription FROM Expense"))
+        Assert.Equal(15.0, CDbl(Value("SELECT expTotalAmount FROM Expense")))
+    End Sub
+
 End Class
