@@ -212,7 +212,7 @@ Public Class frmApproveTimesheet
             MsgBox("Record Saved!", MsgBoxStyle.Information, "TimeTracker")
         Catch ex As Exception
             lobj_trans.RollbackTransaction()
-            MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
+            Throw
         End Try
     End Sub
 

@@ -436,4 +436,24 @@ Public Class ManagerTimesheetTests
         Assert.Equal("1 Total hrs   6", SelectEmployee(lo_Form.tvAdhocTimesheet, "mira", lo_Form.udvDay, lo_Form.lblTotal))
         Assert.Equal("OT hrs      2", lo_Form.llOtHrs.Text)
     End Sub
+
+    <Fact>
+    Public Sub AFailedApprovalKeepsTheManagersTicks()
+        Start()
+        Dim ll_Stm As Long = Submit(AddEmployee("ravi"), Date.Today.AddDays(-3), 7.5)
+        Dim lo_Form As frmApproveTimesheet = CType(ClickMenu("tsmiRMTmsApprove"), frmApproveTimesheet)
+        Tick(lo_Form.grdApp, "Approve", 0)
+        ' The database refuses the change (as a full disk or a locked file would).
+        clsDataStore.Access.UpdateStatement("CREATE TRIGGER NoApprove BEFORE UPDATE ON SubmitTimesheet BEGIN SELECT RAISE(ABORT, 'database is full'); END")
+        lo_Form.btnSave.PerformClick()
+        Pump()
+        Assert.Contains("database is full", AllMessages())
+        Assert.DoesNotContain("Record Saved!", AllMessages())
+        Assert.Equal(1, lo_Form.grdApp.Rows.Count)
+        Assert.True(CBool(lo_Form.grdApp.Rows(0).Cells("Approve").Value))
+        clsDataStore.Access.UpdateStatement("DROP TRIGGER NoApprove")
+        lo_Form.btnSave.PerformClick()
+        Pump()
+        Assert.Equal(6L, CLng(clsDataStore.Access.GetSingleValue("SELECT stmStatus_syscID FROM SubmitTimesheet WHERE stmID = ?", New Object() {ll_Stm})))
+    End Sub
 End Class
