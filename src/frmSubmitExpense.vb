@@ -43,8 +43,8 @@ Public Class frmSubmitExpense
         Try
             wf_Isvalid = True
             ' Status 5 skips every check, including the date-order test, and the result stays
-            ' True. wl_Status is set only by wp_Retrieve and is not reset by wp_Clear, so it still
-            ' holds the status of the last grid row clicked.
+            ' True. wl_Status is set by wp_Retrieve and reset by wp_Clear, so it is 5 only while a
+            ' rejected submission is selected.
             If wl_Status <> 5 Then
                 ws_DateFrom = "'" & Format(dtpFromDate.Value.Date, "yyyy-MM-dd") & "'"
                 ws_DateTo = "'" & Format(dtpToDate.Value.Date, "yyyy-MM-dd") & "'"
@@ -155,6 +155,7 @@ Public Class frmSubmitExpense
         Try
             ' A zero id makes the next Save an insert.
             wl_SEID = 0
+            wl_Status = 0
             dtpSubDate.Value = Today
             dtpFromDate.Value = Today
             dtpToDate.Value = Today

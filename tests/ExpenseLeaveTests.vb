@@ -670,4 +670,20 @@ Public Class ExpenseLeaveTests
         Assert.Equal(15.0, CDbl(Value("SELECT expTotalAmount FROM Expense")))
     End Sub
 
+    <Fact>
+    Public Sub NewAfterARejectedSubmissionChecksTheNewRangeAgain()
+        Start()
+        SaveExpense("20")
+        Dim lo_Submit As frmSubmitExpense = SubmitToday()
+        clsDataStore.Access.UpdateStatement("UPDATE SubmitExpense SET seStatus_syscID = 5")
+        lo_Submit.btnShowAll.PerformClick()
+        ClickCell(lo_Submit.grdSubExpense, 0, FirstVisible(lo_Submit.grdSubExpense))
+        lo_Submit.btnNew.PerformClick()
+        Messages.Clear()
+        lo_Submit.btnSave.PerformClick()
+        Pump()
+        Assert.Contains("Expense already submitted from", AllMessages())
+        Assert.Equal(1L, CLng(Value("SELECT COUNT(*) FROM SubmitExpense")))
+    End Sub
+
 End Class
