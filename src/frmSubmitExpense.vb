@@ -43,8 +43,8 @@ Public Class frmSubmitExpense
         Try
             wf_Isvalid = True
             ' Status 5 skips every check, including the date-order test, and the result stays
-            ' True. wl_Status is set only by wp_Retrieve and is not reset by wp_Clear, so it still
-            ' holds the status of the last grid row clicked.
+            ' True. wl_Status is set by wp_Retrieve and reset by wp_Clear, so it is 5 only while a
+            ' rejected submission is selected.
             If wl_Status <> 5 Then
                 ws_DateFrom = "'" & Format(dtpFromDate.Value.Date, "yyyy-MM-dd") & "'"
                 ws_DateTo = "'" & Format(dtpToDate.Value.Date, "yyyy-MM-dd") & "'"
@@ -146,7 +146,8 @@ Public Class frmSubmitExpense
             MsgBox("Record saved!", MsgBoxStyle.Information, "TimeTracker")
         Catch ex As Exception
             ao_Trans.RollbackTransaction()
-            MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
+            wl_SEID = 0
+            Throw
         End Try
     End Sub
 
@@ -154,6 +155,7 @@ Public Class frmSubmitExpense
         Try
             ' A zero id makes the next Save an insert.
             wl_SEID = 0
+            wl_Status = 0
             dtpSubDate.Value = Today
             dtpFromDate.Value = Today
             dtpToDate.Value = Today
@@ -200,6 +202,9 @@ Public Class frmSubmitExpense
             ' seLastRejectReason instead, with its quotes already doubled.
             ws_Query = "UPDATE SubmitExpense SET seDate = " & ws_TStartdate & ", SeFromDate = " & ws_FromDate & ", SeToDate = " & ws_ToDate & ", seStatus_syscID = " & 4 & ", seStatusReason = '" & ws_StatusReason & "', seLastRejectReason = '" & ws_LastRejectReason & "', seStatusDate = '" & Format(gdt_SQLDate, "yyyy-MM-dd") & "' WHERE seID = " & wl_SEID
             ao_Trans.UpdateStatement(ws_Query)
+            ' The expenses of the old range are let go first, so those the new range leaves out
+            ' are no longer linked to this submission; those in the new range are linked below.
+            ao_Trans.UpdateStatement("UPDATE Expense SET seID = NULL, expStatus_SyscID = NULL WHERE seID = ?", New Object() {wl_SEID})
             For Each dtt_Expense In wdt_Expenses.Rows
                 lo_ConditionBuilder = New ClsConditionBuilder
                 ws_Query = "UPDATE Expense SET seID = " & wl_SEID & ", expStatus_SyscID = " & 4 & ""
@@ -213,7 +218,7 @@ Public Class frmSubmitExpense
             MsgBox("Record Saved!", MsgBoxStyle.Information, "TimeTracker")
         Catch ex As Exception
             ao_Trans.RollbackTransaction()
-            MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
+            Throw
         End Try
 
     End Sub
@@ -326,8 +331,8 @@ Public Class frmSubmitExpense
                 Else
                     wp_Edit()
                 End If
-                ' wp_Add and wp_Edit handle their own errors, so the form is cleared and the grid
-                ' reloaded even when the save failed.
+                ' wp_Add and wp_Edit pass a failed save on to the Catch below, so the form is
+                ' cleared and the grid reloaded only after a save.
                 wp_Clear()
                 wp_Fill()
             End If

@@ -621,4 +621,69 @@ Public Class ExpenseLeaveTests
         Assert.Equal(12.5, CDbl(Value("SELECT expTotalAmount FROM Expense")))
     End Sub
 
+    <Fact>
+    Public Sub AResubmissionNarrowedToFewerDaysLetsGoOfTheExpensesLeftOut()
+        Start()
+        Dim lo_Expense As frmExpense = SaveExpense("20")
+        lo_Expense.dtpExpDate.Value = Date.Today.AddDays(-1)
+        AddLine(lo_Expense, "7")
+        lo_Expense.btnSave.PerformClick()
+        Pump()
+        Dim lo_Submit As frmSubmitExpense = Assert.IsType(Of frmSubmitExpense)(ClickMenu("tsmiExpenseSubmit"))
+        lo_Submit.dtpFromDate.Value = Date.Today.AddDays(-1)
+        lo_Submit.btnSave.PerformClick()
+        Pump()
+        Assert.Equal(2L, CLng(Value("SELECT COUNT(*) FROM Expense WHERE seID IS NOT NULL")))
+        clsDataStore.Access.UpdateStatement("UPDATE SubmitExpense SET seStatus_syscID = 5")
+        clsDataStore.Access.UpdateStatement("UPDATE Expense SET expStatus_syscID = 5")
+        lo_Submit.btnShowAll.PerformClick()
+        ClickCell(lo_Submit.grdSubExpense, 0, FirstVisible(lo_Submit.grdSubExpense))
+        lo_Submit.dtpFromDate.Value = Date.Today
+        lo_Submit.btnSave.PerformClick()
+        Pump()
+        Assert.Equal(4L, CLng(Value("SELECT expStatus_syscID FROM Expense WHERE expTotalAmount = 20")))
+        Assert.True(IsDBNull(Value("SELECT seID FROM Expense WHERE expTotalAmount = 7")))
+        Assert.True(IsDBNull(Value("SELECT expStatus_syscID FROM Expense WHERE expTotalAmount = 7")))
+    End Sub
+
+    <Fact>
+    Public Sub AFailedExpenseEditKeepsTheEntryAndSavesWhenTriedAgain()
+        Start()
+        Dim lo_Form As frmExpense = SaveExpense("10")
+        ClickCell(lo_Form.grdExpense, 0, FirstVisible(lo_Form.grdExpense))
+        lo_Form.txtNote.Text = "Client visit"
+        AddLine(lo_Form, "5")
+        ' The database refuses the change (as a full disk or a locked file would).
+        clsDataStore.Access.UpdateStatement("CREATE TRIGGER NoEdit BEFORE UPDATE ON Expense BEGIN SELECT RAISE(ABORT, 'database is full'); END")
+        Messages.Clear()
+        lo_Form.btnSave.PerformClick()
+        Pump()
+        Assert.Contains("database is full", AllMessages())
+        Assert.DoesNotContain("Record Saved!", AllMessages())
+        Assert.Equal("Client visit", lo_Form.txtNote.Text)
+        Assert.Equal(2, lo_Form.grdExpDetails.RowCount)
+        clsDataStore.Access.UpdateStatement("DROP TRIGGER NoEdit")
+        lo_Form.btnSave.PerformClick()
+        Pump()
+        Assert.Equal(1L, CLng(Value("SELECT COUNT(*) FROM Expense")))
+        Assert.Equal("Client visit", Value("SELECT expDescription FROM Expense"))
+        Assert.Equal(15.0, CDbl(Value("SELECT expTotalAmount FROM Expense")))
+    End Sub
+
+    <Fact>
+    Public Sub NewAfterARejectedSubmissionChecksTheNewRangeAgain()
+        Start()
+        SaveExpense("20")
+        Dim lo_Submit As frmSubmitExpense = SubmitToday()
+        clsDataStore.Access.UpdateStatement("UPDATE SubmitExpense SET seStatus_syscID = 5")
+        lo_Submit.btnShowAll.PerformClick()
+        ClickCell(lo_Submit.grdSubExpense, 0, FirstVisible(lo_Submit.grdSubExpense))
+        lo_Submit.btnNew.PerformClick()
+        Messages.Clear()
+        lo_Submit.btnSave.PerformClick()
+        Pump()
+        Assert.Contains("Expense already submitted from", AllMessages())
+        Assert.Equal(1L, CLng(Value("SELECT COUNT(*) FROM SubmitExpense")))
+    End Sub
+
 End Class

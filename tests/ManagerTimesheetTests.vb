@@ -465,4 +465,24 @@ Public Class ManagerTimesheetTests
         Assert.NotEqual(Infragistics.Win.DefaultableBoolean.True, lo_Daily.UltraCalendarLook1.DaysOfYearLook(#3/10/2015#).Appearance.FontData.Bold)
         Assert.Equal("", AllMessages())
     End Sub
+
+    <Fact>
+    Public Sub AFailedApprovalKeepsTheManagersTicks()
+        Start()
+        Dim ll_Stm As Long = Submit(AddEmployee("ravi"), Date.Today.AddDays(-3), 7.5)
+        Dim lo_Form As frmApproveTimesheet = CType(ClickMenu("tsmiRMTmsApprove"), frmApproveTimesheet)
+        Tick(lo_Form.grdApp, "Approve", 0)
+        ' The database refuses the change (as a full disk or a locked file would).
+        clsDataStore.Access.UpdateStatement("CREATE TRIGGER NoApprove BEFORE UPDATE ON SubmitTimesheet BEGIN SELECT RAISE(ABORT, 'database is full'); END")
+        lo_Form.btnSave.PerformClick()
+        Pump()
+        Assert.Contains("database is full", AllMessages())
+        Assert.DoesNotContain("Record Saved!", AllMessages())
+        Assert.Equal(1, lo_Form.grdApp.Rows.Count)
+        Assert.True(CBool(lo_Form.grdApp.Rows(0).Cells("Approve").Value))
+        clsDataStore.Access.UpdateStatement("DROP TRIGGER NoApprove")
+        lo_Form.btnSave.PerformClick()
+        Pump()
+        Assert.Equal(6L, CLng(clsDataStore.Access.GetSingleValue("SELECT stmStatus_syscID FROM SubmitTimesheet WHERE stmID = ?", New Object() {ll_Stm})))
+    End Sub
 End Class
