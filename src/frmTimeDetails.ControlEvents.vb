@@ -22,14 +22,14 @@ Partial Public Class frmTimeDetails
         Try
             ls_Date = o_MonthView.CalendarInfo.ActiveDay.Date
             ' ls_Date holds the calendar day converted to text, so it matches only if
-            ' ws_ForogotTmsDate was written in the same date format. When it matches, every
-            ' ForgotTimesheetRequest row of wl_EmpID gets the gdt_SQLDate stamp, not just one
-            ' request.
+            ' ws_ForogotTmsDate was written in the same date format. When it matches, the
+            ' ForgotTimesheetRequest of wl_EmpID for that day gets the gdt_SQLDate stamp.
             If ls_Date = ws_ForogotTmsDate Then
                 clsDataStore.Access.UpdateStatement( _
                 "UPDATE ForgotTimesheetRequest " & _
                 " SET ftrModifiedDate = '" & Format(gdt_SQLDate, "yyyy-MM-dd") & "'" & _
-                " WHERE empID = " & wl_EmpID)
+                " WHERE empID = " & wl_EmpID & _
+                " AND ftrTimesheetDate = '" & Format(o_MonthView.CalendarInfo.ActiveDay.Date, "yyyy-MM-dd") & "'")
 
             End If
 

@@ -16,11 +16,12 @@ Partial Public Class frmTimeSheet
             ' The active day is converted to a string and compared as text, so ws_ForogotTmsDate
             ' must use the same format that the Date-to-String conversion produces.
             If ls_Date = ws_ForogotTmsDate Then
-                ' The update has no date condition, so every forgotten-timesheet request of the
-                ' employee gets the new modified date.
+                ' Only the employee's forgotten-timesheet request for the active day gets the new
+                ' modified date.
                 ls_Sql = "UPDATE ForgotTimesheetRequest " & _
                               " SET ftrModifiedDate = '" & Format(ObjectForm.gdt_SQLDate, "yyyy-MM-dd") & "'" & _
-                              " WHERE empID = " & ObjectForm.gl_EmpID
+                              " WHERE empID = " & ObjectForm.gl_EmpID & _
+                              " AND ftrTimesheetDate = '" & Format(umvmMonth.CalendarInfo.ActiveDay.Date, "yyyy-MM-dd") & "'"
                 clsDataStore.Access.UpdateStatement(ls_Sql)
             End If
         Catch ex As Exception

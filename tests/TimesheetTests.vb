@@ -425,4 +425,19 @@ Public Class TimesheetTests
         Assert.Contains("already exists", AllMessages())
         Assert.Equal(1L, CLng(Scalar("SELECT COUNT(*) FROM AttachmentTimesheet")))
     End Sub
+
+    <Fact>
+    Public Sub SavingAForgottenDayStampsOnlyThatDaysRequest()
+        Dim lo_Form As frmTimeSheet = OpenTimesheet()
+        clsDataStore.Access.UpdateStatement("INSERT INTO ForgotTimesheetRequest(empID, ftrTimesheetDate, ftrStatus_syscID) VALUES(" & gl_EmpID & ", '" & Format(Today, "yyyy-MM-dd") & "', " & eSysChild.Approved & "); " &
+                                            "INSERT INTO ForgotTimesheetRequest(empID, ftrTimesheetDate, ftrStatus_syscID) VALUES(" & gl_EmpID & ", '" & Format(Today.AddDays(-5), "yyyy-MM-dd") & "', " & eSysChild.Approved & ")")
+        lo_Form.btnNext.PerformClick()
+        lo_Form.btnPrev.PerformClick()
+        EnterDetails("Test project", Today.AddHours(9), Today.AddHours(10), "forgotten")
+        lo_Form.btnAdd.PerformClick()
+        Pump()
+        Assert.Equal(1L, CLng(Scalar("SELECT COUNT(*) FROM TimesheetDetail")))
+        Assert.Equal(1L, CLng(Scalar("SELECT COUNT(*) FROM ForgotTimesheetRequest WHERE ftrModifiedDate IS NOT NULL AND ftrTimesheetDate = ?", Today)))
+        Assert.Equal(1L, CLng(Scalar("SELECT COUNT(*) FROM ForgotTimesheetRequest WHERE ftrModifiedDate IS NULL AND ftrTimesheetDate = ?", Today.AddDays(-5))))
+    End Sub
 End Class
