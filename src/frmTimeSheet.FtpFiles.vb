@@ -212,6 +212,7 @@ Partial Public Class frmTimeSheet
                     ' sees the whole file and is not blocked by this handle.
                     outputStream.Flush()
                     outputStream.Close()
+                    outputStream = Nothing
                     'To open the file
                     System.Diagnostics.Process.Start(ls_LocalFile)
                 End If
@@ -226,7 +227,8 @@ Partial Public Class frmTimeSheet
             Throw ex
         Finally
             ' These closes also run after an exception, so the network stream and the local file
-            ' handle are released either way.
+            ' handle are released either way. A local file still open here was not fully written,
+            ' so it is deleted and a later view fetches the file again.
             If (Not sr Is Nothing) Then
                 sr.Close()
             Else
@@ -236,6 +238,7 @@ Partial Public Class frmTimeSheet
             End If
             If (Not outputStream Is Nothing) Then
                 outputStream.Close()
+                File.Delete(outputStream.Name)
             End If
         End Try
     End Sub
@@ -277,6 +280,7 @@ Partial Public Class frmTimeSheet
                     Loop
                     outputStream.Flush()
                     outputStream.Close()
+                    outputStream = Nothing
                     'To open the file
                     System.Diagnostics.Process.Start(ls_LocalFile)
                 End If
@@ -299,6 +303,7 @@ Partial Public Class frmTimeSheet
             End If
             If (Not outputStream Is Nothing) Then
                 outputStream.Close()
+                File.Delete(outputStream.Name)
             End If
         End Try
     End Sub

@@ -440,4 +440,66 @@ Public Class TimesheetTests
         Assert.Equal(1L, CLng(Scalar("SELECT COUNT(*) FROM ForgotTimesheetRequest WHERE ftrModifiedDate IS NOT NULL AND ftrTimesheetDate = ?", Today)))
         Assert.Equal(1L, CLng(Scalar("SELECT COUNT(*) FROM ForgotTimesheetRequest WHERE ftrModifiedDate IS NULL AND ftrTimesheetDate = ?", Today.AddDays(-5))))
     End Sub
+
+    <Fact>
+    Public Sub AnFtpDownloadCutOffByTheNetworkLeavesNoPartOfTheFile()
+        Dim lo_Form As frmTimeSheet = OpenWithEntry(9, 10, "ftp")
+        Dim ll_TmID As Long = CLng(Scalar("SELECT tmID FROM Timesheet"))
+        clsDataStore.Access.InsertStatement("INSERT INTO FtpTimesheet(tmID, ftmFileName, ftmFilesize) VALUES(?, 'plan.txt', 1)", New Object() {ll_TmID})
+        lo_Form.btnNext.PerformClick()
+        lo_Form.btnPrev.PerformClick()
+        Pump()
+        Dim ls_Local As String = IO.Path.Combine(gs_TempDMSFolder, "Timesheet", CStr(ll_TmID), "plan.txt")
+        If IO.File.Exists(ls_Local) Then IO.File.Delete(ls_Local)
+        ' A server that starts sending the file, then resets the data connection part way.
+        Dim lo_Control As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        Dim lo_Data As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        lo_Control.Start()
+        lo_Data.Start()
+        Dim li_DataPort As Integer = CType(lo_Data.LocalEndpoint, Net.IPEndPoint).Port
+        Dim lo_Server As New Threading.Thread(
+            Sub()
+                Using lo_Client As Net.Sockets.TcpClient = lo_Control.AcceptTcpClient()
+                    Dim lo_Reader As New IO.StreamReader(lo_Client.GetStream())
+                    Dim lo_Writer As New IO.StreamWriter(lo_Client.GetStream()) With {.AutoFlush = True, .NewLine = vbCrLf}
+                    lo_Writer.WriteLine("220 ready")
+                    Do
+                        Dim ls_Line As String = lo_Reader.ReadLine()
+                        If ls_Line Is Nothing Then Exit Do
+                        Select Case ls_Line.Split(" "c)(0).ToUpperInvariant()
+                            Case "USER" : lo_Writer.WriteLine("331 password please")
+                            Case "PASS" : lo_Writer.WriteLine("230 logged in")
+                            Case "PWD" : lo_Writer.WriteLine("257 ""/""")
+                            Case "PASV" : lo_Writer.WriteLine("227 Entering Passive Mode (127,0,0,1," & (li_DataPort \ 256) & "," & (li_DataPort Mod 256) & ")")
+                            Case "RETR"
+                                lo_Writer.WriteLine("150 sending plan.txt")
+                                Using lo_Socket As Net.Sockets.Socket = lo_Data.AcceptSocket()
+                                    lo_Socket.Send(New Byte(4095) {})
+                                    Threading.Thread.Sleep(200)
+                                    lo_Socket.LingerState = New Net.Sockets.LingerOption(True, 0)
+                                End Using
+                                lo_Writer.WriteLine("426 connection reset")
+                                Exit Do
+                            Case Else : lo_Writer.WriteLine("200 ok")
+                        End Select
+                    Loop
+                End Using
+            End Sub) With {.IsBackground = True}
+        lo_Server.Start()
+        Dim ls_Settings() As String = {BasCommon.FTPURL, BasCommon.FTPUserID, BasCommon.FTPPassword}
+        Try
+            BasCommon.FTPURL = "ftp://127.0.0.1:" & CType(lo_Control.LocalEndpoint, Net.IPEndPoint).Port
+            BasCommon.FTPUserID = "anonymous"
+            BasCommon.FTPPassword = "guest"
+            lo_Form.uebMyTimesheet.SelectedGroup = lo_Form.uebMyTimesheet.Groups(3)
+            lo_Form.btnViewFTP.PerformClick()
+            Pump()
+            Assert.NotEqual("", AllMessages())
+            Assert.False(IO.File.Exists(ls_Local), AllMessages())
+        Finally
+            BasCommon.FTPURL = ls_Settings(0) : BasCommon.FTPUserID = ls_Settings(1) : BasCommon.FTPPassword = ls_Settings(2)
+            lo_Control.Stop()
+            lo_Data.Stop()
+        End Try
+    End Sub
 End Class
