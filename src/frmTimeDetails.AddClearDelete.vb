@@ -73,29 +73,31 @@ Partial Public Class frmTimeDetails
                         End If
 
                         For Each lrow In odt_TskLink.Rows
-                            If lrow("ltmdID") = 0 AndAlso Not CBool(lrow("IsDeleted")) Then
+                            If lrow("ltmdID") = 0 AndAlso lrow("tmdID") = 0 AndAlso Not CBool(lrow("IsDeleted")) Then
                                 ls_LinkNotes = lrow("ltmdNotes")
                                 ls_LinkNotes = ls_LinkNotes.Replace("'", "''")
                                 ls_SQL = "INSERT INTO LinkTimeSheetDetail(tmdID,ltmdFilePath,ltmdFileName,ltmdNotes)VALUES(" & wl_TmdID & ",'" & _
                                     Convert.ToString(lrow("ltmdFilePath")).Replace("'", "''") & "'," & "'" & _
                                     Convert.ToString(lrow("ltmdFileName")).Replace("'", "''") & "'," & "'" & ls_LinkNotes & "')"
                                 OAccessTrans.InsertStatement(ls_SQL)
+                                lrow("tmdID") = wl_TmdID
                             End If
                         Next
 
                         For Each ar In odt_TskAttachment.Rows
-                            If ar("atmdID") = 0 AndAlso Not CBool(ar("IsDeleted")) Then
+                            If ar("atmdID") = 0 AndAlso ar("tmdID") = 0 AndAlso Not CBool(ar("IsDeleted")) Then
                                 ls_SQL = "INSERT INTO AttachmentTimesheetDetail(tmdID,atmdFileName,atmdNotes)VALUES(" & wl_TmdID & "," & "'" &
                                 Convert.ToString(ar("atmdFileName")).Replace("'", "''") & "'," & "'" & Convert.ToString(ar("atmdNotes")).Replace("'", "''") & "')"
 
                                 OAccessTrans.InsertStatement(ls_SQL)
                                 Call wp_DMS()
+                                ar("tmdID") = wl_TmdID
                             End If
                         Next
 
                         ' Insert FTP Details
                         For Each ftprow In odt_FTP.Rows
-                            If ftprow("ftmdID") = 0 AndAlso Not CBool(ftprow("IsDeleted")) Then
+                            If ftprow("ftmdID") = 0 AndAlso ftprow("tmdID") = 0 AndAlso Not CBool(ftprow("IsDeleted")) Then
                                 ls_FtpDoc = ftprow.Item("ftmdFileName")
                                 ls_SQL = "INSERT INTO FtpTimesheetDetail(tmdID,ftmdFileName, ftmdNotes,ftmdFilesize) " & _
                                         " VALUES(" & wl_TmdID & ",'" & ls_FtpDoc.Replace("'", "''") & "'," & "'" & _
@@ -104,6 +106,7 @@ Partial Public Class frmTimeDetails
                                 OAccessTrans.InsertStatement(ls_SQL)
 
                                 Call wp_Upload_File_On_FTP(ls_FtpDoc)
+                                ftprow("tmdID") = wl_TmdID
                             End If
                         Next
                     End If

@@ -91,7 +91,7 @@ Partial Public Class frmTimeDetails
                                     End If
 
                                 Else
-                                    If lo_LinkDr("ltmdID") = 0 Then
+                                    If lo_LinkDr("ltmdID") = 0 And lo_LinkDr("tmdID") = 0 Then
 
                                         If wl_TmdID <> 0 Then
                                             ls_SQl = "INSERT INTO LinkTimeSheetDetail(" & _
@@ -104,6 +104,7 @@ Partial Public Class frmTimeDetails
                                                         "'" & Replace("" & lo_LinkDr("ltmdFileName"), "'", "''") & "'," & _
                                                         "'" & Replace("" & lo_LinkDr("ltmdNotes"), "'", "''") & "')"
                                             lo_Tr.InsertStatement(ls_SQl)
+                                            lo_LinkDr("tmdID") = wl_TmdID
                                         End If
 
                                     End If
@@ -123,7 +124,7 @@ Partial Public Class frmTimeDetails
                                     End If
 
                                 Else
-                                    If lo_AttDr("atmdID") = 0 Then
+                                    If lo_AttDr("atmdID") = 0 And lo_AttDr("tmdID") = 0 Then
                                         If wl_TmdID <> 0 Then
 
                                             ls_SQl = "INSERT INTO AttachmentTimesheetDetail(" & _
@@ -135,6 +136,7 @@ Partial Public Class frmTimeDetails
                                         "'" & Replace("" & lo_AttDr("atmdNotes"), "'", "''") & "')"
                                             lo_Tr.InsertStatement(ls_SQl)
                                             wp_DMS()
+                                            lo_AttDr("tmdID") = wl_TmdID
                                         End If
                                     End If
                                 End If
@@ -152,13 +154,14 @@ Partial Public Class frmTimeDetails
                                     End If
 
                                 Else
-                                    If lo_ftpdr("ftmdID") = 0 Then
+                                    If lo_ftpdr("ftmdID") = 0 And lo_ftpdr("tmdID") = 0 Then
 
                                         If wl_TmdID <> 0 Then
                                             ls_Exis_Server_FileName = lo_ftpdr("ftmdFileName")
                                             ls_SQl = "INSERT INTO FtpTimesheetDetail(tmdID,ftmdFileName, ftmdNotes,ftmdFilesize)  VALUES(" & wl_TmdID & ",'" & Replace("" & lo_ftpdr("ftmdFileName"), "'", "''") & "','" & Replace("" & lo_ftpdr("ftmdNotes"), "'", "''") & "'," & Convert.ToString(lo_ftpdr("ftmdFilesize"), System.Globalization.CultureInfo.InvariantCulture) & ")"
                                             lo_Tr.InsertStatement(ls_SQl)
                                             wp_Upload_File_On_FTP(ls_Exis_Server_FileName)
+                                            lo_ftpdr("tmdID") = wl_TmdID
                                         End If
 
                                     End If
