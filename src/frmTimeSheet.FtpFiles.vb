@@ -16,11 +16,12 @@ Partial Public Class frmTimeSheet
             ' The active day is converted to a string and compared as text, so ws_ForogotTmsDate
             ' must use the same format that the Date-to-String conversion produces.
             If ls_Date = ws_ForogotTmsDate Then
-                ' The update has no date condition, so every forgotten-timesheet request of the
-                ' employee gets the new modified date.
+                ' Only the employee's forgotten-timesheet request for the active day gets the new
+                ' modified date.
                 ls_Sql = "UPDATE ForgotTimesheetRequest " & _
                               " SET ftrModifiedDate = '" & Format(ObjectForm.gdt_SQLDate, "yyyy-MM-dd") & "'" & _
-                              " WHERE empID = " & ObjectForm.gl_EmpID
+                              " WHERE empID = " & ObjectForm.gl_EmpID & _
+                              " AND ftrTimesheetDate = '" & Format(umvmMonth.CalendarInfo.ActiveDay.Date, "yyyy-MM-dd") & "'"
                 clsDataStore.Access.UpdateStatement(ls_Sql)
             End If
         Catch ex As Exception
@@ -211,6 +212,7 @@ Partial Public Class frmTimeSheet
                     ' sees the whole file and is not blocked by this handle.
                     outputStream.Flush()
                     outputStream.Close()
+                    outputStream = Nothing
                     'To open the file
                     System.Diagnostics.Process.Start(ls_LocalFile)
                 End If
@@ -225,7 +227,8 @@ Partial Public Class frmTimeSheet
             Throw ex
         Finally
             ' These closes also run after an exception, so the network stream and the local file
-            ' handle are released either way.
+            ' handle are released either way. A local file still open here was not fully written,
+            ' so it is deleted and a later view fetches the file again.
             If (Not sr Is Nothing) Then
                 sr.Close()
             Else
@@ -235,6 +238,7 @@ Partial Public Class frmTimeSheet
             End If
             If (Not outputStream Is Nothing) Then
                 outputStream.Close()
+                File.Delete(outputStream.Name)
             End If
         End Try
     End Sub
@@ -276,6 +280,7 @@ Partial Public Class frmTimeSheet
                     Loop
                     outputStream.Flush()
                     outputStream.Close()
+                    outputStream = Nothing
                     'To open the file
                     System.Diagnostics.Process.Start(ls_LocalFile)
                 End If
@@ -298,6 +303,7 @@ Partial Public Class frmTimeSheet
             End If
             If (Not outputStream Is Nothing) Then
                 outputStream.Close()
+                File.Delete(outputStream.Name)
             End If
         End Try
     End Sub
