@@ -29,7 +29,7 @@ Partial Public Class frmTimeDetails
                 "UPDATE ForgotTimesheetRequest " & _
                 " SET ftrModifiedDate = '" & Format(gdt_SQLDate, "yyyy-MM-dd") & "'" & _
                 " WHERE empID = " & wl_EmpID & _
-                " AND ftrTimesheetDate = '" & Format(o_MonthView.CalendarInfo.ActiveDay.Date, "yyyy-MM-dd") & "'")
+                " AND ftrTimesheetDate = ?", New Object() {Format(o_MonthView.CalendarInfo.ActiveDay.Date, "yyyy-MM-dd")})
 
             End If
 

@@ -21,8 +21,8 @@ Partial Public Class frmTimeSheet
                 ls_Sql = "UPDATE ForgotTimesheetRequest " & _
                               " SET ftrModifiedDate = '" & Format(ObjectForm.gdt_SQLDate, "yyyy-MM-dd") & "'" & _
                               " WHERE empID = " & ObjectForm.gl_EmpID & _
-                              " AND ftrTimesheetDate = '" & Format(umvmMonth.CalendarInfo.ActiveDay.Date, "yyyy-MM-dd") & "'"
-                clsDataStore.Access.UpdateStatement(ls_Sql)
+                              " AND ftrTimesheetDate = ?"
+                clsDataStore.Access.UpdateStatement(ls_Sql, New Object() {Format(umvmMonth.CalendarInfo.ActiveDay.Date, "yyyy-MM-dd")})
             End If
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "TimeTracker")
