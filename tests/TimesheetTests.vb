@@ -429,8 +429,10 @@ Public Class TimesheetTests
     <Fact>
     Public Sub SavingAForgottenDayStampsOnlyThatDaysRequest()
         Dim lo_Form As frmTimeSheet = OpenTimesheet()
-        clsDataStore.Access.UpdateStatement("INSERT INTO ForgotTimesheetRequest(empID, ftrTimesheetDate, ftrStatus_syscID) VALUES(" & gl_EmpID & ", '" & Format(Today, "yyyy-MM-dd") & "', " & eSysChild.Approved & "); " &
-                                            "INSERT INTO ForgotTimesheetRequest(empID, ftrTimesheetDate, ftrStatus_syscID) VALUES(" & gl_EmpID & ", '" & Format(Today.AddDays(-5), "yyyy-MM-dd") & "', " & eSysChild.Approved & ")")
+        For Each ldt_Day As Date In New Date() {Today, Today.AddDays(-5)}
+            clsDataStore.Access.InsertStatement("INSERT INTO ForgotTimesheetRequest(empID, ftrTimesheetDate, ftrStatus_syscID) VALUES(?, ?, ?)",
+                                                New Object() {gl_EmpID, Format(ldt_Day, "yyyy-MM-dd"), CLng(eSysChild.Approved)})
+        Next
         lo_Form.btnNext.PerformClick()
         lo_Form.btnPrev.PerformClick()
         EnterDetails("Test project", Today.AddHours(9), Today.AddHours(10), "forgotten")
